@@ -1,0 +1,51 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SearchMyComputerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BrowseFoldersToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RecordWithMicrophoneToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RingtonesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FromCDTrackToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RecordWithMicrophoneToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MyLockerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MyOnlineLockerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SolbeZocomToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AboutMediaStudioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenFileDlg As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents PanelFront As System.Windows.Forms.Panel
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents PanelGetAudio As System.Windows.Forms.Panel
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents PanelPics As System.Windows.Forms.Panel
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents btnPicScreenshot As System.Windows.Forms.Button
+    Friend WithEvents btnPicBrowse As System.Windows.Forms.Button
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents btnAudioRecord As System.Windows.Forms.Button
+    Friend WithEvents btnAudioFile As System.Windows.Forms.Button
+    Friend WithEvents btnAudioCD As System.Windows.Forms.Button
+    Friend WithEvents PanelCDTrack As System.Windows.Forms.Panel
+    Friend WithEvents LabelCDTitle As System.Windows.Forms.Label
+    Friend WithEvents PanelEditAudio As System.Windows.Forms.Panel
+    Friend WithEvents LinkLabel4 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LinkLabel6 As System.Windows.Forms.LinkLabel
+    Friend WithEvents CDList As System.Windows.Forms.ComboBox
+    Friend WithEvents AudioEditor21 As AxMibeLix.AxAudioEditor2
+    Friend WithEvents Process1 As System.Diagnostics.Process
+    Friend WithEvents btnCDGo As System.Windows.Forms.Button
+    Friend WithEvents TrackList As System.Windows.Forms.ListView
+End Class

@@ -1,0 +1,50 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents HdrTrackTime As System.Windows.Forms.ColumnHeader
+    Friend WithEvents HdrTrackNo As System.Windows.Forms.ColumnHeader
+    Friend WithEvents HdrTrack As System.Windows.Forms.ColumnHeader
+    Friend WithEvents TimerCDSPin As System.Windows.Forms.Timer
+    Friend WithEvents AsyncProcess As System.Diagnostics.Process
+    Friend WithEvents ImgPlay As System.Windows.Forms.PictureBox
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents ImgStop As System.Windows.Forms.PictureBox
+    Friend WithEvents ImgPause As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelRecord As System.Windows.Forms.Panel
+    Friend WithEvents btnRecPlay As System.Windows.Forms.Button
+    Friend WithEvents btnRec As System.Windows.Forms.Button
+    Friend WithEvents LinkLabel8 As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents btnGoRec As System.Windows.Forms.Button
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Solbezo1 As AxIxviNex.AxSolbezo
+    Private WithEvents AxSolbezo1 As AxIxviNex.AxSolbezo
+    Friend WithEvents ImgDown As System.Windows.Forms.PictureBox
+    Friend WithEvents ImgEditorCut As System.Windows.Forms.PictureBox
+    Friend WithEvents ImgEditorRec As System.Windows.Forms.PictureBox
+    Friend WithEvents ImgEditorStop As System.Windows.Forms.PictureBox
+    Friend WithEvents ImgEditorPlay As System.Windows.Forms.PictureBox
+    Friend WithEvents ImgEditorTunes As System.Windows.Forms.PictureBox
+    Friend WithEvents ImgEditorPaste As System.Windows.Forms.PictureBox
+    Friend WithEvents ImgEditorCopy As System.Windows.Forms.PictureBox
+    Friend WithEvents ImgEditorZoomOut As System.Windows.Forms.PictureBox
+    Friend WithEvents ImgEditorZoomIn As System.Windows.Forms.PictureBox
+    Friend WithEvents ImgEditorUndo As System.Windows.Forms.PictureBox
+    Friend WithEvents cmbViewType As System.Windows.Forms.ComboBox
+    Friend WithEvents lblBlockOpStatus As System.Windows.Forms.Label
+    Friend WithEvents lblRipStatus As System.Windows.Forms.Label
+    Friend WithEvents Canvas1 As System.Windows.Forms.PictureBox
+    Friend WithEvents MakePanel As System.Windows.Forms.Panel
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents cmbRingtoneLength As System.Windows.Forms.ComboBox
+    Friend WithEvents txtRingtoneName As System.Windows.Forms.TextBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents chkAttach As System.Windows.Forms.CheckBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents cmbSendTo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents cmbRingtoneType As System.Windows.Forms.ComboBox
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents PhotoPanel As System.Windows.Forms.Panel
+End Class
