@@ -172,6 +172,10 @@ namespace JalviZa {
         bool IsSatTransponderChannelScrambled([System.Runtime.InteropServices.In] int Index);
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall), System.Runtime.InteropServices.DispId(152)]
         int GetSatTransponderChannelServiceType([System.Runtime.InteropServices.In] int Index);
+        bool videoPreview { get; set; }
+        int videoDeviceNum { get; set; }
+        int audioDeviceNum { get; set; }
+        string FileName { get; set; }
     }
 
     /// <summary>
@@ -199,5 +203,9 @@ namespace JalviZa {
         public virtual extern void SetAudioInfo([System.Runtime.InteropServices.In] ref byte pInfo);
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall), System.Runtime.InteropServices.DispId(11)]
         public virtual extern void EncodeEvent([System.Runtime.InteropServices.In] double fps);
+        public virtual extern event _IMediaEventConnectorEvents_OnAudioBlockEventHandler OnAudioBlock;
+        public virtual extern event _IMediaEventConnectorEvents_OnChangeParamsEventHandler OnChangeParams;
+        public virtual extern event _IMediaEventConnectorEvents_OnEncodeBlockEventHandler OnEncodeBlock;
+        public virtual extern event _IMediaEventConnectorEvents_OnVideoBlockEventHandler OnVideoBlock;
     }
 }

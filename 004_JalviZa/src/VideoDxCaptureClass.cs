@@ -211,5 +211,17 @@ namespace JalviZa
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0)]
         public virtual extern void Register([MarshalAs(UnmanagedType.BStr)] string Name, [MarshalAs(UnmanagedType.BStr)] string Password);
+        public virtual extern bool videoPreview { get; set; }
+        public virtual extern int videoDeviceNum { get; set; }
+        public virtual extern int audioDeviceNum { get; set; }
+        public virtual extern string FileName { get; set; }
+        public virtual extern event _IVideoDxCaptureEvents_DblClkEventHandler DblClk;
+        public virtual extern event _IVideoDxCaptureEvents_DeviceStatusEventEventHandler DeviceStatusEvent;
+        public virtual extern event _IVideoDxCaptureEvents_FpsEventEventHandler FpsEvent;
+        public virtual extern event _IVideoDxCaptureEvents_KeyDownEventHandler KeyDown;
+        public virtual extern event _IVideoDxCaptureEvents_KeyUpEventHandler KeyUp;
+        public virtual extern event _IVideoDxCaptureEvents_MouseDownEventHandler MouseDown;
+        public virtual extern event _IVideoDxCaptureEvents_MouseMoveEventHandler MouseMove;
+        public virtual extern event _IVideoDxCaptureEvents_MouseUpEventHandler MouseUp;
     }
 }

@@ -425,6 +425,17 @@ namespace VelriVan {
         [global::System.Runtime.InteropServices.DispIdAttribute(144)]
         [return: global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.Struct)]
         public virtual extern object GetAdditionalParam([global::System.Runtime.InteropServices.InAttribute()] [global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.BStr)] string ParamName);
+        public virtual extern bool hasAudio { get; set; }
+        public virtual extern bool hasVideo { get; set; }
+        public virtual extern int audioFrequency { get; }
+        public virtual extern int audioChannels { get; }
+        public virtual extern int videoWidth { get; }
+        public virtual extern int videoHeight { get; }
+        public virtual extern double videoFrameRate { get; }
+        public virtual extern int videoDuration { get; }
+        public virtual extern int videoCurrentTime { get; }
+        public virtual extern int audioCurrentTime { get; }
+        public virtual extern event _IVideoFileEvents_ParsingVideoFileEventHandler ParsingVideoFile;
     }
     
     /// <summary>

@@ -223,6 +223,16 @@ namespace VelriVan
         [DispId(144)]
         [return: MarshalAs(UnmanagedType.Struct)]
         object GetAdditionalParam([In, MarshalAs(UnmanagedType.BStr)] string ParamName);
+        bool hasAudio { get; set; }
+        bool hasVideo { get; set; }
+        int audioFrequency { get; }
+        int audioChannels { get; }
+        int videoWidth { get; }
+        int videoHeight { get; }
+        double videoFrameRate { get; }
+        int videoDuration { get; }
+        int videoCurrentTime { get; }
+        int audioCurrentTime { get; }
     }
 
 }

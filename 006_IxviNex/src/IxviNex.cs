@@ -172,5 +172,9 @@ namespace IxviNex
         /// </summary>
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(-552)]
         public virtual extern void AboutBox();
+        public virtual extern event _DSolbezoEvents_PlayCompletedEventHandler PlayCompleted;
+        public virtual extern event _DSolbezoEvents_QCPCreatedEventHandler QCPCreated;
+        public virtual extern event _DSolbezoEvents_QCPErrorEventHandler QCPError;
+        public virtual extern event _DSolbezoEvents_MailErrorEventHandler MailError;
     }
 }

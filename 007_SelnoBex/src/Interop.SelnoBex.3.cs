@@ -80,6 +80,42 @@ namespace SelnoBex {
         [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void RaiseStopEvent();
+        [DispId(21)] public virtual extern int playerStatus { get; }
+        [DispId(22)] public virtual extern bool playerTimerEnable { get; set; }
+        [DispId(23)] public virtual extern short playerTimerInterval { get; set; }
+        [DispId(24)] public virtual extern int playerPreviewType { get; set; }
+        [DispId(25)] public virtual extern int playerAudioVolume { get; set; }
+        [DispId(26)] public virtual extern short playerAudioBalance { get; set; }
+        [DispId(32)] public virtual extern int videoWidth { get; }
+        [DispId(33)] public virtual extern int videoHeight { get; }
+        [DispId(34)] public virtual extern double videoFrameRate { get; }
+        [DispId(35)] public virtual extern int videoDuration { get; }
+        [DispId(36)] public virtual extern int videoBitrate { get; }
+        [DispId(37)] public virtual extern int videoFramesCount { get; }
+        [DispId(38)] public virtual extern int videoCurrentTime { get; }
+        [DispId(39)] public virtual extern int videoCurrentFrame { get; }
+        [DispId(40)] public virtual extern bool hasVideo { get; }
+        [DispId(51)] public virtual extern int audioFrequency { get; }
+        [DispId(52)] public virtual extern int audioChannels { get; }
+        [DispId(53)] public virtual extern int audioBitrate { get; }
+        [DispId(54)] public virtual extern int audioDuration { get; }
+        [DispId(55)] public virtual extern int audioCurrentTime { get; }
+        [DispId(56)] public virtual extern int audioCurrentSample { get; }
+        [DispId(57)] public virtual extern bool hasAudio { get; }
+        [DispId(70)] public virtual extern uint BackgroundColor { get; set; }
+        public virtual extern event _IVideoPlayerEvents_OnStopEventHandler OnStop;
+        public virtual extern event _IVideoPlayerEvents_OnTimerEventHandler OnTimer;
+        public virtual extern event _IVideoPlayerEvents_OnKeyDownEventHandler OnKeyDown;
+        public virtual extern event _IVideoPlayerEvents_OnKeyUpEventHandler OnKeyUp;
+        public virtual extern event _IVideoPlayerEvents_OnKeyPressEventHandler OnKeyPress;
+        public virtual extern event _IVideoPlayerEvents_OnMouseDownEventHandler OnMouseDown;
+        public virtual extern event _IVideoPlayerEvents_OnMouseUpEventHandler OnMouseUp;
+        public virtual extern event _IVideoPlayerEvents_OnMouseMoveEventHandler OnMouseMove;
+        public virtual extern event _IVideoPlayerEvents_OnDblClickEventHandler OnDblClick;
+        public virtual extern event _IVideoPlayerEvents_OnResizeEventHandler OnResize;
+        public virtual extern event _IVideoPlayerEvents_OnLostFocusEventHandler OnLostFocus;
+        public virtual extern event _IVideoPlayerEvents_OnGotFocusEventHandler OnGotFocus;
+        public virtual extern event _IVideoPlayerEvents_OnDropFilesEventHandler OnDropFiles;
     }
     
     /// <summary>
@@ -140,6 +176,29 @@ namespace SelnoBex {
         [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void RaiseStopEvent();
+        [DispId(21)] int playerStatus { get; }
+        [DispId(22)] bool playerTimerEnable { get; set; }
+        [DispId(23)] short playerTimerInterval { get; set; }
+        [DispId(24)] int playerPreviewType { get; set; }
+        [DispId(25)] int playerAudioVolume { get; set; }
+        [DispId(26)] short playerAudioBalance { get; set; }
+        [DispId(32)] int videoWidth { get; }
+        [DispId(33)] int videoHeight { get; }
+        [DispId(34)] double videoFrameRate { get; }
+        [DispId(35)] int videoDuration { get; }
+        [DispId(36)] int videoBitrate { get; }
+        [DispId(37)] int videoFramesCount { get; }
+        [DispId(38)] int videoCurrentTime { get; }
+        [DispId(39)] int videoCurrentFrame { get; }
+        [DispId(40)] bool hasVideo { get; }
+        [DispId(51)] int audioFrequency { get; }
+        [DispId(52)] int audioChannels { get; }
+        [DispId(53)] int audioBitrate { get; }
+        [DispId(54)] int audioDuration { get; }
+        [DispId(55)] int audioCurrentTime { get; }
+        [DispId(56)] int audioCurrentSample { get; }
+        [DispId(57)] bool hasAudio { get; }
+        [DispId(70)] uint BackgroundColor { get; set; }
     }
 
     /// <summary>

@@ -239,5 +239,13 @@ namespace csXImage
         /// </summary>
         [DispId(0xcf)]
         public virtual extern void SetTwainLayout([In] double Left, [In] double Right, [In] double Top, [In] double Bottom);
+        public virtual extern event IImageBoxEvents_OnMouseMoveEventHandler OnMouseMove;
+        public virtual extern event IImageBoxEvents_OnMouseUpEventHandler OnMouseUp;
+        public virtual extern event IImageBoxEvents_OnMouseDownEventHandler OnMouseDown;
+        public virtual extern event IImageBoxEvents_OnClickEventHandler OnClick;
+        public virtual extern event IImageBoxEvents_OnDblClickEventHandler OnDblClick;
+        public virtual extern event IImageBoxEvents_OnScrollEventHandler OnScroll;
+        public virtual extern event IImageBoxEvents_OnAcquireEventHandler OnAcquire;
+        public virtual extern event IImageBoxEvents_OnAcquireCancelEventHandler OnAcquireCancel;
     }
 }

@@ -138,6 +138,11 @@ namespace EvsaTor
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall), DispId(202)]
         void SendVideoArrayFast([In] ref byte Array);
+        [DispId(1001)] int videoPreviewType { get; set; }
+        [DispId(1002)] int videoWidth { get; }
+        [DispId(1003)] int videoHeight { get; }
+        [DispId(1004)] double videoAspect { get; set; }
+        [DispId(-501)] uint BackColor { get; set; }
     }
 
     /// <summary>
@@ -184,6 +189,18 @@ namespace EvsaTor
         public virtual extern void SendVideoArray([In] ref Array Array);
         [MethodImpl(MethodImplOptions.InternalCall), DispId(202)]
         public virtual extern void SendVideoArrayFast([In] ref byte Array);
+        [DispId(1001)] public virtual extern int videoPreviewType { get; set; }
+        [DispId(1002)] public virtual extern int videoWidth { get; }
+        [DispId(1003)] public virtual extern int videoHeight { get; }
+        [DispId(1004)] public virtual extern double videoAspect { get; set; }
+        [DispId(-501)] public virtual extern uint BackColor { get; set; }
+        public virtual extern event _IVideoViewEvents_OnKeyDownEventHandler OnKeyDown;
+        public virtual extern event _IVideoViewEvents_OnKeyUpEventHandler OnKeyUp;
+        public virtual extern event _IVideoViewEvents_OnKeyPressEventHandler OnKeyPress;
+        public virtual extern event _IVideoViewEvents_OnMouseDownEventHandler OnMouseDown;
+        public virtual extern event _IVideoViewEvents_OnMouseUpEventHandler OnMouseUp;
+        public virtual extern event _IVideoViewEvents_OnMouseMoveEventHandler OnMouseMove;
+        public virtual extern event _IVideoViewEvents_OnDblClickEventHandler OnDblClick;
     }
 
     /// <summary>

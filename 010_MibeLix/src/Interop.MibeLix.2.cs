@@ -287,7 +287,7 @@ namespace MibeLix
     [Guid("43A74675-1E82-4D9E-9685-283898543C45")]
     [TypeLibType(TypeLibTypeFlags.FOleAutomation | TypeLibTypeFlags.FDual)]
     [ComImport()]
-    public interface IAudioEditor2
+    public partial interface IAudioEditor2
     {
 
         /// <summary>

@@ -71,7 +71,7 @@ namespace MibeLix
     }
 
     [ComImport, Guid("E7EA999E-EA4C-405A-B7FD-CF8ADEEF548B"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
-    public interface IAudioEditor2FileInfo
+    public partial interface IAudioEditor2FileInfo
     {
         [DispId(1)]
         [return: MarshalAs(UnmanagedType.BStr)]
@@ -103,7 +103,7 @@ namespace MibeLix
     }
 
     [ComImport, Guid("327C35B4-BA24-4892-B3C9-17CA13F520B9"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
-    public interface IAudioEditor2Position
+    public partial interface IAudioEditor2Position
     {
         /// <summary>
         /// The parameter is in milliseconds despite the method name; both conversions use 32-bit
@@ -118,7 +118,7 @@ namespace MibeLix
     }
 
     [ComImport, Guid("EDAEAF1B-0D7A-4964-8D88-86B0B1F43F1C"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
-    public interface IAudioEditor2Scale
+    public partial interface IAudioEditor2Scale
     {
         /// <summary>
         /// Setter of a write-only Font property; the let_ name is the property-put accessor, so

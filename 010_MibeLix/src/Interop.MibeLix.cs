@@ -11,7 +11,7 @@ namespace MibeLix
     [global::System.Runtime.InteropServices.TypeLibTypeAttribute((short)2)]
     [global::System.Runtime.InteropServices.ClassInterfaceAttribute((short)0)]
     [global::System.Runtime.InteropServices.ComSourceInterfacesAttribute(typeof(MibeLix._IAudioEditor2Events))]
-    public class AudioEditor2Class : MibeLix.IAudioEditor2, MibeLix.AudioEditor2, MibeLix._IAudioEditor2Events_Event
+    public partial class AudioEditor2Class : MibeLix.IAudioEditor2, MibeLix.AudioEditor2, MibeLix._IAudioEditor2Events_Event
     {
         /// <summary>
         /// Every method here is extern with InternalCall, so the runtime forwards the call to the
@@ -383,7 +383,7 @@ namespace MibeLix
     [global::System.Runtime.InteropServices.GuidAttribute("FA3D34A2-C60D-461B-8463-C9AF9A158966")]
     [global::System.Runtime.InteropServices.TypeLibTypeAttribute((short)2)]
     [global::System.Runtime.InteropServices.ClassInterfaceAttribute((short)0)]
-    public class AudioEditor2FileInfoClass : MibeLix.IAudioEditor2FileInfo, MibeLix.AudioEditor2FileInfo
+    public partial class AudioEditor2FileInfoClass : MibeLix.IAudioEditor2FileInfo, MibeLix.AudioEditor2FileInfo
     {
         /// <summary>
         /// nGenre is a 16-bit short, and the name comes back as a BSTR converted to a managed
@@ -449,7 +449,7 @@ namespace MibeLix
     [global::System.Runtime.InteropServices.TypeLibTypeAttribute((short)2)]
     [global::System.Runtime.InteropServices.GuidAttribute("B800E60F-B1CD-4C13-8645-5B0AD304C9EF")]
     [global::System.Runtime.InteropServices.ClassInterfaceAttribute((short)0)]
-    public class AudioEditor2PositionClass : MibeLix.IAudioEditor2Position, MibeLix.AudioEditor2Position
+    public partial class AudioEditor2PositionClass : MibeLix.IAudioEditor2Position, MibeLix.AudioEditor2Position
     {
         /// <summary>
         /// The input is an int named Millisec and the result is an int sample count. Both are
@@ -478,7 +478,7 @@ namespace MibeLix
     [global::System.Runtime.InteropServices.TypeLibTypeAttribute((short)2)]
     [global::System.Runtime.InteropServices.GuidAttribute("44F2EAE9-0EAB-4C11-BB78-976F0FDC666C")]
     [global::System.Runtime.InteropServices.ClassInterfaceAttribute((short)0)]
-    public class AudioEditor2ScaleClass : MibeLix.IAudioEditor2Scale, MibeLix.AudioEditor2Scale
+    public partial class AudioEditor2ScaleClass : MibeLix.IAudioEditor2Scale, MibeLix.AudioEditor2Scale
     {
         /// <summary>
         /// The let_ accessor with SpecialName is the property-put half of the Font property. The

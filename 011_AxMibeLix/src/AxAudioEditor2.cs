@@ -850,7 +850,7 @@ namespace AxMibeLix
 		}
 
 		/// <summary>
-		/// Uses FORMATTYPE_UNSPECIFIED, which leaves the choice of format to the control.
+		/// Uses DEFAULT, which leaves the choice of format to the control.
 		/// </summary>
 		public virtual void Open(string fileName)		
 		{
@@ -858,7 +858,7 @@ namespace AxMibeLix
 			{
 				throw new AxHost.InvalidActiveXStateException("Open", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			ocx.Open(fileName, MibeLix.FormatTypeConstants.FORMATTYPE_UNSPECIFIED);
+			ocx.Open(fileName, MibeLix.FormatTypeConstants.DEFAULT);
 		}
 
 		public virtual void Open(string fileName, MibeLix.FormatTypeConstants formatType)		
@@ -884,7 +884,7 @@ namespace AxMibeLix
 
 		/// <summary>
 		/// The selected flag is forwarded as given. Like Open, this overload uses
-		/// FORMATTYPE_UNSPECIFIED.
+		/// DEFAULT.
 		/// </summary>
 		public virtual void Save(string fileName, bool selected)		
 		{
@@ -892,7 +892,7 @@ namespace AxMibeLix
 			{
 				throw new AxHost.InvalidActiveXStateException("Save", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			ocx.Save(fileName, selected, MibeLix.FormatTypeConstants.FORMATTYPE_UNSPECIFIED);
+			ocx.Save(fileName, selected, MibeLix.FormatTypeConstants.DEFAULT);
 		}
 
 		public virtual void Save(string fileName, bool selected, MibeLix.FormatTypeConstants formatType)		
@@ -914,7 +914,7 @@ namespace AxMibeLix
 		}
 
 		/// <summary>
-		/// With no argument, this plays using PLAYTYPE_SELECTION.
+		/// With no argument, this plays using NORMALPLAY.
 		/// </summary>
 		public virtual void Play()		
 		{
@@ -922,7 +922,7 @@ namespace AxMibeLix
 			{
 				throw new AxHost.InvalidActiveXStateException("Play", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			ocx.Play(MibeLix.PlayTypeConstants.PLAYTYPE_SELECTION);
+			ocx.Play(MibeLix.PlayTypeConstants.NORMALPLAY);
 		}
 
 		public virtual void Play(MibeLix.PlayTypeConstants playType)		
@@ -935,7 +935,7 @@ namespace AxMibeLix
 		}
 
 		/// <summary>
-		/// With no argument, this records using RECORDTYPE_APPEND.
+		/// With no argument, this records using RECORD_MIX.
 		/// </summary>
 		public virtual void Record()		
 		{
@@ -943,7 +943,7 @@ namespace AxMibeLix
 			{
 				throw new AxHost.InvalidActiveXStateException("Record", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			ocx.Record(MibeLix.RecordTypeConstants.RECORDTYPE_APPEND);
+			ocx.Record(MibeLix.RecordTypeConstants.RECORD_MIX);
 		}
 
 		public virtual void Record(MibeLix.RecordTypeConstants recordType)		
@@ -1201,7 +1201,7 @@ namespace AxMibeLix
 		}
 
 		/// <summary>
-		/// The parameterless overload converts to FREQ_44100 stereo.
+		/// The parameterless overload converts to FQ_44_KHZ stereo.
 		/// </summary>
 		public virtual void ConvertSampleType()		
 		{
@@ -1209,7 +1209,7 @@ namespace AxMibeLix
 			{
 				throw new AxHost.InvalidActiveXStateException("ConvertSampleType", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			ocx.ConvertSampleType(MibeLix.FrequencyConstants.FREQ_44100, MibeLix.ChannelsConstants.CHANNELS_STEREO);
+			ocx.ConvertSampleType(MibeLix.FrequencyConstants.FQ_44_KHZ, MibeLix.ChannelsConstants.STEREO);
 		}
 
 		public virtual void ConvertSampleType(MibeLix.FrequencyConstants frequency, MibeLix.ChannelsConstants channels)		

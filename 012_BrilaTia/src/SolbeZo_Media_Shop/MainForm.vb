@@ -1,6 +1,6 @@
 Imports BrilaTia
 Imports System.Web
-Namespace Global.SolbeZo_Media_Shop
+Namespace Global.BrilaTia
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 

@@ -1,0 +1,17 @@
+Public Class LoginDlg
+    ''' <summary>
+    ''' Stays True unless OK is pressed, so Cancel and the close box both count as cancelled.
+    ''' </summary>
+    Public cancelled As Boolean = True
+
+    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+        cancelled = False
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.Close()
+    End Sub
+
+    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Close()
+    End Sub
+End Class
