@@ -12,12 +12,13 @@ for i in $(seq 50); do (exec 3<>/dev/tcp/127.0.0.1/80) 2>/dev/null && break; sle
 runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48)/xunit.console.exe
 passed=0; failed=0
 for t in tests/*/bin/Debug/net48/*.Tests.dll; do
-  out=$(xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" "$t" -noappdomain -parallel none 2>&1)
+  out=$(xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" "$t" -parallel none 2>&1)
   echo "$out"
   sum=$(echo "$out" | grep -E "^\s+\S+\s+Total: " | tail -1)
   [ -n "$sum" ] || { failed=$((failed + 1)); continue; }
   t_total=$(echo "$sum" | sed -E 's/.*Total: ([0-9]+).*/\1/'); t_bad=$(echo "$sum" | sed -E 's/.*Errors: ([0-9]+), Failed: ([0-9]+).*/\1 \2/')
-  set -- $t_bad; passed=$((passed + t_total - $1 - $2)); failed=$((failed + $1 + $2))
+  t_skip=$(echo "$sum" | sed -E "s/.*Skipped: ([0-9]+).*/\1/")
+  set -- $t_bad; passed=$((passed + t_total - $1 - $2 - t_skip)); failed=$((failed + $1 + $2))
 done
 echo "$passed passed, $failed failed"
 [ "$failed" = 0 ]

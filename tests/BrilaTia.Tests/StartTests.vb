@@ -1,0 +1,34 @@
+Imports System.Diagnostics
+
+''' <summary>Job 1: the start. The beta expiry date has passed, so the program says so and ends.</summary>
+Public Class StartTests
+    Private Function Shell(ByVal command As String) As String
+        Dim info As New ProcessStartInfo("bash", "-c """ & command & """")
+        info.UseShellExecute = False
+        info.RedirectStandardOutput = True
+        Dim p As Process = Process.Start(info)
+        Dim output As String = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return output.Trim()
+    End Function
+
+    <Fact>
+    Public Sub StartShowsTheExpiryMessageAndEnds()
+        Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
+        Dim info As New ProcessStartInfo("mono", "BrilaTia.exe")
+        info.UseShellExecute = False
+        info.WorkingDirectory = dir
+        Dim program As Process = Process.Start(info)
+        Try
+            ' The message box carries the program's title; the main window never shows.
+            Dim box As String = Shell("timeout 60 xdotool search --sync --onlyvisible --name '^BrilaTia$' | head -1")
+            Assert.NotEqual("", box)
+            Assert.Equal("", Shell("xdotool search --onlyvisible --name 'Media Shop'"))
+            Assert.False(program.HasExited)
+            Shell("xdotool windowfocus --sync " & box & " key Return")
+            Assert.True(program.WaitForExit(30000))
+        Finally
+            If Not program.HasExited Then program.Kill()
+        End Try
+    End Sub
+End Class
