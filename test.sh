@@ -9,7 +9,7 @@ mono stubs/Servers/bin/Debug/net48/LockerServer.exe 80 5050 /tmp/brilatia-locker
 server=$!
 trap 'kill $server 2>/dev/null' EXIT
 for i in $(seq 50); do (exec 3<>/dev/tcp/127.0.0.1/80) 2>/dev/null && break; sleep 0.2; done
-runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48)/xunit.console.exe
+runner=$(dotnet nuget locals global-packages -l | sed "s/^[^:]*: //")xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 passed=0; failed=0
 for t in tests/*/bin/Debug/net48/*.Tests.dll; do
   out=$(xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" "$t" -parallel none 2>&1)
