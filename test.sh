@@ -2,7 +2,7 @@
 # Builds everything, starts the stand-in servers, runs every test under Mono and Xvfb.
 set -u
 cd "$(dirname "$0")"
-export MONO_IOMAP=all PATH="$PWD/stubs:$PATH" XDG_OPEN_LOG=/tmp/brilatia-xdg-open.log
+export MONO_IOMAP=all PATH="$PWD/stubs:$PATH" XDG_OPEN_LOG=/tmp/brilatia-xdg-open.log LD_LIBRARY_PATH="$PWD/stubs/winmm"
 dotnet build BrilaTia.slnx -nologo -v q -clp:ErrorsOnly || exit 1
 rm -rf /tmp/brilatia-locker
 mono stubs/Servers/bin/Debug/net48/LockerServer.exe 80 5050 /tmp/brilatia-locker > /tmp/brilatia-server.log 2>&1 &

@@ -2,6 +2,12 @@
 ''' Shared helpers of the program's forms.
 ''' </summary>
 Public Module GlobalTools
+    ''' <summary>
+    ''' Opens an http or mailto address in the browser or mail program (xdg-open; Mono's shell open never reaches it).
+    ''' </summary>
+    Public Function OpenURL(ByVal url As String) As Process
+        Return Process.Start("xdg-open", "'" & url & "'")
+    End Function
 End Module
 
 ''' <summary>

@@ -78,7 +78,7 @@ Partial Public Class MainForm
                     saveRegistrySettings(True)
                 Else
                     If MsgBox("Invalid password or user login name not found." + vbCrLf + vbCrLf + "If you do not have an online locker, you can create one for yourself now. Do not create a new locker if already have one. Would you like to create your personal locker now?", MsgBoxStyle.Information Or MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                        System.Diagnostics.Process.Start("http://" & s_LockerServer & "/signup.php")
+                        OpenURL("http://" & s_LockerServer & "/signup.php")
                     End If
                 End If
             Else
@@ -122,7 +122,7 @@ Partial Public Class MainForm
             If Not result Then
                 MsgBox("We hope you enjoyed the evaluation of this software." + vbCrLf + "Your support and patronage is greatly appreciated." _
                        + vbCrLf + "Please upgrade your account to continue using of this application.", MsgBoxStyle.Information)
-                System.Diagnostics.Process.Start("http://" & s_LockerServer & "/orderform_app.php?user=" & s_username)
+                OpenURL("http://" & s_LockerServer & "/orderform_app.php?user=" & s_username)
             End If
 
         Catch ex As Exception

@@ -40,7 +40,7 @@ Partial Public Class MainForm
 
         ' Values phone0 to phone(N-1) are written. Deleting phone(I + N) clears entries left by an
         ' earlier, longer list: going from 3 phones to 2 writes phone0 and phone1 and deletes
-        ' phone2 and phone3. An empty list writes and deletes nothing.
+        ' phone2 and phone3. Then every value up to phone25, the last one read at load, is removed.
         Dim LastPhone As Int32 = phones.Count
         Dim I As Int32
         Dim key As String
@@ -54,6 +54,7 @@ Partial Public Class MainForm
             End Try
 
         Next
+        For I = LastPhone To 25 : rkApp.DeleteValue("phone" & I, False) : Next
         rkApp.Close()
         rkSoftware.Close()
     End Sub
@@ -359,14 +360,14 @@ Partial Public Class MainForm
 
         clearThumbnails()
 
-        ' fileName must contain a backslash, or Substring(0, -1) throws.
-        path = fileName.Substring(0, fileName.LastIndexOf("\"))
+        ' fileName must contain a slash or backslash, or Substring(0, -1) throws.
+        path = fileName.Substring(0, fileName.LastIndexOfAny("\/".ToCharArray()))
         loadThumbnails(path)
 
     End Sub
 
     Public Sub OpenAudioFromFile(ByVal fileName As String)
-        Dim newRingtoneFile As String = fileName.Substring(fileName.LastIndexOf("\"))
+        Dim newRingtoneFile As String = fileName.Substring(fileName.LastIndexOfAny("\/".ToCharArray()))
         setTitle(txtRingtoneName.Text)
 
         SwitchPanels(PanelEditAudio)
@@ -916,7 +917,7 @@ Partial Public Class MainForm
         Dim b As String = ""
         ' Keeps only the file name and drops its last four characters, the length of a dot and a
         ' three-letter extension. Names of four characters or fewer are kept whole.
-        songName = songName.Substring(songName.LastIndexOf("\") + 1).Trim
+        songName = songName.Substring(songName.LastIndexOfAny("\/".ToCharArray()) + 1).Trim
         If songName.Length > 4 Then
             songName = songName.Substring(0, songName.Length - 4)
         End If

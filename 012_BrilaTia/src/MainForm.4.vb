@@ -26,7 +26,7 @@ Partial Public Class MainForm
             AudioEditor21.Position.StartSelect() = 0
             AudioEditor21.Position.EndSelect() = AudioEditor21.Position().SecToSamples(ringtoneLength * 1000)
 
-            setTitle(songName.Substring(songName.LastIndexOf("\") + 1))
+            setTitle(songName.Substring(songName.LastIndexOfAny("\/".ToCharArray()) + 1))
 
             isSongOpen = True
             keyPressed = False
@@ -493,7 +493,7 @@ Partial Public Class MainForm
             lblRipStatus.Text = ""
             SwitchPanels(PanelEditAudio)
             loadSong("scrapbook\" & sCDTrackName)
-            setRingtoneName(TrackList.SelectedItems(0).SubItems(1).Text)
+            setRingtoneName(sCDTrackName)
             Play()
             proc.Close()
             proc.Dispose()
@@ -548,7 +548,7 @@ Partial Public Class MainForm
     Private Sub btnGoRec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGoRec.Click
         SwitchPanels(PanelEditAudio)
         loadSong(("rec.wav"))
-        setRingtoneName("my recording")
+        setRingtoneName("my recording.wav")
         setTitle("my recording")
         Play()
 

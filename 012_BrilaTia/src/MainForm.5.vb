@@ -152,7 +152,7 @@ Inherits System.Windows.Forms.Form
     End Sub
 
     Private Sub btnPostToLocker_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPostToLocker.Click
-        Dim s_picFilepath As String = App_Path() & "\\scrapbook\\" & s_PicName & ".png"
+        Dim s_picFilepath As String = App_Path() & "scrapbook/" & s_PicName & ".png"
         Me.Pic.Image.Save(s_picFilepath)
 
         If HttpPost(s_LockerServer, s_picFilepath, "image/png", "1") Then
@@ -167,7 +167,7 @@ Inherits System.Windows.Forms.Form
         Dim sPicBaseName As String = s_PicName.Substring(0, s_PicName.Length - 4)
         Dim sPicName As String = sPicBaseName & ".png"
 
-        Dim sFilePath As String = App_Path() & "scrapbook\" & sPicBaseName & ".png"
+        Dim sFilePath As String = App_Path() & "scrapbook/" & sPicBaseName & ".png"
         Dim oFileInfo As New FileInfo(sFilePath)
 
 
@@ -209,7 +209,7 @@ Inherits System.Windows.Forms.Form
 
         ' This swaps a three-letter extension for "png". For example, "beach.jpg" becomes
         ' "beach.png".
-        Dim s_picFilepath As String = App_Path() & "scrapbook\" & s_PicName.Substring(0, s_PicName.Length - 3) & "png"               'save into file
+        Dim s_picFilepath As String = App_Path() & "scrapbook/" & s_PicName.Substring(0, s_PicName.Length - 3) & "png"               'save into file
         Me.Pic.Image.Save(s_picFilepath)
 
         Dim s_mailto As String = ""
@@ -220,7 +220,7 @@ Inherits System.Windows.Forms.Form
                                                                     s_picFilepath & """"
         ' This opens the system's default handler for mailto links. The upload after it runs only
         ' once the handler has been started, and its result is not checked.
-        Dim io_Proc As Process = Process.Start(s_mailurl)
+        Dim io_Proc As Process = OpenURL(s_mailurl)
 
         HttpPost(s_LockerServer, s_picFilepath, "image/png", "1")
     End Sub
@@ -253,7 +253,7 @@ Inherits System.Windows.Forms.Form
                 Me.Pic.Image.Save(.FileName, format)
                 clearThumbnails()
                 ' The thumbnails are reloaded from the folder the image was saved into.
-                loadThumbnails(.FileName.Substring(0, .FileName.LastIndexOf("\")))
+                loadThumbnails(.FileName.Substring(0, .FileName.LastIndexOfAny("\/".ToCharArray())))
             End If
 
             .Dispose()
@@ -399,7 +399,7 @@ Inherits System.Windows.Forms.Form
         SwitchPanels(PanelFront)
     End Sub
 
-    Private Sub VideoPlayer1_OnStop(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub VideoPlayer1_OnStop(ByVal sender As Object, ByVal e As System.EventArgs) Handles VideoPlayer1.OnStop
         Me.VideoPlayer1.SeekToFrame(1)
         Me.VideoPlayer1.Refresh()
     End Sub
@@ -477,8 +477,8 @@ Inherits System.Windows.Forms.Form
         Dim isVideoOver As Boolean = False
         Dim isEndOfFile As Boolean = False
 
-        Dim oVideo0 As New VelriVan.VideoFile
-        Dim oVideo1 As New VelriVan.VideoFile
+        Dim oVideo0 As VelriVan.VideoFile = CreateObject("VelriVan.VideoFile")
+        Dim oVideo1 As VelriVan.VideoFile = CreateObject("VelriVan.VideoFile")
 
         oVideo0.Register("Sample Licensee", "YOUR_LICENSE_KEY")
         oVideo1.Register("Sample Licensee", "YOUR_LICENSE_KEY")
@@ -617,7 +617,7 @@ Inherits System.Windows.Forms.Form
         s_clipName = prep_WMV_clip()
         s_clipPath = App_Path() & "scrapbook\" & s_clipName
 
-        If HttpPost(s_LockerServer, s_clipPath, "video/x-ms-wmv", "1") Then 'file has been placed on the server
+        If Not flagCancelled AndAlso HttpPost(s_LockerServer, s_clipPath, "video/x-ms-wmv", "1") Then 'file has been placed on the server
 
             Dim hp_args As String
             Dim specs As String
@@ -653,6 +653,7 @@ Inherits System.Windows.Forms.Form
         setTitle("")
         Me.btnVideoCancel.Visible = False
         Me.Button2.Enabled = True
+        flagCancelled = False
 
         'add phone num to memory
         AddPhone(Me.cmbVideoNum.Text)

@@ -33,7 +33,7 @@ Partial Public Class MainForm
 
             g.FillRectangle(Brushes.BurlyWood, videoSliderBoundingBox)
 
-            Dim rX As Single = scaleX
+            Dim rX As Single = videoScaleX
             Dim rY As Single = yMid
             Dim rWidth As Single = scaleWidth
             Dim rHeight As Single = rY
@@ -53,34 +53,34 @@ Partial Public Class MainForm
                     smpteFormat = (Math.Floor(fullFramesizeInPixels) * 40) / fullFramesizeInPixels
                 End If
             Else
-                smpteFormat = scaleWidth / (VideoPlayer1.videoDuration / 1000)
+                smpteFormat = videoScaleWidth / (VideoPlayer1.videoDuration / 1000)
             End If
 
             Dim currFrame As Double
             Dim startMillis As Double
             Dim endMillis As Double
-            For currFrame = 0 To scaleWidth Step smpteFormat
+            For currFrame = 0 To videoScaleWidth Step smpteFormat
                 startMillis = currFrame * (VideoPlayer1.videoDuration / 1000 / (videoScaleWidth))
-                g.DrawString(ToMinutesB(startMillis, False), Arial7, Brushes.DarkBlue, scaleX + currFrame - 11, rHeight)
-                g.DrawLine(Pens.Red, CInt(scaleX + currFrame), rHeight - 3, CInt(scaleX + currFrame), rHeight)
+                g.DrawString(ToMinutesB(startMillis, False), Arial7, Brushes.DarkBlue, videoScaleX + currFrame - 11, rHeight)
+                g.DrawLine(Pens.Red, CInt(videoScaleX + currFrame), rHeight - 3, CInt(videoScaleX + currFrame), rHeight)
             Next
 
-            clip_start_x = CType(scaleX + (videoClipStart / 1000) / (videoDurationInSecs / videoScaleWidth), Integer)
+            clip_start_x = CType(videoScaleX + (videoClipStart / 1000) / (videoDurationInSecs / videoScaleWidth), Integer)
             If clip_start_x + 13 >= Me.lblClipEnd.Left Then
                 clip_start_x = Me.lblClipEnd.Left - 13
             End If
 
             lblClipStart.Left = clip_start_x - 14
 
-            clip_end_x = CType(scaleX + (videoClipEnd / 1000) / (videoDurationInSecs / videoScaleWidth), Integer)
+            clip_end_x = CType(videoScaleX + (videoClipEnd / 1000) / (videoDurationInSecs / videoScaleWidth), Integer)
             lblClipEnd.Left = clip_end_x - 12
 
             If isVideoPlaying Or isPlaySegment Then
                 Dim framePosition As Integer = CType((VideoPlayer1.videoCurrentTime / 1000) / (videoDurationInSecs / videoScaleWidth), Integer)
                 If isPlaySegment Then
-                    g.FillRectangle(Brushes.DarkOrange, New RectangleF(scaleX + framePosition, yMid - 8, clip_end_x - framePosition - scaleX, 3))
+                    g.FillRectangle(Brushes.DarkOrange, New RectangleF(videoScaleX + framePosition, yMid - 8, clip_end_x - framePosition - videoScaleX, 3))
                 Else
-                    g.FillRectangle(Brushes.DarkOrange, New RectangleF(scaleX + framePosition, yMid - 8, videoScaleWidth - framePosition, 3))
+                    g.FillRectangle(Brushes.DarkOrange, New RectangleF(videoScaleX + framePosition, yMid - 8, videoScaleWidth - framePosition, 3))
                 End If
             End If
         Catch ex As Exception
@@ -445,12 +445,12 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub SolbeZocomToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SolbeZocomToolStripMenuItem.Click
-        Process.Start("http://" & s_LockerServer)
+        OpenURL("http://" & s_LockerServer)
     End Sub
 
     Private Sub MyOnlineLockerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyOnlineLockerToolStripMenuItem.Click
         If UserAuth() Then
-            Process.Start("http://" & s_LockerServer & "/login.php?username=" & HttpUtility.UrlEncode(s_username) & "&password=" & HttpUtility.UrlEncode(s_password))
+            OpenURL("http://" & s_LockerServer & "/login.php?username=" & HttpUtility.UrlEncode(s_username) & "&password=" & HttpUtility.UrlEncode(s_password))
         End If
     End Sub
 
@@ -488,7 +488,7 @@ Partial Public Class MainForm
             If Not (.FileName = "") Then
                 imgFile = New NCTImageFileLib.ImageFileClass
                 imgFile.Register("Sample Licensee", "IMAGEFILE-LICENSE-KEY")
-                vfin = New VelriVan.VideoFileClass
+                vfin = CreateObject("VelriVan.VideoFile")
                 vfin.Register("Sample Licensee", "VIDEOFILE-LICENSE-KEY")
                 vfin.OpenFile(s_VideoFilepath)
 
@@ -653,7 +653,7 @@ Partial Public Class MainForm
         'clear the thumbnails
         clearThumbnails()
 
-        path = fileName.Substring(0, fileName.LastIndexOf("\"))
+        path = fileName.Substring(0, fileName.LastIndexOfAny("\/".ToCharArray()))
         loadThumbnails(path)
     End Sub
 

@@ -12,7 +12,7 @@ Public Class SendMailDlg
         Dim s_mailurl As String = "mailto:" & txtEmail.Text & "?subject=video%20from%20" & s_username & _
             "&body=[enter your message here]%0a%0d%0a%0dVideo clip from " & videoClipStart & " to " & videoClipEnd & " ms." & _
             "&attachment=""" & s_VideoFilepath & """"
-        Process.Start(s_mailurl)
+        OpenURL(s_mailurl)
         Me.Close()
     End Sub
 

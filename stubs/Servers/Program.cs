@@ -1,5 +1,5 @@
-// Stand-in for the online locker (sign-in, account checks, upload, send to phone) and the conversion service (new request IDs).
-// Run: mono LockerServer.exe [lockerPort=80] [conversionPort=5050] [dataFolder=./lockerdata]; accounts from accounts.txt beside the exe.
+// Stand-in for the online locker (sign-in, account checks, upload, send to phone, latest version, request look-up) and the conversion service (new request IDs).
+// Run: mono LockerServer.exe [lockerPort=80] [conversionPort=5050] [dataFolder=./lockerdata]; accounts from accounts.txt and the latest version from version.txt beside the exe.
 // Every account answers unpaid (plan 1). Tests only: GET /stand-in/setpaid?u=USER on the locker port, from this machine, makes USER paid (plan 3) until the server stops.
 using System;
 using System.Collections.Generic;
@@ -86,6 +86,11 @@ static class Program
             case "/mediastudio/sendtophone_pic.php":
                 Log("sendtophone.log", u + " " + q("phone") + " " + q("file"));
                 return "picture " + q("file") + " sent to " + q("phone");
+            case "/mediastudio/version.php":
+                return File.ReadAllLines(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "version.txt")).Last(l => !l.StartsWith("#"));
+            case "/mediastudio/requestid.php":
+                lock (Gate) return (File.Exists(Path.Combine(Data, "conversion.log")) ? File.ReadAllLines(Path.Combine(Data, "conversion.log")) : new string[0])
+                    .Where(l => l.Split(' ')[0] == q("id")).Select(l => "request " + l).FirstOrDefault() ?? "ERROR no request " + q("id");
             case "/stand-in/setpaid":
                 if (!local || Pass(u) == null) return null;
                 lock (Paid) Paid.Add(u);

@@ -10,6 +10,10 @@ Public Module Harness
     Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
 
     Public Function NewMainForm() As MainForm
+        ' xunit's test domain names the program's folder without the closing "/" that App_Path()
+        ' has when the program runs: give it back.
+        Dim setup As AppDomainSetup = GetType(AppDomain).GetProperty("SetupInformationNoCopy", Flags).GetValue(AppDomain.CurrentDomain, Nothing)
+        If Not setup.ApplicationBase.EndsWith("/") Then setup.ApplicationBase &= "/"
         Dim f As New MainForm()
         Dim loadKey As Object = GetType(Form).GetField("LoadEvent", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
         Dim events As System.ComponentModel.EventHandlerList = GetType(System.ComponentModel.Component).GetProperty("Events", Flags).GetValue(f, Nothing)

@@ -240,7 +240,6 @@ Partial Public Class MainForm
 
     Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If Not UserAuth() Then Exit Sub
-        If Not userData(cmbSendTo.Text) Then Exit Sub
         If txtRingtoneName.Text.Trim.Equals("") = True Then
             ' ask for name
             txtRingtoneName.Text = InputBox("Please enter a name for your ringtone ...", "Ringtone title?")
@@ -257,6 +256,7 @@ Partial Public Class MainForm
                 Exit Sub
             End If
         End If
+        If Not userData(cmbSendTo.Text) Then Exit Sub
         Me.Cursor = Cursors.AppStarting
         If AudioEditor21.Position.Selected Then
             Dim tmpFilePath As String = App_Path() & "scrapbook\" & txtRingtoneName.Text & ".ogg"
@@ -481,8 +481,8 @@ Partial Public Class MainForm
         SplitPhotoPanel.Panel1.Invalidate()
         Me.Pic.Image = thumb.Image
         Me.Pic.Tag = thumb.Tag
-        ' Tag must be a String holding a file path; the name is the part after the last backslash.
-        s_PicName = thumb.Tag.Substring(thumb.Tag.LastIndexOf("\") + 1)
+        ' Tag must be a String holding a file path; the name is the part after the last slash or backslash.
+        s_PicName = thumb.Tag.Substring(thumb.Tag.LastIndexOfAny("\/".ToCharArray()) + 1)
         setTitle(s_PicName)
     End Sub
     Public Sub Thumbnail_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
