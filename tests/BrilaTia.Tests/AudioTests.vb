@@ -121,6 +121,18 @@ Public Class AudioTests
     End Sub
 
     <Fact>
+    Public Sub OtherLengthOutOfRangeFallsBackToThePreset()
+        Dim f As MainForm = NewMainForm()
+        f.OpenAudioFromFile(MakeWav("other.wav", 60))
+        f.cmbRingtoneLength.SelectedIndex = 0
+        Answer(Type("50"))
+        f.cmbRingtoneLength.SelectedIndex = 5
+        Assert.Equal("30 seconds", f.cmbRingtoneLength.Text)
+        Assert.Equal(30 * 8000, f.AudioEditor21.Position.EndSelect - f.AudioEditor21.Position.StartSelect)
+        Assert.Equal(6, f.cmbRingtoneLength.Items.Count)
+    End Sub
+
+    <Fact>
     Public Sub RecordingWithTheMicrophone()
         Dim f As MainForm = NewMainForm()
         Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
@@ -211,6 +223,9 @@ Public Class AudioTests
         Answer(Pick(f, song), addMusic)
         f.InsertMusicToolStripMenuItem.PerformClick()
         Assert.InRange(copied, 7000, 9000)
+        Assert.Equal(40000 + copied, f.AudioEditor21.Position.TotalSamples)
+        Answer(Pick(f, song), Sub(d) CType(d, AddMusicDlg).Cancel_Button.PerformClick())
+        f.InsertMusicToolStripMenuItem.PerformClick()
         Assert.Equal(40000 + copied, f.AudioEditor21.Position.TotalSamples)
         Drag(f.AudioEditor21, 100, 200)
         Assert.Equal("Music blend (merge/mix)", f.InsertMusicToolStripMenuItem.Text)

@@ -25,8 +25,12 @@ Public Class StartTests
             Assert.NotEqual("", box)
             Assert.Equal("", Shell("xdotool search --onlyvisible --name 'Media Shop'"))
             Assert.False(program.HasExited)
-            Shell("xdotool windowfocus --sync " & box & " key Return")
-            Assert.True(program.WaitForExit(30000))
+            ' Return answers the message box; the program then ends.
+            For i As Integer = 1 To 10
+                Shell("xdotool key --window " & box & " Return")
+                If program.WaitForExit(3000) Then Exit For
+            Next
+            Assert.True(program.HasExited)
         Finally
             If Not program.HasExited Then program.Kill()
         End Try
