@@ -4,19 +4,8 @@ Imports BrilaTia
 
 ''' <summary>Jobs 3, 4, 7 and 8: ringtone from a file, the ringtone part, microphone recording, the advanced editor.</summary>
 Public Class AudioTests
-    ''' <summary>A mono 16-bit 8 kHz WAV of a tone.</summary>
     Private Function MakeWav(ByVal name As String, ByVal seconds As Double, Optional ByVal hz As Integer = 440) As String
-        Dim file As String = Path.Combine(Path.GetTempPath(), name)
-        Dim n As Integer = CInt(8000 * seconds)
-        Using w As New BinaryWriter(System.IO.File.Create(file))
-            w.Write(Encoding.ASCII.GetBytes("RIFF")) : w.Write(36 + n * 2) : w.Write(Encoding.ASCII.GetBytes("WAVEfmt "))
-            w.Write(16) : w.Write(CShort(1)) : w.Write(CShort(1)) : w.Write(8000) : w.Write(16000) : w.Write(CShort(2)) : w.Write(CShort(16))
-            w.Write(Encoding.ASCII.GetBytes("data")) : w.Write(n * 2)
-            For i As Integer = 0 To n - 1
-                w.Write(CShort(8000 * Math.Sin(2 * Math.PI * hz * i / 8000)))
-            Next
-        End Using
-        Return file
+        Return WriteWav(Path.Combine(Path.GetTempPath(), name), seconds, hz)
     End Function
 
     ''' <summary>An MP3 of silent MPEG-1 layer III frames (mono, 44.1 kHz, 32 kbps) behind an ID3v2.3 tag.</summary>

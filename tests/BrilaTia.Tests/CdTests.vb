@@ -8,12 +8,7 @@ Public Class CdTests
         If Directory.Exists(dir) Then Directory.Delete(dir, True)
         Directory.CreateDirectory(dir)
         For i As Integer = 0 To tracks.Length - 1 Step 2
-            Using w As New BinaryWriter(File.Create(Path.Combine(dir, tracks(i) & ".wav")))
-                Dim size As Integer = 16000 * tracks(i + 1)
-                w.Write("RIFF".ToCharArray()) : w.Write(36 + size) : w.Write("WAVEfmt ".ToCharArray())
-                w.Write(16) : w.Write(CShort(1)) : w.Write(CShort(1)) : w.Write(8000) : w.Write(16000) : w.Write(CShort(2)) : w.Write(CShort(16))
-                w.Write("data".ToCharArray()) : w.Write(size) : w.Write(New Byte(size - 1) {})
-            End Using
+            WriteWav(Path.Combine(dir, tracks(i) & ".wav"), tracks(i + 1), 0)
         Next
         Environment.SetEnvironmentVariable("BRILATIA_CD_DIR", dir)
         Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory

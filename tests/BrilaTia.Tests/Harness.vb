@@ -48,6 +48,20 @@ Public Module Harness
         Return f
     End Function
 
+    ''' <summary>Writes a mono 16-bit 8 kHz WAV of a tone (hz 0: silence) at path.</summary>
+    Public Function WriteWav(ByVal path As String, ByVal seconds As Double, Optional ByVal hz As Integer = 440) As String
+        Dim n As Integer = CInt(8000 * seconds)
+        Using w As New BinaryWriter(File.Create(path))
+            w.Write("RIFF".ToCharArray()) : w.Write(36 + n * 2) : w.Write("WAVEfmt ".ToCharArray())
+            w.Write(16) : w.Write(CShort(1)) : w.Write(CShort(1)) : w.Write(8000) : w.Write(16000) : w.Write(CShort(2)) : w.Write(CShort(16))
+            w.Write("data".ToCharArray()) : w.Write(n * 2)
+            For i As Integer = 0 To n - 1
+                w.Write(CShort(8000 * Math.Sin(2 * Math.PI * hz * i / 8000)))
+            Next
+        End Using
+        Return path
+    End Function
+
     Public Function GetField(ByVal o As Object, ByVal name As String) As Object
         Return o.GetType().GetField(name, Flags).GetValue(o)
     End Function

@@ -49,18 +49,6 @@ Public Class LockerTests
         Return p
     End Function
 
-    Private Sub Wav(ByVal path As String, ByVal seconds As Integer)
-        Dim n As Integer = 8000 * seconds
-        Using w As New BinaryWriter(File.Create(path))
-            w.Write("RIFF".ToCharArray()) : w.Write(36 + 2 * n) : w.Write("WAVEfmt ".ToCharArray())
-            w.Write(16) : w.Write(CShort(1)) : w.Write(CShort(1)) : w.Write(8000) : w.Write(16000) : w.Write(CShort(2)) : w.Write(CShort(16))
-            w.Write("data".ToCharArray()) : w.Write(2 * n)
-            For i As Integer = 0 To n - 1
-                w.Write(CShort(8000 * Math.Sin(i / 10.0)))
-            Next
-        End Using
-    End Sub
-
     <Fact>
     Public Sub SignInAsksForTheLoginAndSavesIt()
         Dim f As MainForm = NewMainForm()
@@ -108,7 +96,7 @@ Public Class LockerTests
     End Sub
 
     Private Function RingtoneReady(ByVal f As MainForm, ByVal title As String) As String
-        Wav(f.App_Path() & "scrapbook/song.wav", 40)
+        WriteWav(f.App_Path() & "scrapbook/song.wav", 40, 127)
         f.loadSong(f.App_Path() & "scrapbook/song.wav")
         f.txtRingtoneName.Text = title
         f.cmbSendTo.Text = "5551234567"
