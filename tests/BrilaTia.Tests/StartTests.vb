@@ -20,10 +20,10 @@ Public Class StartTests
         info.WorkingDirectory = dir
         Dim program As Process = Process.Start(info)
         Try
-            ' The message box carries the program's title; the main window never shows.
-            Dim box As String = Shell("timeout 60 xdotool search --sync --onlyvisible --name '^BrilaTia$' | head -1")
+            ' The program's message box carries its title (other windows on the display may too); the main window never shows.
+            Dim box As String = Shell("timeout 60 xdotool search --sync --onlyvisible --pid " & program.Id & " --name '^BrilaTia$' | head -1")
             Assert.NotEqual("", box)
-            Assert.Equal("", Shell("xdotool search --onlyvisible --name 'Media Shop'"))
+            Assert.Equal("", Shell("xdotool search --onlyvisible --pid " & program.Id & " --name 'Media Shop'"))
             Assert.False(program.HasExited)
             ' Return answers the message box; the program then ends.
             For i As Integer = 1 To 10
