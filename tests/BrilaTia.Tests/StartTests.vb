@@ -2,9 +2,10 @@ Imports System.Diagnostics
 
 ''' <summary>Job 1: the start. The beta expiry date has passed, so the program says so and ends.</summary>
 Public Class StartTests
-    Private Function Shell(ByVal command As String) As String
+    Private Function Shell(ByVal display As String, ByVal command As String) As String
         Dim info As New ProcessStartInfo("bash", "-c """ & command & """")
         info.UseShellExecute = False
+        info.EnvironmentVariables("DISPLAY") = display
         info.RedirectStandardOutput = True
         Dim p As Process = Process.Start(info)
         Dim output As String = p.StandardOutput.ReadToEnd()
@@ -28,13 +29,13 @@ Public Class StartTests
         Dim program As Process = Process.Start(info)
         Try
             ' The program's message box carries its title; the main window never shows.
-            Dim box As String = Shell("DISPLAY=" & display & " timeout 60 xdotool search --sync --onlyvisible --pid " & program.Id & " --name '^BrilaTia$' | head -1")
+            Dim box As String = Shell(display, "timeout 60 xdotool search --sync --onlyvisible --pid " & program.Id & " --name '^BrilaTia$' | head -1")
             Assert.NotEqual("", box)
-            Assert.Equal("", Shell("DISPLAY=" & display & " xdotool search --onlyvisible --pid " & program.Id & " --name 'Media Shop'"))
+            Assert.Equal("", Shell(display, "xdotool search --onlyvisible --pid " & program.Id & " --name 'Media Shop'"))
             Assert.False(program.HasExited)
             ' Return answers the message box; the program then ends.
             For i As Integer = 1 To 10
-                Shell("DISPLAY=" & display & " xdotool key --window " & box & " Return")
+                Shell(display, "xdotool key --window " & box & " Return")
                 If program.WaitForExit(3000) Then Exit For
             Next
             Assert.True(program.HasExited)
