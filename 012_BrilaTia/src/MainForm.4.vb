@@ -305,8 +305,10 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub MainForm_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+        ' Mono: no fitting before the form has its window (MainForm_Shown fits it once shown).
+        If Not IsHandleCreated Then Exit Sub
         Canvas1.BackgroundImage = Nothing
-        thumbPanelHeight = SplitPhotoPanel.Panel1.Height
+        thumbPanelHeight = SplitPhotoPanel.SplitterDistance
         ResizeAll()
     End Sub
 

@@ -2,6 +2,15 @@ Partial Public Class MainForm
 
     Private Sub MainForm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         SwitchPanels(PanelFront)
+        MainForm_Resize(Me, e)
+    End Sub
+
+    ''' <summary>
+    ''' Mono: the hidden PanelEditAudio gets its window with the form's, so that Load's
+    ''' Canvas1.CreateGraphics makes the slider's window inside it and not apart from it.
+    ''' </summary>
+    Private Sub MainForm_HandleCreated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleCreated
+        PanelEditAudio.Handle.ToString()
     End Sub
 
     ''' <summary>

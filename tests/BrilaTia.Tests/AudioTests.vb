@@ -86,10 +86,9 @@ Public Class AudioTests
         Dim f As MainForm = NewMainForm()
         f.OpenAudioFromFile(MakeWav("part.wav", 60))
         Dim pos As MibeLix.AudioEditor2Position = f.AudioEditor21.Position
-        ' The slider moves 50 px; the paint that Canvas1.Refresh asks for is run here, as the window is never shown.
+        ' The slider moves 50 px.
         Run(f.Canvas1, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 40, 40, 0))
         Run(f.Canvas1, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 90, 40, 0))
-        Run(f, "Canvas1_Paint", f.Canvas1, Nothing)
         Run(f.Canvas1, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 90, 40, 0))
         Dim start As Double = 50 * 60 / GetField(f, "scaleWidth")
         Assert.InRange(pos.StartSelect / 8000, start - 0.001, start + 0.001)
@@ -107,6 +106,21 @@ Public Class AudioTests
         f.cmbRingtoneLength.SelectedIndex = 5
         Assert.InRange(pos.EndSelect - pos.StartSelect, 7.5 * 8000 - 1, 7.5 * 8000 + 1)
         Assert.Equal("7.5 seconds|other", f.cmbRingtoneLength.Items(5) & "|" & f.cmbRingtoneLength.Items(6))
+    End Sub
+
+    <Fact>
+    Public Sub TheSliderIsOnScreen()
+        Dim f As MainForm = NewMainForm()
+        Answer(Pick(f, MakeWav("onscreen.wav", 45)))
+        Run(f, "Button4_Click", f.btnAudioFile, EventArgs.Empty)
+        For i As Integer = 1 To 20 : Application.DoEvents() : Threading.Thread.Sleep(10) : Next
+        ' The scale's orange line, read back from the screen where Canvas1 is.
+        Dim scaleX As Integer = GetField(f, "scaleX")
+        Dim screen As New Bitmap(f.Canvas1.Width, f.Canvas1.Height)
+        Graphics.FromImage(screen).CopyFromScreen(f.Canvas1.PointToScreen(Point.Empty), Point.Empty, screen.Size)
+        For x As Integer = scaleX + 2 To f.Canvas1.Width - scaleX - 2 Step 20
+            Assert.Equal(Color.Orange.ToArgb(), screen.GetPixel(x, 21).ToArgb())
+        Next
     End Sub
 
     <Fact>

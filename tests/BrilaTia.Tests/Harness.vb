@@ -2,9 +2,9 @@ Imports System.Reflection
 Imports BrilaTia
 
 ''' <summary>
-''' Builds the program's main window for a test. MainForm_Load ends the program at its expiry
-''' check, so the window is never shown: its Load handler is taken off, and what the rest of
-''' MainForm_Load sets up is set up here the same way.
+''' Builds and shows the program's main window for a test. MainForm_Load ends the program at its
+''' expiry check: its Load handler is taken off, and what the rest of MainForm_Load sets up is set
+''' up here the same way.
 ''' </summary>
 Public Module Harness
     Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
@@ -19,7 +19,14 @@ Public Module Harness
         Dim events As System.ComponentModel.EventHandlerList = GetType(System.ComponentModel.Component).GetProperty("Events", Flags).GetValue(f, Nothing)
         events.RemoveHandler(loadKey, events(loadKey))
         SetField(Global.BrilaTia.My.MyProject.Forms, "m_MainForm", f)
+        AddHandler f.Load, AddressOf Load
+        f.Show()
+        Return f
+    End Function
 
+    ''' <summary>What MainForm_Load sets up after its expiry check, at Load, once the window exists.</summary>
+    Private Sub Load(ByVal sender As Object, ByVal e As EventArgs)
+        Dim f As MainForm = sender
         SetField(f, "iResizeRatio", CSng(109 / f.Height))
         SetField(f, "show_slider", True)
         f.cmbViewType.SelectedIndex = 0
@@ -45,8 +52,7 @@ Public Module Harness
         SetField(f, "backBuffer", New Bitmap(f.Canvas1.Width, f.Canvas1.Height))
         SetField(f, "sliderGfx", Graphics.FromImage(GetField(f, "backBuffer")))
         SetField(f, "Viewable", f.Canvas1.CreateGraphics())
-        Return f
-    End Function
+    End Sub
 
     ''' <summary>Writes a mono 16-bit 8 kHz WAV of a tone (hz 0: silence) at path.</summary>
     Public Function WriteWav(ByVal path As String, ByVal seconds As Double, Optional ByVal hz As Integer = 440) As String
