@@ -108,6 +108,7 @@ Inherits System.Windows.Forms.Form
             End If
 
             isSelecting = False
+            selectionRect = Rectangle.Empty
         End If
     End Sub
 

@@ -638,7 +638,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub SplitPhotoPanel_Panel1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles SplitPhotoPanel.DragDrop
+    Private Sub SplitPhotoPanel_Panel1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles SplitPhotoPanel.Panel1.DragDrop
         Dim files As Object
         Dim fileName As String
         Dim path As String
@@ -657,7 +657,7 @@ Partial Public Class MainForm
         loadThumbnails(path)
     End Sub
 
-    Private Sub SplitPhotoPanel_Panel1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles SplitPhotoPanel.DragEnter
+    Private Sub SplitPhotoPanel_Panel1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles SplitPhotoPanel.Panel1.DragEnter
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             e.Effect = DragDropEffects.Copy
         End If

@@ -136,6 +136,26 @@ Public Class AudioTests
     End Sub
 
     <Fact>
+    Public Sub AFileTheEditorCannotOpenIsReported()
+        Dim f As MainForm = NewMainForm()
+        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+        System.IO.File.Delete("rec.wav")
+        Dim text As String = Path.Combine(Path.GetTempPath(), "text.wav")
+        System.IO.File.WriteAllText(text, "not a sound")
+        Dim shown As New List(Of String)
+        Dim ok As Action(Of Form) = Sub(d)
+                                        shown.Add(BoxText(d))
+                                        d.DialogResult = DialogResult.OK
+                                    End Sub
+        Answer(ok, Pick(f, text), ok)
+        Run(f, "btnGoRec_Click", f.btnGoRec, EventArgs.Empty)
+        Run(f, "Button4_Click", f.btnAudioFile, EventArgs.Empty)
+        Assert.Equal(2, shown.Count)
+        Assert.All(shown, Sub(m) Assert.StartsWith("Failed to open the song.", m))
+        Assert.False(GetField(f, "isSongOpen"))
+    End Sub
+
+    <Fact>
     Public Sub RecordingWithTheMicrophone()
         Dim f As MainForm = NewMainForm()
         Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory

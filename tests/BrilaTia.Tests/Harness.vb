@@ -111,6 +111,11 @@ Public Module Harness
         Return Sub(f) f.DialogResult = result
     End Function
 
+    ''' <summary>The text of a message box.</summary>
+    Public Function BoxText(ByVal d As Form) As String
+        Return GetField(d, "msgbox_text")
+    End Function
+
     ''' <summary>Calls one of the form's own (private) methods or handlers.</summary>
     Public Function Run(ByVal o As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
         Return o.GetType().GetMethod(name, Flags).Invoke(o, args)

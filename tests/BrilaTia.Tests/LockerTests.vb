@@ -39,10 +39,6 @@ Public Class LockerTests
         Return If(File.Exists(Locker & "conversion.log"), File.ReadAllText(Locker & "conversion.log"), "")
     End Function
 
-    Private Function BoxText(ByVal d As Form) As String
-        Return GetField(d, "msgbox_text")
-    End Function
-
     Private Function LockerFile(ByVal user As String, ByVal name As String) As String
         Dim p As String = Locker & user & "/" & name
         If File.Exists(p) Then File.Delete(p)

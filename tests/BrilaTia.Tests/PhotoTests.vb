@@ -67,7 +67,10 @@ Public Class PhotoTests
         Dim f As MainForm = Opened(NewFolder("a.png") & "/a.png")
         Dim other As String = NewFolder("c.png", "d.png", "e.jpg")
         Dim drop As New DataObject(DataFormats.FileDrop, New String() {other & "/d.png"})
-        Run(f, "SplitPhotoPanel_Panel1_DragDrop", f.SplitPhotoPanel, New DragEventArgs(drop, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+        Dim args As New DragEventArgs(drop, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None)
+        Run(f.SplitPhotoPanel.Panel1, "OnDragEnter", args)
+        Assert.Equal(DragDropEffects.Copy, args.Effect)
+        Run(f.SplitPhotoPanel.Panel1, "OnDragDrop", args)
         Assert.Equal(New String() {"c.png", "d.png", "e.jpg"}, Thumbnails(f))
     End Sub
 
@@ -81,17 +84,18 @@ Public Class PhotoTests
         Assert.Equal(New Size(30, 30), crop.Size)
         Assert.Equal(Color.Red.ToArgb(), crop.GetPixel(5, 15).ToArgb())
         Assert.Equal(Color.Blue.ToArgb(), crop.GetPixel(25, 15).ToArgb())
+        ' A click after the crop has nothing to crop.
+        Run(f, "Pic_MouseDown", f.Pic, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        Run(f, "Pic_MouseUp", f.Pic, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        Assert.Same(crop, f.Pic.Image)
     End Sub
 
     <Fact>
     Public Sub ScaleToFitZoomsThePictureToTheWindow()
-        Dim f As MainForm = NewMainForm()
-        f.Show()
-        f.OpenImageFromFile(NewFolder("a.png") & "/a.png")
+        Dim f As MainForm = Opened(NewFolder("a.png") & "/a.png")
         f.chkScaleToFit.Checked = True
         Assert.Equal(PictureBoxSizeMode.Zoom, f.Pic.SizeMode)
         Assert.Equal(f.SplitPhotoPanel.Panel2.Size, f.Pic.Size)
-        f.Hide()
     End Sub
 
     <Fact>

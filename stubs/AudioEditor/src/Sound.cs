@@ -38,14 +38,22 @@ namespace AudioEditorStandIn
 		}
 
 		// progress(percent) returns false when the operation is to stop; Load then returns null.
+		// A file it cannot open (missing, or neither WAV nor MP3) is reported as the control does, by an ApplicationException.
 		public static Sound Load(string fileName, Func<int, bool> progress)
 		{
-			using (var fs = File.OpenRead(fileName))
+			try
 			{
-				var head = new byte[4];
-				fs.Read(head, 0, 4);
-				fs.Position = 0;
-				return Encoding.ASCII.GetString(head) == "RIFF" ? LoadWav(fs, progress) : LoadMp3(fs, progress);
+				using (var fs = File.OpenRead(fileName))
+				{
+					var head = new byte[4];
+					fs.Read(head, 0, 4);
+					fs.Position = 0;
+					return Encoding.ASCII.GetString(head) == "RIFF" ? LoadWav(fs, progress) : LoadMp3(fs, progress);
+				}
+			}
+			catch (Exception e) when (e is IOException || e is InvalidDataException)
+			{
+				throw new ApplicationException("Cannot open " + fileName + ": " + e.Message);
 			}
 		}
 
