@@ -114,13 +114,15 @@ Public Class AudioTests
         Answer(Pick(f, MakeWav("onscreen.wav", 45)))
         Run(f, "Button4_Click", f.btnAudioFile, EventArgs.Empty)
         For i As Integer = 1 To 20 : Application.DoEvents() : Threading.Thread.Sleep(10) : Next
-        ' The scale's orange line, read back from the screen where Canvas1 is.
+        ' The scale's orange line (crossed by the play cursor), read back from the screen where Canvas1 is.
         Dim scaleX As Integer = GetField(f, "scaleX")
         Dim screen As New Bitmap(f.Canvas1.Width, f.Canvas1.Height)
         Graphics.FromImage(screen).CopyFromScreen(f.Canvas1.PointToScreen(Point.Empty), Point.Empty, screen.Size)
-        For x As Integer = scaleX + 2 To f.Canvas1.Width - scaleX - 2 Step 20
-            Assert.Equal(Color.Orange.ToArgb(), screen.GetPixel(x, 21).ToArgb())
+        Dim orange As Integer = 0
+        For x As Integer = scaleX To f.Canvas1.Width - scaleX - 1
+            If screen.GetPixel(x, 21).ToArgb() = Color.Orange.ToArgb() Then orange += 1
         Next
+        Assert.InRange(orange, (f.Canvas1.Width - 2 * scaleX) * 0.9, f.Canvas1.Width)
     End Sub
 
     <Fact>
