@@ -126,6 +126,27 @@ Public Class AudioTests
     End Sub
 
     <Fact>
+    Public Sub ArrowKeysOnTheSliderKeepMovingTheSelection()
+        Dim f As MainForm = NewMainForm()
+        f.OpenAudioFromFile(MakeWav("keys.wav", 45))
+        Run(f.Canvas1, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 40, 40, 0))
+        ' Real keys, one a tick, through the form's own message loop (its key preprocessing).
+        Dim keys As New Queue(Of String)({"Right", "Right", "Left", "space"})
+        Dim seen As New List(Of String)
+        Dim messageLoop As New ApplicationContext()
+        Dim t As New Timer() : t.Interval = 300
+        AddHandler t.Tick, Sub()
+                               If seen.Count < 4 - keys.Count Then seen.Add(Math.Round(f.AudioEditor21.Position.StartSelect / 8000, 2) & " " & GetField(f, "isPlaying"))
+                               If keys.Count = 0 Then t.Stop() : messageLoop.ExitThread() : Return
+                               Dim xdotool As New ProcessStartInfo("xdotool", "key --window " & f.Handle.ToInt64() & " " & keys.Dequeue()) With {.UseShellExecute = False, .RedirectStandardError = True}
+                               Process.Start(xdotool).WaitForExit()
+                           End Sub
+        t.Start()
+        Application.Run(messageLoop)
+        Assert.Equal({"0.1 True", "0.2 True", "0.1 True", "0.1 False"}, seen)
+    End Sub
+
+    <Fact>
     Public Sub OtherLengthOutOfRangeFallsBackToThePreset()
         Dim f As MainForm = NewMainForm()
         f.OpenAudioFromFile(MakeWav("other.wav", 60))

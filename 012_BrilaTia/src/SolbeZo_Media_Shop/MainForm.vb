@@ -113,7 +113,8 @@ Partial Public Class MainForm
     End Sub
    
     Private Sub Canvas1_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles Canvas1.PreviewKeyDown
-        processKeyDown(e.KeyCode)
+        ' Mono: a key processKeyDown handles is an input key, so Mono doesn't move the focus with it.
+        e.IsInputKey = processKeyDown(e.KeyCode)
     End Sub
 
     Private Sub cmbRingtoneType_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbRingtoneType.KeyUp
