@@ -344,7 +344,7 @@ namespace IxviNex
         {
             // Finalization is suppressed after the explicit call so the garbage collector does not
             // run the same cleanup again.
-            this.Finalize();
+            this.Cleanup();
             GC.SuppressFinalize(this);
         }
     }

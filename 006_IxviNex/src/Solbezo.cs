@@ -1,4 +1,3 @@
-#pragma warning disable CS0465
 namespace IxviNex
 {
     using System.Runtime.InteropServices;
@@ -24,7 +23,12 @@ namespace IxviNex
         event _DSolbezoEvents_QCPErrorEventHandler _DSolbezoEvents_Event.QCPError { add { add_QCPError(value); } remove { remove_QCPError(value); } }
         event _DSolbezoEvents_MailErrorEventHandler _DSolbezoEvents_Event.MailError { add { add_MailError(value); } remove { remove_MailError(value); } }
 
-        private void Finalize()
+        ~_DSolbezoEvents_EventProvider()
+        {
+            Cleanup();
+        }
+
+        private void Cleanup()
         {
             lock (this)
             {

@@ -21,9 +21,13 @@ namespace MibeLix
         event _IAudioEditor2Events_ScaleYClickEventHandler _IAudioEditor2Events_Event.ScaleYClick { add { add_ScaleYClick(value); } remove { remove_ScaleYClick(value); } }
         event _IAudioEditor2Events_ChangeMarkerEventHandler _IAudioEditor2Events_Event.ChangeMarker { add { add_ChangeMarker(value); } remove { remove_ChangeMarker(value); } }
 
-        // Unadvises every helper still connected; Dispose calls it.
-#pragma warning disable 465
-        private void Finalize()
+        ~_IAudioEditor2Events_EventProvider()
+        {
+            Cleanup();
+        }
+
+        // Unadvises every helper still connected; Dispose and the finalizer call it.
+        private void Cleanup()
         {
             lock (this)
             {

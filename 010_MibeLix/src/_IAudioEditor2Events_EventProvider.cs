@@ -1202,9 +1202,9 @@ namespace MibeLix
         
         public void Dispose()
         {
-            // Runs Finalize directly. SuppressFinalize then keeps the runtime from calling the
-            // finalizer again for this object.
-            this.Finalize();
+            // Runs the finalizer's cleanup directly. SuppressFinalize then keeps the runtime from
+            // calling the finalizer again for this object.
+            this.Cleanup();
             System.GC.SuppressFinalize(this);
         }
     }
