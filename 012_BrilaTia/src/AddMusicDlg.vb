@@ -13,9 +13,10 @@ Public Class AddMusicDlg
             If MsgBox("You did not select a part of a song. Transform will not be applied." + vbCrLf + " Action will be cancelled. Continue?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.No Then
                 Exit Sub
             End If
+            ' Yes closes the dialog as cancelled, as the prompt says.
+            Cancel_Button_Click(sender, e)
+            Exit Sub
         End If
-        ' Answering Yes to the prompt falls through to here, so the copy runs even with no
-        ' selection.
         cancelled = False
 
         AudioEditor22.CopyToClipboard()

@@ -39,6 +39,7 @@ Partial Public Class MainForm
                 reply = GetURL("http://" & s_LockerServer & "/mediastudio/usercheck.php?user=" & HttpUtility.UrlEncode(s_username) & "&pass=" & HttpUtility.UrlEncode(s_password), "")
                 If reply.Equals("") Then
                     MsgBox("I am having trouble connecting to the Internet. Please check that internet connection is available and" & vbCrLf & "that this application is not blocked from accessing the Internet by a firewall or other security measure.", MsgBoxStyle.Information)
+                    setTitle()
                     Return False
                 End If
                 If reply.StartsWith("OK") Then
@@ -65,6 +66,7 @@ Partial Public Class MainForm
                 Cursor = Cursors.Default
                 If reply.Equals("") Then
                     MsgBox("I am having trouble connecting to the Internet. Please check that internet connection is available and" & vbCrLf & "that this application is not blocked from accessing the Internet by a firewall or other security measure.", MsgBoxStyle.Information)
+                    login.Dispose()
                     Return False
                 End If
                 If reply.StartsWith("OK") Then
@@ -87,7 +89,9 @@ Partial Public Class MainForm
             login.Dispose()
             setTitle()
         Catch ex As Exception
-
+            If login IsNot Nothing Then login.Dispose()
+            setTitle()
+            MsgBox("User authentication failed: " & ex.Message, MsgBoxStyle.Critical)
         End Try
         Return isAuthenticated
     End Function
@@ -152,8 +156,8 @@ Partial Public Class MainForm
         Dim sw As IO.StreamWriter
         msg = Now.ToShortDateString + " " + Now.ToShortTimeString + " [user:" + s_username + "] " + msg
         Try
-            sw = IO.File.CreateText(App_Path() & "send.log")
-            sw.Write(msg)
+            sw = IO.File.AppendText(App_Path() & "send.log")
+            sw.WriteLine(msg)
             sw.Close()
 
         Catch ex As Exception

@@ -26,10 +26,10 @@ Partial Public Class MainForm
             rkApp = rkSoftware.CreateSubKey("Software\SolbeZo.com", Microsoft.Win32.RegistryKeyPermissionCheck.ReadWriteSubTree)
         End If
         ' With saveLoginInfo False the values are blanked, not removed, so a later read still
-        ' finds them.
+        ' finds them. The password is kept protected for the current user (DPAPI).
         If saveLoginInfo Then
             rkApp.SetValue("user", s_username)
-            rkApp.SetValue("pass", s_password)
+            rkApp.SetValue("pass", Convert.ToBase64String(ProtectedData.Protect(Encoding.UTF8.GetBytes(s_password), Nothing, DataProtectionScope.CurrentUser)))
         Else
             rkApp.SetValue("user", "")
             rkApp.SetValue("pass", "")
@@ -58,6 +58,18 @@ Partial Public Class MainForm
         rkApp.Close()
         rkSoftware.Close()
     End Sub
+
+    ''' <summary>
+    ''' The password saveRegistrySettings kept protected, or "" when none was saved or it can't be
+    ''' read back.
+    ''' </summary>
+    Private Function UnprotectPassword(ByVal saved As String) As String
+        Try
+            Return Encoding.UTF8.GetString(ProtectedData.Unprotect(Convert.FromBase64String(saved), Nothing, DataProtectionScope.CurrentUser))
+        Catch ex As Exception
+            Return ""
+        End Try
+    End Function
 
     ''' <summary>
     ''' Returns the response body, or "" when the request fails. Every exception is swallowed, so a
@@ -96,7 +108,6 @@ Partial Public Class MainForm
         GetURL_raw = ""
 
         Dim CRLF As String = vbCrLf
-        Dim HostIP() As System.Net.IPAddress = System.Net.Dns.GetHostAddresses("127.0.0.1")
         Dim sdrSocket As New Socket(System.Net.Sockets.AddressFamily.InterNetwork, System.Net.Sockets.SocketType.Stream, System.Net.Sockets.ProtocolType.IP) ' Creates new Socket with the IPv4 addressing scheme, TCP connection type, and the IP Protocol
 
         Try
@@ -104,9 +115,9 @@ Partial Public Class MainForm
             If sdrSocket.Connected Then 'if it connects do the following
 
                 Dim sReq As String = "GET " & parameters & " HTTP/1.1" & CRLF
-                sReq = sReq & ("Host: " & HostIP(0).ToString & CRLF) ' for future use so we can Host based virtual domains
+                sReq = sReq & ("Host: " & URL & CRLF) ' the host name, for host-based virtual domains
                 sReq = sReq & "Connection: Close" & CRLF ' variable to hold the close string
-                sReq = sReq & "Accept-Encoding: gzip" & CRLF 'makes faster data GET
+                sReq = sReq & "Accept-Encoding: identity" & CRLF 'the reply is decoded as plain text below
                 sReq = sReq & "Accept: text/xml,application/xml,application/xhtml+xml,text/html;q=0.9,text/plain;q=0.8,image/png,*/*;q=0.5" & CRLF ' variable to hold the accept string
                 sReq = sReq & "Accept-Language: en-us,en;q=0.5" & CRLF ' variable to hold the client accepts language string
                 sReq = sReq & "Accept-Charset: ISO-8859-1,utf-8;q=0.7,*;q=0.7" & CRLF ' variable to hold the client accepts charset string
@@ -121,13 +132,14 @@ Partial Public Class MainForm
                 sdrSocket.ReceiveBufferSize = 1024 ' sets the buffer size
                 Dim lngResult As Integer = sdrSocket.Receive(byRecv, 1024, System.Net.Sockets.SocketFlags.None) ' receives the data
 
-                Dim sReceived As String = System.Text.ASCIIEncoding.ASCII.GetString(byRecv) ' decodes the result to ASCII
+                Dim sReceived As String = System.Text.ASCIIEncoding.ASCII.GetString(byRecv, 0, lngResult) ' decodes the bytes received to ASCII
 
                 GetURL_raw = sReceived
                 sdrSocket.Disconnect(False)
             End If
         Catch ex As Exception
         End Try
+        sdrSocket.Close()
     End Function
 
     Private Function HttpPost(ByVal URL As String, ByVal filename As String, ByVal MIME As String, Optional ByVal d4 As String = "1") As Boolean
@@ -196,12 +208,13 @@ Partial Public Class MainForm
                 sReq &= "Content-Transfer-Encoding: binary" & CRLF
                 sReq &= CRLF
 
-                ' Content-Length covers the form parts, the file bytes and the closing line "--" &
-                ' boundary & CRLF, whose 2 + 12 + 2 = 16 characters are the Len(boundary) + 4. Len
+                ' Content-Length covers the form parts, the file bytes and the closing delimiter CRLF
+                ' & "--" & boundary & "--" & CRLF, whose 2 + 2 + 12 + 2 + 2 = 20 characters are the
+                ' Len(boundary) + 8. Len
                 ' counts characters, so this matches the bytes sent only while StringToByteArray
                 ' yields one byte per character. fi.Length is a Long, so a total above
                 ' Integer.MaxValue makes this assignment throw OverflowException.
-                Dim nTotal As Integer = Len(sReq) + fi.Length + Len(boundary) + 4
+                Dim nTotal As Integer = Len(sReq) + fi.Length + Len(boundary) + 8
                 HTTP_Header = HTTP_Header & "Content-Length: " & nTotal & CRLF & CRLF
 
 
@@ -258,7 +271,7 @@ Partial Public Class MainForm
                     End If
                 End While
 
-                byHeaderForm = StringToByteArray("--" & boundary & CRLF)
+                byHeaderForm = StringToByteArray(CRLF & "--" & boundary & "--" & CRLF)
                 sdrSocket.Send(byHeaderForm)
                 fstr.Close()
 
@@ -279,7 +292,7 @@ Partial Public Class MainForm
                             Return False
 
                         End If
-                        receivedStr = receivedStr & System.Text.Encoding.ASCII.GetString(byHeaderForm)
+                        receivedStr = receivedStr & System.Text.Encoding.ASCII.GetString(byHeaderForm, 0, lngResult)
                     End If
                 End While
 
@@ -292,12 +305,14 @@ Partial Public Class MainForm
         End If
         ' True only when the whole file was sent, since the reply in receivedStr is not examined.
         ' A cancel, a missing file or a failed connect gives False.
+        sdrSocket.Close()
         Return fileIsUploaded
     End Function
 
     Public Sub clearThumbnails()
-        ' Every control in Panel1 must be a PictureBox, or the For Each cast throws.
-        For Each pb As PictureBox In SplitPhotoPanel.Panel1.Controls
+        ' Every control in Panel1 must be a PictureBox, or the For Each cast throws. The loop walks
+        ' a copy, since each Dispose takes its control out of Panel1.Controls.
+        For Each pb As PictureBox In New ArrayList(SplitPhotoPanel.Panel1.Controls)
             pb.Image = Nothing
             pb.Dispose()
         Next
@@ -475,8 +490,10 @@ Partial Public Class MainForm
         End If
 
         ' TrackNo is a String, but TrackNo + 1 is numeric addition, so "3" plays from 3:0:0:0 to
-        ' 4:0:0:0. A TrackNo that is not a number throws InvalidCastException.
-        mciSendString("play " & CDAlias & " from " & TrackNo & ":0:0:0 to " & TrackNo + 1 & ":0:0:0", Cdstatus, Cdstatus.Capacity, 0)
+        ' 4:0:0:0. A TrackNo that is not a number throws InvalidCastException. The last track has
+        ' no next one, so it plays to the end of the disc.
+        mciSendString("status " & CDAlias & " number of tracks wait", Cdstatus, Cdstatus.Capacity, 0)
+        mciSendString("play " & CDAlias & " from " & TrackNo & ":0:0:0" & If(Val(TrackNo) < Val(Cdstatus.ToString), " to " & TrackNo + 1 & ":0:0:0", ""), Cdstatus, Cdstatus.Capacity, 0)
 
 
     End Sub
@@ -657,6 +674,7 @@ Partial Public Class MainForm
         ' first third instead, so a duration of 9000 sets videoClipLength and videoClipEnd to
         ' 3000.
         videoClipEnd = 30000
+        videoClipLength = videoClipEnd
         If videoClipEnd > VideoPlayer1.videoDuration Then
             videoClipLength = CLng(VideoPlayer1.videoDuration / 3)
             videoClipEnd = videoClipLength
@@ -767,9 +785,9 @@ Partial Public Class MainForm
         Dim min As Double
         Dim sec As Double
         Dim result As String = "00"
-        ' CLng rounds before the integer division, and Str puts a leading space before a positive
-        ' number. 75.3 seconds gives " 1:15.3" for the slider and " 1:15" otherwise.
-        min = CLng(seconds) \ 60
+        ' Floor keeps whole minutes, and Str puts a leading space before a positive number. 75.3
+        ' seconds gives " 1:15.3" for the slider and " 1:15" otherwise.
+        min = Floor(seconds / 60)
         sec = seconds - min * 60
         If isSlider Then result = "00.0"
         result = Str(min) & ":" & Format(sec, result)
@@ -907,6 +925,7 @@ Partial Public Class MainForm
         g.DrawLine(Pens.Black, (lineEndRight), LineHeight - 4, (lineEndRight), LineHeight + 2)
 
         drawSelector(g, selectionPosition, selectorWidth)
+        If g IsNot destGfx AndAlso g IsNot sliderGfx Then g.Dispose()
 
         Canvas1.BackgroundImage = backBuffer
     End Sub

@@ -79,6 +79,8 @@ Partial Public Class MainForm
         Canvas1.Width = PanelEditAudio.Width - 2
         Canvas1.Height = 67
 
+        ' The old bitmap is left to Canvas1, which may still show it as its background.
+        If sliderGfx IsNot Nothing Then sliderGfx.Dispose() : Viewable.Dispose()
         backBuffer = New Bitmap(Canvas1.Width, Canvas1.Height)
         sliderGfx = Graphics.FromImage(backBuffer)
         Viewable = Canvas1.CreateGraphics()
@@ -242,7 +244,7 @@ Partial Public Class MainForm
 
         If (Not thisSubKey Is Nothing) Then
             s_username = "" & thisSubKey.GetValue("user")
-            s_password = "" & thisSubKey.GetValue("pass")
+            s_password = UnprotectPassword("" & thisSubKey.GetValue("pass"))
             iSolbeZo_w = thisSubKey.GetValue("mf_w")
             iSolbeZo_h = thisSubKey.GetValue("mf_h")
 
@@ -441,6 +443,7 @@ Partial Public Class MainForm
         Dim si As New System.Diagnostics.ProcessStartInfo
         Dim res As String
 
+        If TrackList.SelectedItems.Count = 0 Then Exit Sub
         proc = New Process
         Dim CDTrackName As String = TrackList.SelectedItems(0).SubItems(1).Text
         sCDTrackName = CDTrackName.Substring(CDTrackName.LastIndexOf("/") + 1) & ".wav"

@@ -146,6 +146,7 @@ Inherits System.Windows.Forms.Form
                 ' acts as a shadow.
                 g.DrawString("" & selectionRect.Width & "x" & selectionRect.Height, dFont, Brushes.Black, selectionRect.X + 2, selectionRect.Y + 2)
                 g.DrawString("" & selectionRect.Width & "x" & selectionRect.Height, dFont, Brushes.Tan, selectionRect.X + 1, selectionRect.Y + 1)
+                dFont.Dispose()
             End If
 
             g.Dispose()
@@ -493,8 +494,8 @@ Inherits System.Windows.Forms.Form
         Dim i_profile As Integer = 1
 
         ' Exit For leaves i_profile at the first profile whose name contains "256 Kbps". If a full
-        ' pass finds no match, i_profile ends at GetWMVProfileCount + 1, and that value is what
-        ' the next line passes.
+        ' pass finds no match, i_profile ends at GetWMVProfileCount + 1, one past the last
+        ' profile, and the first profile is used.
         For i_profile = 1 To oVideo1.GetWMVProfileCount
             oVideo1.SetWMVProfileNum(i_profile)
             Dim s_name As String
@@ -503,6 +504,7 @@ Inherits System.Windows.Forms.Form
 
             If s_name.Contains("256 Kbps") Then Exit For
         Next
+        If i_profile > oVideo1.GetWMVProfileCount Then i_profile = 1
         oVideo1.SetWMVProfileNum(i_profile)
 
         ' A zero frequency means the source has no usable audio. The output is then made without
@@ -639,13 +641,13 @@ Inherits System.Windows.Forms.Form
             specs &= "S=_" & s_username.Substring(0, 1) & "/" & _
                        HttpUtility.UrlEncode(s_username) & "/_myfiles/" & HttpUtility.UrlEncode(s_clipName) & _
                        "&ST=0&ET=" & videoClipLength & _
-                       "&VID=YOUR_VENDOR_ID&FM=3gp&TO=" & Me.cmbVideoNum.Text & _
-                       "&HP=" & hp_args
+                       "&VID=YOUR_VENDOR_ID&FM=3gp&TO=" & HttpUtility.UrlEncode(Me.cmbVideoNum.Text) & _
+                       "&HP=" & HttpUtility.UrlEncode(hp_args)
 
             s_requestID = GetURL_raw(server, port, specs)
-            ' The request ID is taken from the text after the last "ID%3D", which is the
-            ' URL-encoded form of "ID=".
-            s_requestID = s_requestID.Substring(s_requestID.LastIndexOf("ID%3D") + 5, s_requestID.Length - s_requestID.LastIndexOf("") + 5)
+            ' The request ID is the text after the last "ID%3D", which is the URL-encoded form of
+            ' "ID=", to the end of the reply.
+            s_requestID = s_requestID.Substring(s_requestID.LastIndexOf("ID%3D") + 5, s_requestID.Length - s_requestID.LastIndexOf("ID%3D") - 5)
 
             Me.logToFile("SEND VIDEO, request ID: " & s_requestID & ", TITLE: " & s_clipName & ", TO: " & Me.cmbVideoNum.Text & ", RANGE: " & videoClipStart & "-" & videoClipEnd)
             MsgBox("Video request number: " & s_requestID, MsgBoxStyle.Information)

@@ -100,19 +100,19 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub Button3_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnFastFwd.MouseDown
+    Private Sub Button3_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         VideoPlayer1.Seek(VideoPlayer1.videoCurrentTime + 1000)
         VideoPlayer1.Refresh()
     End Sub
 
-    Private Sub Button4_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnFastRwn.MouseDown
+    Private Sub Button4_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         VideoPlayer1.Seek(VideoPlayer1.videoCurrentTime - 1000)
         VideoPlayer1.Refresh()
     End Sub
 
     Private Sub TimelinePanel_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles TimelinePanel.Paint
         If VideoPlayer1.hasVideo Then
-            drawVideoSlider(TimelinePanel.CreateGraphics)
+            drawVideoSlider(e.Graphics)
         End If
     End Sub
 
@@ -162,6 +162,9 @@ Partial Public Class MainForm
             Dim deltaX As Integer = e.X - mouseOldX
             Dim normalizedX As Double = (lblClipEnd.Left + deltaX - videoScaleX) / videoScaleWidth
             videoClipEnd = CType(VideoPlayer1.videoDuration * normalizedX, Long)
+            If videoClipEnd > VideoPlayer1.videoDuration Then
+                videoClipEnd = VideoPlayer1.videoDuration
+            End If
             If (lblClipEnd.Left + 14) > videoScaleWidth Then
                 lblClipEnd.Left = videoScaleWidth - 14
             End If
@@ -491,22 +494,25 @@ Partial Public Class MainForm
                 vfin = CreateObject("VelriVan.VideoFile")
                 vfin.Register("Sample Licensee", "VIDEOFILE-LICENSE-KEY")
                 vfin.OpenFile(s_VideoFilepath)
+                Try
+                    vfin.SeekToFrame(VideoPlayer1.videoCurrentFrame)
 
-                vfin.SeekToFrame(VideoPlayer1.videoCurrentFrame)
-
-                imgFile.JpegQuality = 100
-                Select Case dlg.FilterIndex
-                    Case 1
-                        imgFile.SaveAsJpeg(vfin.ReadVideo, dlg.FileName)
-                    Case 2
-                        imgFile.SaveAsGif(vfin.ReadVideo, dlg.FileName)
-                    Case 3
-                        imgFile.SaveAsBmp(vfin.ReadVideo, dlg.FileName)
-                    Case 4
-                        imgFile.SaveAsPng(vfin.ReadVideo(), dlg.FileName)
-                End Select
-
-                vfin.CloseFile()
+                    imgFile.JpegQuality = 100
+                    Select Case dlg.FilterIndex
+                        Case 1
+                            imgFile.SaveAsJpeg(vfin.ReadVideo, dlg.FileName)
+                        Case 2
+                            imgFile.SaveAsGif(vfin.ReadVideo, dlg.FileName)
+                        Case 3
+                            imgFile.SaveAsBmp(vfin.ReadVideo, dlg.FileName)
+                        Case 4
+                            imgFile.SaveAsPng(vfin.ReadVideo(), dlg.FileName)
+                    End Select
+                Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Critical)
+                Finally
+                    vfin.CloseFile()
+                End Try
             End If
             .Dispose()
             dlg = Nothing
@@ -527,7 +533,7 @@ Partial Public Class MainForm
 
     Private Sub Amplify10ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Amplify10ToolStripMenuItem.Click
         Dim db As Integer
-        db = InputBox("Please enter amplification level (-10 to +10)", "Amplify", "2")
+        db = Val(InputBox("Please enter amplification level (-10 to +10)", "Amplify", "2"))
         If db = 0 Then Exit Sub
 
         UseWaitCursor = True
@@ -541,7 +547,7 @@ Partial Public Class MainForm
             AudioEditor21.Transform.Silence()
         Else
 
-            dur = InputBox("Please enter number of seconds", "Insert silence", 2)
+            dur = Val(InputBox("Please enter number of seconds", "Insert silence", 2))
             If dur <= 0 Then Exit Sub
             AudioEditor21.Transform.InsertSilence(dur * 1000)
         End If
@@ -597,7 +603,7 @@ Partial Public Class MainForm
         Next
 
         For i As Integer = 0 To 100
-            fftFilter(i) += (1 - (i / 5)) * fGain
+            fftFilter(i) += (1 - (i / 100)) * fGain
         Next
         For i As Integer = 100 To 511
             fftFilter(i) += (i - 100) / (511 - 100) * fHighGain
@@ -625,7 +631,7 @@ Partial Public Class MainForm
             fftFilter(i) += (i - 100) / (511 - 100) * fHighGain
         Next
         For i As Integer = 100 To 511
-            fftFilter(i) += (1 - (i / 5)) * fGain
+            fftFilter(i) += (i - 100) / (511 - 100) * fGain
         Next
 
 

@@ -146,10 +146,10 @@ Partial Public Class MainForm
 
     'Uses BitBlt to flicker free transfer between in-memory buffers
     Public Declare Function BitBlt Lib "gdi32.dll" _
-    (ByVal hDestDC As Long, ByVal x As Long, ByVal y As Long, _
-    ByVal nWidth As Long, ByVal nHeight As Long, _
-    ByVal hSrcDC As Long, ByVal xSrc As Long, ByVal ySrc As Long, _
-    ByVal dwRop As Long) As Long
+    (ByVal hDestDC As IntPtr, ByVal x As Integer, ByVal y As Integer, _
+    ByVal nWidth As Integer, ByVal nHeight As Integer, _
+    ByVal hSrcDC As IntPtr, ByVal xSrc As Integer, ByVal ySrc As Integer, _
+    ByVal dwRop As Integer) As Integer
 
     ''' <summary>
     ''' mciSendString sends a text MCI command to winmm and returns 0 on success or an MCI error

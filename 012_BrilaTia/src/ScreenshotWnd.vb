@@ -96,6 +96,9 @@ Public Class ScreenshotWnd
         G.DrawLine(Pens.DarkGray, MyCenter.X + 12, MyCenter.Y + 1, MyCenter.X + 2, MyCenter.Y + 1)
         G.DrawLine(pen, MyCenter.X, MyCenter.Y + 3, MyCenter.X, MyCenter.Y + 14)
         G.DrawLine(Pens.DarkGray, MyCenter.X + 1, MyCenter.Y + 2, MyCenter.X + 1, MyCenter.Y + 10)
+        G.DrawLine(pen, MyCenter.X, MyCenter.Y - 14, MyCenter.X, MyCenter.Y - 3)
+        G.DrawLine(Pens.DarkGray, MyCenter.X + 1, MyCenter.Y - 12, MyCenter.X + 1, MyCenter.Y - 2)
+        pen.Dispose()
     End Sub
 
     Private Sub ScreenshotWnd_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
@@ -103,6 +106,7 @@ Public Class ScreenshotWnd
     End Sub
 
     Private Sub ScreenshotWnd_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        Gfx.Dispose()
         'Bring form back
         If isCancelled = True Then
             ' Runs for every cancelled close, so the main window returns even when the Back button

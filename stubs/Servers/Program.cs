@@ -60,8 +60,10 @@ static class Program
                 Console.WriteLine((locker ? "locker " : "conversion ") + head.Substring(0, end));
                 var q = target.Substring(target.IndexOf('?') + 1).Split('&').Select(p => p.Split(new[] { '=' }, 2))
                     .GroupBy(p => p[0]).ToDictionary(g => g.Key, g => Uri.UnescapeDataString((g.First().Length > 1 ? g.First()[1] : "").Replace('+', ' ')));
+                // The conversion service is a name-based host: it answers only for its own names.
                 string reply = locker ? Locker(target.Split('?')[0], k => q.TryGetValue(k, out var v) ? v : "", head, body,
-                    IPAddress.IsLoopback(((IPEndPoint)c.Client.RemoteEndPoint).Address)) : Conversion(target);
+                    IPAddress.IsLoopback(((IPEndPoint)c.Client.RemoteEndPoint).Address))
+                    : Regex.IsMatch(head, @"\r\nHost: *(conversion-server|convert\.mediaserver)\.example\r\n", RegexOptions.IgnoreCase) ? Conversion(target) : null;
                 var r = Raw.GetBytes("HTTP/1.1 " + (reply == null ? "404 Not Found" : "200 OK") + "\r\nContent-Type: text/plain\r\nContent-Length: "
                     + (reply ?? "").Length + "\r\nConnection: close\r\n\r\n" + reply);
                 s.Write(r, 0, r.Length);
@@ -104,7 +106,7 @@ static class Program
         lock (Gate)
         {
             var log = Path.Combine(Data, "conversion.log");
-            int id = 100001 + (File.Exists(log) ? File.ReadAllLines(log).Length : 0);
+            int id = 1 + (File.Exists(log) ? File.ReadAllLines(log).Length : 0);
             File.AppendAllText(log, id + " " + target + "\n");
             return "request ID%3D" + id;
         }
@@ -112,8 +114,12 @@ static class Program
 
     static string Upload(string head, byte[] body)
     {
-        string delim = "--" + Regex.Match(head, @"boundary=(\S+)").Groups[1].Value, user = "", name = null, data = null;
-        foreach (var part in Raw.GetString(body).Split(new[] { delim }, StringSplitOptions.None))
+        // Multipart form data: each delimiter is CRLF "--" boundary (the first may open the body without the CRLF);
+        // the body ends with the closing delimiter, the boundary followed by "--".
+        string delim = "\r\n--" + Regex.Match(head, @"boundary=(\S+)").Groups[1].Value, user = "", name = null, data = null;
+        var parts = ("\r\n" + Raw.GetString(body)).Split(new[] { delim }, StringSplitOptions.None);
+        if (!parts.Last().StartsWith("--")) return "ERROR unterminated form data";
+        foreach (var part in parts.Take(parts.Length - 1))
         {
             int h = part.IndexOf("\r\n\r\n");
             if (h < 0) continue;

@@ -45,18 +45,27 @@ static int seconds(const char *path)
     return rate ? size / rate : 0;
 }
 
+static const char *mode = "stopped";
+
 int mciSendString(const char *cmd, char *ret, int retlen, int hwnd)
 {
     char verb[16] = "", what[64] = "", path[4096];
-    int n;
+    int n, from, to;
     sscanf(cmd, "%15s %*s %63[^\n]", verb, what);
     if (!strcmp(verb, "status")) {
-        if (!strcmp(what, "media present")) snprintf(ret, retlen, "%s", tracks(0, path) ? "true" : "false");
+        if (!strcmp(what, "mode")) snprintf(ret, retlen, "%s", mode);
+        else if (!strcmp(what, "media present")) snprintf(ret, retlen, "%s", tracks(0, path) ? "true" : "false");
         else if (!strncmp(what, "number of tracks", 16)) snprintf(ret, retlen, "%d", tracks(0, path));
         else if (sscanf(what, "length track %d", &n) == 1 && n > 0 && n <= tracks(n, path)) { n = seconds(path); snprintf(ret, retlen, "%02d:%02d", n / 60, n % 60); }
         else return 274;
         return 0;
     }
+    /* play [from T:m:s:f [to T:m:s:f]]: a track past the last one is out of range (MCIERR_OUTOFRANGE) */
+    n = sscanf(what, "from %d:%*d:%*d:%*d to %d", &from, &to);
+    if (!strcmp(verb, "play") && ((n >= 1 && (from < 1 || from > tracks(0, path))) || (n == 2 && to > tracks(0, path)))) return 282;
+    if (!strcmp(verb, "play")) mode = "playing";
+    if (!strcmp(verb, "pause")) mode = "paused";
+    if (!strcmp(verb, "stop") || !strcmp(verb, "close")) mode = "stopped";
     const char *ok[] = { "open", "set", "play", "pause", "stop", "seek", "close" };
     for (n = 0; n < 7; n++) if (!strcmp(verb, ok[n])) return 0;
     return 261;

@@ -147,6 +147,26 @@ Public Class AudioTests
     End Sub
 
     <Fact>
+    Public Sub ALengthTypedIntoTheBoxSetsThePart()
+        Dim f As MainForm = NewMainForm()
+        f.OpenAudioFromFile(MakeWav("typed.wav", 45))
+        ' A real key through the form's own message loop, once the box has the focus and its text is selected.
+        Dim messageLoop As New ApplicationContext()
+        Dim ticks As Integer = 0
+        Dim t As New Timer() : t.Interval = 300
+        AddHandler t.Tick, Sub()
+                               ticks += 1
+                               If ticks = 1 Then f.cmbRingtoneLength.Focus() : f.cmbRingtoneLength.SelectAll()
+                               If ticks = 2 Then Process.Start(New ProcessStartInfo("xdotool", "key --window " & f.Handle.ToInt64() & " 8") With {.UseShellExecute = False}).WaitForExit()
+                               If ticks = 3 Then t.Stop() : messageLoop.ExitThread()
+                           End Sub
+        t.Start()
+        Application.Run(messageLoop)
+        Assert.Equal("8", f.cmbRingtoneLength.Text)
+        Assert.Equal(8 * 8000, f.AudioEditor21.Position.EndSelect - f.AudioEditor21.Position.StartSelect)
+    End Sub
+
+    <Fact>
     Public Sub OtherLengthOutOfRangeFallsBackToThePreset()
         Dim f As MainForm = NewMainForm()
         f.OpenAudioFromFile(MakeWav("other.wav", 60))
@@ -248,6 +268,38 @@ Public Class AudioTests
             last = now
         Next
         Assert.True(last.All(Function(b) b = 0))
+    End Sub
+
+    ''' <summary>The largest sample of the editor's whole sound.</summary>
+    Private Function Peak(ByVal f As MainForm) As Integer
+        Dim b As Byte() = Samples(f)
+        Return Enumerable.Range(0, b.Length \ 2).Max(Function(i) Math.Abs(CInt(BitConverter.ToInt16(b, 2 * i))))
+    End Function
+
+    <Fact>
+    Public Sub FiltersBAndCSoftenTheBandTheyCut()
+        Dim f As MainForm = NewMainForm()
+        f.OpenAudioFromFile(MakeWav("low.wav", 1, 440))
+        Dim before As Integer = Peak(f)
+        f.ApplyFilterBToolStripMenuItem.PerformClick()
+        Assert.InRange(Peak(f), before * 0.7, before)
+        f.OpenAudioFromFile(MakeWav("high.wav", 1, 3000))
+        before = Peak(f)
+        f.ApplyFilterCToolStripMenuItem.PerformClick()
+        Assert.InRange(Peak(f), before * 0.7, before)
+    End Sub
+
+    <Fact>
+    Public Sub CancelledPromptsLeaveTheSoundAsItIs()
+        Dim f As MainForm = NewMainForm()
+        f.OpenAudioFromFile(MakeWav("prompts.wav", 1))
+        f.AudioEditor21.Position.Selected = False
+        Dim before As Byte() = Samples(f)
+        Answer(Reply(DialogResult.Cancel), Reply(DialogResult.Cancel), Type("loud"))
+        f.Amplify10ToolStripMenuItem.PerformClick()
+        f.SilenceToolStripMenuItem.PerformClick()
+        f.Amplify10ToolStripMenuItem.PerformClick()
+        Assert.Equal(before, Samples(f))
     End Sub
 
     <Fact>

@@ -53,6 +53,21 @@ Public Class CdTests
     End Sub
 
     <Fact>
+    Public Sub TheLastTrackPlaysAndGoWithNoTrackDoesNothing()
+        NewDisc("01 Intro", 2, "02 Summer Song", 3)
+        Dim f As MainForm = NewMainForm()
+        Run(f, "Button3_Click", f.btnAudioCD, EventArgs.Empty)
+        Run(f, "btnCDGo_Click", f.btnCDGo, EventArgs.Empty)
+        Assert.Same(f.PanelCDTrack, GetField(f, "ActivePanel"))
+        MainForm.mciSendString("stop cd1", Nothing, 0, 0)
+        f.TrackList.Handle.ToInt64()
+        f.TrackList.Items(1).Selected = True
+        Dim mode As New Text.StringBuilder(32)
+        MainForm.mciSendString("status cd1 mode", mode, mode.Capacity, 0)
+        Assert.Equal("playing", mode.ToString())
+    End Sub
+
+    <Fact>
     Public Sub FromCdTrackMenuCancelledDoesNothingAndWithNoDiscSaysSo()
         NewDisc()
         Dim f As MainForm = NewMainForm()

@@ -118,7 +118,7 @@ Public Class LockerTests
     <Fact>
     Public Sub RingtoneIsMadeAndSent()
         Dim f As MainForm = SignedIn("tester", "tester123")
-        Dim stored As String = RingtoneReady(f, "Test Tone")
+        Dim stored As String = RingtoneReady(f, "Rock & Roll")
         f.cmbSendTo.Text = ""
         Dim shown As String = ""
         Answer(Sub(d)
@@ -129,11 +129,15 @@ Public Class LockerTests
                             d.DialogResult = DialogResult.OK
                         End Sub)
         Run(f, "Button1_Click_1", f.Button1, EventArgs.Empty)
-        Assert.Equal(File.ReadAllBytes(f.App_Path() & "scrapbook/Test Tone.ogg"), File.ReadAllBytes(stored))
-        Assert.Matches("^Ringtone ID number: \d{6}\r\n", shown)
-        Dim id As String = shown.Substring(20, 6)
+        Assert.Equal(File.ReadAllBytes(f.App_Path() & "scrapbook/Rock & Roll.ogg"), File.ReadAllBytes(stored))
+        Assert.Matches("^Ringtone ID number: \d+\r\n", shown)
+        Dim id As String = shown.Substring(20, shown.IndexOf(vbCr) - 20)
         Assert.Contains("[user:tester] SEND RINGTONE, request ID: " & id & ", TYPE: ", File.ReadAllText(f.App_Path() & "send.log"))
-        Assert.Contains(id & " /?S=_t/tester/_temp/Test+Tone.ogg&VID=mpfmedia&FM=", File.ReadAllText(Locker & "conversion.log"))
+        Dim request As String = File.ReadAllLines(Locker & "conversion.log").Single(Function(l) l.StartsWith(id & " "))
+        Assert.StartsWith(id & " /?S=_t/tester/_temp/Rock+%26+Roll.ogg&VID=mpfmedia&FM=", request)
+        ' The title's "&" stays inside its values: the request has just its own parameters.
+        Assert.Equal({"S", "VID", "FM", "TO", "HP"}, request.Split("?"c)(1).Split("&"c).Select(Function(p) p.Split("="c)(0)).ToArray())
+        Assert.Contains(",userfile=Rock & Roll,", Uri.UnescapeDataString(request.Substring(request.IndexOf("&HP=") + 4).Replace("+", " ")))
         Assert.Contains("5551234567", f.cmbSendTo.Items.Cast(Of String)())
     End Sub
 
@@ -238,7 +242,7 @@ Public Class LockerTests
                End Sub)
         Run(f, "Button2_Click_1", f.Button2, EventArgs.Empty)
         Assert.Equal(File.ReadAllBytes(f.App_Path() & "scrapbook/holiday.wmv"), File.ReadAllBytes(stored))
-        Assert.Matches("^Video request number: \d{6}$", shown)
+        Assert.Matches("^Video request number: \d+$", shown)
         Dim id As String = shown.Substring(22)
         Assert.Contains("SEND VIDEO, request ID: " & id & ", TITLE: holiday.wmv, TO: 5550001111, RANGE: 1-1000", File.ReadAllText(f.App_Path() & "send.log"))
         Assert.Contains(id & " /?S=_t/tester/_myfiles/holiday.wmv&ST=0&ET=", File.ReadAllText(Locker & "conversion.log"))
@@ -261,6 +265,23 @@ Public Class LockerTests
         Answer(Reply(DialogResult.OK))
         Run(f, "Button2_Click_1", f.Button2, EventArgs.Empty)
         Assert.Equal(File.ReadAllBytes(f.App_Path() & "scrapbook/holiday.wmv"), File.ReadAllBytes(stored))
+    End Sub
+
+    <Fact>
+    Public Sub AClipThatCannotBeCutIsNotSent()
+        Dim f As MainForm = SignedIn("tester", "tester123")
+        Dim stored As String = ClipReady(f)
+        SetField(f, "videoClipEnd", GetField(f, "videoClipStart"))
+        Dim before As String = Requests()
+        Dim shown As New List(Of String)
+        Answer(Sub(d)
+                   shown.Add(BoxText(d))
+                   d.DialogResult = DialogResult.OK
+               End Sub)
+        Run(f, "Button2_Click_1", f.Button2, EventArgs.Empty)
+        Assert.Single(shown)
+        Assert.False(File.Exists(stored))
+        Assert.Equal(before, Requests())
     End Sub
 
     <Fact>

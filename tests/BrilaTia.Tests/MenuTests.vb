@@ -112,7 +112,10 @@ Public Class MenuTests
         Run(f, "AddPhone", "5559999")
         Run(f, "MainForm_FormClosing", f, New FormClosingEventArgs(CloseReason.UserClosing, False))
         Using saved As RegistryKey = Settings()
-            Assert.Equal(New Object() {"demo", "demo123", 800, 600}, {saved.GetValue("user"), saved.GetValue("pass"), saved.GetValue("mf_w"), saved.GetValue("mf_h")})
+            Assert.Equal(New Object() {"demo", 800, 600}, {saved.GetValue("user"), saved.GetValue("mf_w"), saved.GetValue("mf_h")})
+            ' The password is kept protected for this user, not as plain text.
+            Assert.DoesNotContain("demo123", CStr(saved.GetValue("pass")))
+            Assert.Equal("demo123", Text.Encoding.UTF8.GetString(Security.Cryptography.ProtectedData.Unprotect(Convert.FromBase64String(saved.GetValue("pass")), Nothing, Security.Cryptography.DataProtectionScope.CurrentUser)))
             Assert.Equal(New String() {"phone0=5559999"}, saved.GetValueNames().Where(Function(n) n.StartsWith("phone")).Select(Function(n) n & "=" & saved.GetValue(n)).ToArray())
         End Using
         Assert.False(File.Exists(scrapbook & "old.png"))

@@ -52,6 +52,15 @@ Public Class PhotoTests
     End Sub
 
     <Fact>
+    Public Sub AnotherFolderDisposesEveryOldThumbnail()
+        Dim f As MainForm = Opened(NewFolder("a.png", "b.png", "c.png", "d.png") & "/a.png")
+        Dim old As PictureBox() = f.SplitPhotoPanel.Panel1.Controls.Cast(Of PictureBox)().ToArray()
+        f.OpenImageFromFile(NewFolder("x.png") & "/x.png")
+        Assert.Equal(New String() {"x.png"}, Thumbnails(f))
+        Assert.All(old, Sub(p) Assert.True(p.IsDisposed))
+    End Sub
+
+    <Fact>
     Public Sub ThumbnailClickShowsThatPicture()
         Dim dir As String = NewFolder("a.png", "b.jpg")
         Dim f As MainForm = Opened(dir & "/a.png")

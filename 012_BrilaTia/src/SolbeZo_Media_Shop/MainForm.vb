@@ -117,7 +117,7 @@ Partial Public Class MainForm
         e.IsInputKey = processKeyDown(e.KeyCode)
     End Sub
 
-    Private Sub cmbRingtoneType_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbRingtoneType.KeyUp
+    Private Sub cmbRingtoneType_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbRingtoneType.KeyDown
         e.Handled = processKeyDown(e.KeyCode)
     End Sub
     Private Sub AudioEditor21_ChangePlayPosition(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AudioEditor21.ChangePlayPosition
@@ -152,7 +152,7 @@ Partial Public Class MainForm
     Private Sub AudioEditor21_MouseMoveEvent(ByVal sender As System.Object, ByVal e As AxMibeLix._IAudioEditor2Events_MouseMoveEvent) Handles AudioEditor21.MouseMoveEvent
         If isDragging Then
             With AudioEditor21
-                cmbRingtoneLength.Text = Math.Round((.Position.SamplesToSec(.Position.EndSelect) - .Position.SamplesToSec(.Position.StartSelect)) / 1000, 1) & " seconds"
+                cmbRingtoneLength.Text = Math.Round((.Position.SamplesToSec(.Position.EndSelect) - .Position.SamplesToSec(.Position.StartSelect)) / 1000, 1).ToString(System.Globalization.CultureInfo.InvariantCulture) & " seconds"
             End With
         End If
     End Sub
@@ -164,9 +164,9 @@ Partial Public Class MainForm
             ' x1 and x2 are Integer, so the millisecond values are rounded to whole milliseconds.
             x1 = .Position.SamplesToSec(.Position.StartSelect)
             x2 = .Position.SamplesToSec(.Position.EndSelect)
-            cmbRingtoneLength.Text = Math.Round((x2 - x1) / 1000, 1) & " seconds"
-            ' Val reads the leading number of "2.5 seconds". With the rounding above, 2534 ms
-            ' becomes a length of 2.5.
+            cmbRingtoneLength.Text = Math.Round((x2 - x1) / 1000, 1).ToString(System.Globalization.CultureInfo.InvariantCulture) & " seconds"
+            ' Val reads the leading number of "2.5 seconds", written with a point whatever the
+            ' locale. With the rounding above, 2534 ms becomes a length of 2.5.
             ringtoneLength = Val(cmbRingtoneLength.Text)
             selectorWidth = ringtoneLength * pixelsPerSecond
             ringtoneSelectionStart = x1 / 1000
@@ -225,7 +225,7 @@ Partial Public Class MainForm
         e.Handled = processKeyDown(e.KeyCode)
     End Sub
 
-    Private Sub cmbRingtoneLength_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbRingtoneLength.KeyPress
+    Private Sub cmbRingtoneLength_TextUpdate(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbRingtoneLength.TextUpdate
         Dim i As Double = Val(cmbRingtoneLength.Text)
         ' Val returns 0 for non-numeric text, so such input leaves the selection unchanged.
         If i > 0 Then
@@ -304,19 +304,19 @@ Partial Public Class MainForm
                 ' + first letter + "/" + username + "/_temp/" + title + ".ogg". For user "sam" and
                 ' title "My Song" that gives S=_sam/sam/_temp/My+Song.ogg, because UrlEncode turns
                 ' a space into "+".
-                ahrefc = ahrefc & "S=_" & s_username.Substring(0, 1) & "/" & System.Web.HttpUtility.UrlEncode(s_username) & "/_temp/" & System.Web.HttpUtility.UrlEncode(txtRingtoneName.Text) & ".ogg" & "&VID=mpfmedia&FM=" & cmbRingtoneType.Text & "&TO=" & cmbSendTo.Text & "&HP=" & xx
+                ahrefc = ahrefc & "S=_" & s_username.Substring(0, 1) & "/" & System.Web.HttpUtility.UrlEncode(s_username) & "/_temp/" & System.Web.HttpUtility.UrlEncode(txtRingtoneName.Text) & ".ogg" & "&VID=mpfmedia&FM=" & HttpUtility.UrlEncode(cmbRingtoneType.Text) & "&TO=" & HttpUtility.UrlEncode(cmbSendTo.Text) & "&HP=" & HttpUtility.UrlEncode(xx)
                 If chkAttach.Checked Then ahrefc = ahrefc & "&A=yes"
                 ' Each ID3 field is appended only when it is non-empty.
-                If Not ID3.Genre = "" Then ahrefc = ahrefc & "&ID3G=" & ID3.Genre
-                If Not ID3.Artist = "" Then ahrefc = ahrefc & "&ID3A=" & ID3.Artist
-                If Not ID3.Album = "" Then ahrefc = ahrefc & "&ID3B=" & ID3.Album
-                If Not ID3.Title = "" Then ahrefc = ahrefc & "&ID3T=" & ID3.Title
-                If Not ID3.Year = "" Then ahrefc = ahrefc & "&ID3Y=" & ID3.Year
+                If Not ID3.Genre = "" Then ahrefc = ahrefc & "&ID3G=" & HttpUtility.UrlEncode(ID3.Genre)
+                If Not ID3.Artist = "" Then ahrefc = ahrefc & "&ID3A=" & HttpUtility.UrlEncode(ID3.Artist)
+                If Not ID3.Album = "" Then ahrefc = ahrefc & "&ID3B=" & HttpUtility.UrlEncode(ID3.Album)
+                If Not ID3.Title = "" Then ahrefc = ahrefc & "&ID3T=" & HttpUtility.UrlEncode(ID3.Title)
+                If Not ID3.Year = "" Then ahrefc = ahrefc & "&ID3Y=" & HttpUtility.UrlEncode(ID3.Year)
 
                 ahrefc = GetURL_raw("conversion-server.example", 5050, ahrefc)
                 ' An empty response is treated as the conversion server being unreachable.
                 If Not ahrefc.Equals("") Then
-                    ahrefc = ahrefc.Substring(ahrefc.LastIndexOf("ID%3D") + 5, (ahrefc.Length - ahrefc.LastIndexOf("")) + 5)
+                    ahrefc = ahrefc.Substring(ahrefc.LastIndexOf("ID%3D") + 5, (ahrefc.Length - ahrefc.LastIndexOf("ID%3D")) - 5)
                     logToFile("SEND RINGTONE, request ID: " & ahrefc & ", TYPE: " & cmbRingtoneType.Text & ", TITLE: " & txtRingtoneName.Text & ", TO: " & cmbSendTo.Text & ", RANGE: " & ringtoneSelectionStart & "-" & ringtoneSelectionEnd)
                     MsgBox("Ringtone ID number: " & ahrefc & vbCrLf & "Your ringtone will be placed in your online locker.", MsgBoxStyle.Information)
                 Else
@@ -416,7 +416,7 @@ Partial Public Class MainForm
         End With
         recalcZoomSize()
     End Sub
-    Private Sub SplitPhotoPanel_Panel1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles SplitPhotoPanel.Resize
+    Private Sub SplitPhotoPanel_Panel1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles SplitPhotoPanel.Panel1.Resize
         ' align thumbnails in panel 1
         SplitPhotoPanel_Resize(sender, e)
         With SplitPhotoPanel.Panel1
@@ -453,7 +453,7 @@ Partial Public Class MainForm
             Next
         End With
     End Sub
-    Private Sub SplitPhotoPanel_Panel2_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles SplitPhotoPanel.Resize
+    Private Sub SplitPhotoPanel_Panel2_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles SplitPhotoPanel.Panel2.Resize
         SplitPhotoPanel.Panel2.AutoScrollPosition = New Point(0, 0)
         SplitPhotoPanel_Resize(sender, e)
     End Sub
@@ -470,6 +470,11 @@ Partial Public Class MainForm
             zoomWidth = CInt(zoomHeight / pic_ratio)
             zoomX = CInt(Pic.Width / 2 - zoomWidth / 2)
             zoomY = 0
+            ' A wider image fills the width instead and is centred vertically.
+            If zoomWidth > Pic.Width Then
+                zoomWidth = Pic.Width : zoomHeight = CInt(zoomWidth * pic_ratio)
+                zoomX = 0 : zoomY = CInt(Pic.Height / 2 - zoomHeight / 2)
+            End If
         ElseIf Pic.SizeMode = PictureBoxSizeMode.AutoSize Then
             zoomX = 0
             zoomY = 0
@@ -502,6 +507,7 @@ Partial Public Class MainForm
             ' Inflating by 3 px puts the dashed outline just outside the thumbnail.
             r1.Inflate(3, 3)
             gr1.DrawRectangle(p1, r1)
+            gr1.Dispose() : p1.Dispose()
         End With
     End Sub
     Public Sub Thumbnail_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
