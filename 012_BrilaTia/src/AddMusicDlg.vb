@@ -96,7 +96,8 @@ Public Class AddMusicDlg
     End Sub
 
     Private Sub AddMusicDlg_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-
+        ' Mono: the layout is fitted once more to the size the dialog is shown at.
+        AddMusicDlg_Resize(Me, e)
     End Sub
 
     Private Sub AudioEditor21_BlockOperation(ByVal sender As Object, ByVal e As AxMibeLix._IAudioEditor2Events_BlockOperationEvent) Handles AudioEditor22.BlockOperation

@@ -311,6 +311,7 @@ Public Class AudioTests
         Dim copied As Integer
         Dim addMusic As Action(Of Form) = Sub(d)
                                               Dim dlg As AddMusicDlg = d
+                                              Assert.True(dlg.ClientRectangle.Contains(dlg.OK_Button.Bounds), "OK is inside the dialog")
                                               Run(dlg, "Timer1_Tick", dlg.Timer1, EventArgs.Empty)
                                               Drag(dlg.AudioEditor22, dlg.AudioEditor22.Width \ 4, dlg.AudioEditor22.Width * 3 \ 4)
                                               copied = dlg.AudioEditor22.Position.EndSelect - dlg.AudioEditor22.Position.StartSelect
