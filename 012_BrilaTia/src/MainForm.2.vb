@@ -108,7 +108,7 @@ Partial Public Class MainForm
                 result = True
             Else
                 'check free edition counter
-                requestUrl = "http://" & s_LockerServer & "/mediastudio/userupdate.php?u=" & s_username & "&a=dfc&s=" & hash & "&t=" & sendto
+                requestUrl = "http://" & s_LockerServer & "/mediastudio/userupdate.php?u=" & s_username & "&a=dfc&s=" & hash & "&t=" & HttpUtility.UrlEncode(sendto)
                 reply = GetURL(requestUrl, "")
                 If reply.StartsWith("OK") Then
                     result = True
@@ -117,7 +117,7 @@ Partial Public Class MainForm
                 End If
             End If
             If result Then ' OK to send, lets check file size
-                requestUrl = "http://" & s_LockerServer & "/mediastudio/userupdate.php?u=" & s_username & "&a=spn&s=" & hash & "&t=" & sendto & "&p=" & iUserPlan
+                requestUrl = "http://" & s_LockerServer & "/mediastudio/userupdate.php?u=" & s_username & "&a=spn&s=" & hash & "&t=" & HttpUtility.UrlEncode(sendto) & "&p=" & iUserPlan
                 reply = GetURL(requestUrl, "")
                 If Not reply.StartsWith("OK") Then
                     result = False

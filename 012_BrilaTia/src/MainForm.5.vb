@@ -183,7 +183,7 @@ Inherits System.Windows.Forms.Form
         If HttpPost(s_LockerServer, sFilePath, "image/png", "1") Then
             setTitle("sending text message...")
             Try
-                Dim message As System.Net.HttpWebRequest = WebRequest.Create("http://" & s_LockerServer & "/mediastudio/sendtophone_pic.php?user=" & HttpUtility.UrlEncode(s_username) & "&phone=" & Me.cmbPhotoNum.Text & "&file=" & HttpUtility.UrlEncode(sPicBaseName) & ".jpg")
+                Dim message As System.Net.HttpWebRequest = WebRequest.Create("http://" & s_LockerServer & "/mediastudio/sendtophone_pic.php?user=" & HttpUtility.UrlEncode(s_username) & "&phone=" & HttpUtility.UrlEncode(Me.cmbPhotoNum.Text) & "&file=" & HttpUtility.UrlEncode(sPicBaseName) & ".jpg")
                 message.Method = "GET"
 
                 Dim resp As HttpWebResponse = CType(message.GetResponse(), HttpWebResponse)

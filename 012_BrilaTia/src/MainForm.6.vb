@@ -100,6 +100,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
+    ' The fast move buttons seek in their Click handlers alone, once a click; these two are not joined to MouseDown.
     Private Sub Button3_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         VideoPlayer1.Seek(VideoPlayer1.videoCurrentTime + 1000)
         VideoPlayer1.Refresh()
