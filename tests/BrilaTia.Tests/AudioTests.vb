@@ -125,6 +125,11 @@ Public Class AudioTests
         Assert.InRange(orange, (f.Canvas1.Width - 2 * scaleX) * 0.9, f.Canvas1.Width)
     End Sub
 
+    ''' <summary>A real key press (xdotool) sent to the form's window.</summary>
+    Private Sub SendKey(ByVal f As Form, ByVal key As String)
+        Process.Start(New ProcessStartInfo("xdotool", "key --window " & f.Handle.ToInt64() & " " & key) With {.UseShellExecute = False, .RedirectStandardError = True}).WaitForExit()
+    End Sub
+
     <Fact>
     Public Sub ArrowKeysOnTheSliderKeepMovingTheSelection()
         Dim f As MainForm = NewMainForm()
@@ -138,8 +143,7 @@ Public Class AudioTests
         AddHandler t.Tick, Sub()
                                If seen.Count < 4 - keys.Count Then seen.Add(Math.Round(f.AudioEditor21.Position.StartSelect / 8000, 2) & " " & GetField(f, "isPlaying"))
                                If keys.Count = 0 Then t.Stop() : messageLoop.ExitThread() : Return
-                               Dim xdotool As New ProcessStartInfo("xdotool", "key --window " & f.Handle.ToInt64() & " " & keys.Dequeue()) With {.UseShellExecute = False, .RedirectStandardError = True}
-                               Process.Start(xdotool).WaitForExit()
+                               SendKey(f, keys.Dequeue())
                            End Sub
         t.Start()
         Application.Run(messageLoop)
@@ -157,7 +161,7 @@ Public Class AudioTests
         AddHandler t.Tick, Sub()
                                ticks += 1
                                If ticks = 1 Then f.cmbRingtoneLength.Focus() : f.cmbRingtoneLength.SelectAll()
-                               If ticks = 2 Then Process.Start(New ProcessStartInfo("xdotool", "key --window " & f.Handle.ToInt64() & " 8") With {.UseShellExecute = False}).WaitForExit()
+                               If ticks = 2 Then SendKey(f, "8")
                                If ticks = 3 Then t.Stop() : messageLoop.ExitThread()
                            End Sub
         t.Start()

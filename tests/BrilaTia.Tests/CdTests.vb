@@ -18,7 +18,7 @@ Public Class CdTests
     ''' <summary>An answer that keeps the message box's text and presses OK.</summary>
     Private Function Keep(ByVal shown As List(Of String)) As Action(Of Form)
         Return Sub(d)
-                   shown.Add(d.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(d))
+                   shown.Add(BoxText(d))
                    d.DialogResult = DialogResult.OK
                End Sub
     End Function
