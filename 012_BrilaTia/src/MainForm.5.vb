@@ -599,6 +599,8 @@ Inherits System.Windows.Forms.Form
             Return s_clipName
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
+            ' No clip was made, so the send is cancelled as if by btnVideoCancel.
+            flagCancelled = True
             oVideo1.CloseFile()
             oVideo0.CloseFile()
 
