@@ -42,22 +42,22 @@ public sealed class IImageBoxEvents_SinkHelper : csXImage.IImageBoxEvents
   /// A callback can arrive right after Advise, before the provider assigns the delegate. So each
   /// callback checks for null and then does nothing.
   /// </summary>
-  public void OnMouseMove(short a, int b, int c)
+  public void OnMouseMove(short ShiftState, int X, int Y)
   {
     if (m_OnMouseMoveDelegate != null)
-      m_OnMouseMoveDelegate(a, b, c);
+      m_OnMouseMoveDelegate(ShiftState, X, Y);
   }
 
-  public void OnMouseUp(short a, short b, int c, int d)
+  public void OnMouseUp(short Button, short ShiftState, int X, int Y)
   {
     if (m_OnMouseUpDelegate != null)
-      m_OnMouseUpDelegate(a, b, c, d);
+      m_OnMouseUpDelegate(Button, ShiftState, X, Y);
   }
 
-  public void OnMouseDown(short a, short b, int c, int d)
+  public void OnMouseDown(short Button, short ShiftState, int X, int Y)
   {
     if (m_OnMouseDownDelegate != null)
-      m_OnMouseDownDelegate(a, b, c, d);
+      m_OnMouseDownDelegate(Button, ShiftState, X, Y);
   }
 
   public void OnClick()
