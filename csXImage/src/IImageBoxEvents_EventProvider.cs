@@ -33,11 +33,9 @@ internal sealed partial class IImageBoxEvents_EventProvider :
   /// </summary>
   private void Init()
   {
-    IConnectionPoint                pCP = null;
     // This is the interface ID of the event interface whose connection point is requested.
-    Guid                            tmp_guid = new Guid(0x62e57fc3, 0x1ccd, 0x11d7, 0x83, 0x44, 0x00, 0xc1, 0x26, 0x11, 0x73, 0xf0);
-    m_ConnectionPointContainer.FindConnectionPoint(ref tmp_guid, out pCP);
-    m_ConnectionPoint = (IConnectionPoint)pCP;
+    Guid tmp_guid = new Guid(0x62e57fc3, 0x1ccd, 0x11d7, 0x83, 0x44, 0x00, 0xc1, 0x26, 0x11, 0x73, 0xf0);
+    m_ConnectionPointContainer.FindConnectionPoint(ref tmp_guid, out m_ConnectionPoint);
     m_aEventSinkHelpers = new ArrayList();
   }
 
