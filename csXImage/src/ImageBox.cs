@@ -12,7 +12,7 @@ namespace csXImage
     {
     }
 
-    [ComEventInterface(typeof(IImageBoxEvents), typeof(IImageBoxEvents_EventProvider)), TypeLibType(16), ComVisible(false)]
+    [ComEventInterface(typeof(IImageBoxEvents), typeof(IImageBoxEvents_EventProvider)), TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
     public interface IImageBoxEvents_Event
     {
         event IImageBoxEvents_OnMouseMoveEventHandler OnMouseMove;

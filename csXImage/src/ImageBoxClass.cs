@@ -134,9 +134,9 @@ namespace csXImage
         /// Indexed property accessor pair. The getter and setter must keep the same DispId 0x73 so
         /// the Index argument addresses one keyword list.
         /// </summary>
-        [DispId(0x73), TypeLibFunc(0x400)][return: MarshalAs(UnmanagedType.BStr)]
+        [DispId(0x73), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)][return: MarshalAs(UnmanagedType.BStr)]
         public virtual extern string get_FFO_Keywords([In] int Index);
-        [DispId(0x73), TypeLibFunc(0x400)]
+        [DispId(0x73), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         public virtual extern void set_FFO_Keywords([In] int Index, [In, MarshalAs(UnmanagedType.BStr)] string Value);
         /// <summary>
         /// Returns an int, which callers can use to refer to the added keyword through the
@@ -158,9 +158,9 @@ namespace csXImage
         /// Supplemental category list. It follows the same Add, Insert, Delete, Clear and indexed
         /// get/set shape as the keyword list, under its own DispIds 0x79 to 0x7e.
         /// </summary>
-        [DispId(0x79), TypeLibFunc(0x400)][return: MarshalAs(UnmanagedType.BStr)]
+        [DispId(0x79), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)][return: MarshalAs(UnmanagedType.BStr)]
         public virtual extern string get_FFO_SuppCat([In] int Index);
-        [TypeLibFunc(0x400), DispId(0x79)]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable), DispId(0x79)]
         public virtual extern void set_FFO_SuppCat([In] int Index, [In, MarshalAs(UnmanagedType.BStr)] string Value);
         [DispId(0x7b)]
         public virtual extern int FFO_SuppCatAdd([In, MarshalAs(UnmanagedType.BStr)] string Cat);
@@ -194,11 +194,11 @@ namespace csXImage
         public virtual extern bool PostImage([In, MarshalAs(UnmanagedType.BStr)] string URL, [In, MarshalAs(UnmanagedType.BStr)] string FileName, [In, MarshalAs(UnmanagedType.BStr)] string FormVarName, [In] TxGraphicsFormat FileType);
         [DispId(0x9a)]
         public virtual extern void AddFormVar([In, MarshalAs(UnmanagedType.BStr)] string Name, [In, MarshalAs(UnmanagedType.BStr)] string Value);
-        [DispId(0x9b), TypeLibFunc(0x400)][return: MarshalAs(UnmanagedType.BStr)]
+        [DispId(0x9b), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)][return: MarshalAs(UnmanagedType.BStr)]
         public virtual extern string get_ExifValueByIndex([In] int Index);
-        [TypeLibFunc(0x400), DispId(0x9c)][return: MarshalAs(UnmanagedType.BStr)]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable), DispId(0x9c)][return: MarshalAs(UnmanagedType.BStr)]
         public virtual extern string get_ExifValueByName([In, MarshalAs(UnmanagedType.BStr)] string Name);
-        [TypeLibFunc(0x400), DispId(0x9d)][return: MarshalAs(UnmanagedType.BStr)]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable), DispId(0x9d)][return: MarshalAs(UnmanagedType.BStr)]
         public virtual extern string get_ExifName([In] int Index);
         [DispId(0x9e)]
         public virtual extern void ExifClear();
@@ -210,28 +210,28 @@ namespace csXImage
         public virtual extern void PointAdd([In] int X, [In] int Y);
         [DispId(0xa4)]
         public virtual extern void Polygon();
-        [TypeLibFunc(0x400), DispId(0xa5)]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable), DispId(0xa5)]
         public virtual extern int get_TextWidth([In, MarshalAs(UnmanagedType.BStr)] string TextString);
-        [DispId(0xa6), TypeLibFunc(0x400)]
+        [DispId(0xa6), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         public virtual extern int get_TextHeight([In, MarshalAs(UnmanagedType.BStr)] string TextString);
         [DispId(0xa9)]
         public virtual extern bool AutoScale();
         /// <summary>
         /// ImageCount is a read-only indexed property keyed by file name, not by an integer index.
         /// </summary>
-        [TypeLibFunc(0x400), DispId(0xab)]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable), DispId(0xab)]
         public virtual extern int get_ImageCount([In, MarshalAs(UnmanagedType.BStr)] string FileName);
         [DispId(0xae)]
         public virtual extern void OverwriteMetaData([In, MarshalAs(UnmanagedType.BStr)] string FileName);
         [DispId(0xaf)]
         public virtual extern void Acquire();
-        [DispId(0xb1), TypeLibFunc(0x400)][return: MarshalAs(UnmanagedType.BStr)]
+        [DispId(0xb1), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)][return: MarshalAs(UnmanagedType.BStr)]
         public virtual extern string get_TwainDeviceName([In] int Index);
         [DispId(180)]
         public virtual extern void SelectTwainDevice();
-        [DispId(0xb7), TypeLibFunc(0x400)]
+        [DispId(0xb7), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         public virtual extern bool get_TwainUnitsAllowed([In] TxTwainUnits UnitType);
-        [TypeLibFunc(0x400), DispId(0xb9)]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable), DispId(0xb9)]
         public virtual extern bool get_TwainPixelTypeAllowed([In] TxPixelType PixType);
         /// <summary>
         /// Layout is given as four doubles in the order Left, Right, Top, Bottom. Note this is not
