@@ -59,13 +59,13 @@ namespace SelnoBex
         /// Every callback copies none of its arguments and only forwards them; an exception thrown
         /// by a handler propagates back to the control that raised the event.
         /// </summary>
-        public void OnDblClick(int button, int shift, int x, int y)
+        public void OnDblClick(int button, int x, int y, int shift)
         {
             // A null check is needed because an event with no subscriber leaves its field null,
             // and invoking it would throw.
             if (this.m_OnDblClickDelegate != null)
             {
-                this.m_OnDblClickDelegate(button, shift, x, y);
+                this.m_OnDblClickDelegate(button, x, y, shift);
             }
         }
 
@@ -117,30 +117,30 @@ namespace SelnoBex
             }
         }
 
-        public void OnMouseDown(int button, int shift, int x, int y)
+        public void OnMouseDown(int button, int x, int y, int shift)
         {
             if (this.m_OnMouseDownDelegate != null)
             {
-                this.m_OnMouseDownDelegate(button, shift, x, y);
+                this.m_OnMouseDownDelegate(button, x, y, shift);
             }
         }
 
         /// <summary>
-        /// Unlike the other mouse events, the control passes no shift state on a move.
+        /// Unlike the other mouse events, the control passes no button on a move.
         /// </summary>
-        public void OnMouseMove(int button, int x, int y)
+        public void OnMouseMove(int x, int y, int shift)
         {
             if (this.m_OnMouseMoveDelegate != null)
             {
-                this.m_OnMouseMoveDelegate(button, x, y);
+                this.m_OnMouseMoveDelegate(x, y, shift);
             }
         }
 
-        public void OnMouseUp(int button, int shift, int x, int y)
+        public void OnMouseUp(int button, int x, int y, int shift)
         {
             if (this.m_OnMouseUpDelegate != null)
             {
-                this.m_OnMouseUpDelegate(button, shift, x, y);
+                this.m_OnMouseUpDelegate(button, x, y, shift);
             }
         }
 
@@ -160,11 +160,11 @@ namespace SelnoBex
             }
         }
 
-        public void OnTimer(int timerValue)
+        public void OnTimer(int nCurrentPercent)
         {
             if (this.m_OnTimerDelegate != null)
             {
-                this.m_OnTimerDelegate(timerValue);
+                this.m_OnTimerDelegate(nCurrentPercent);
             }
         }
     }
