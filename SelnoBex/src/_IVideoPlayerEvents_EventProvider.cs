@@ -53,7 +53,7 @@ namespace SelnoBex {
             // A failing HRESULT from FindConnectionPoint surfaces as an exception. In that case
             // neither field has changed yet, so the next Add repeats the lookup.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref tempGUID, out tempConnectionPoint);
-            this.m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(tempConnectionPoint));
+            this.m_ConnectionPoint = tempConnectionPoint;
             // A fresh list on each Init, so helpers tied to a released connection point are never
             // carried over.
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
