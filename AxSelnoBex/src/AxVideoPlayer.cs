@@ -78,7 +78,7 @@ namespace AxSelnoBex
                 }
                 // The value is read from the control on every access and not cached, so two reads
                 // can differ while media plays.
-                return ((int)(ocx.playerStatus));
+                return ocx.playerStatus;
             }
         }
 
@@ -143,7 +143,7 @@ namespace AxSelnoBex
                 {
                     throw new AxHost.InvalidActiveXStateException("playerPreviewType", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
-                return ((int)(ocx.playerPreviewType));
+                return ocx.playerPreviewType;
             }
             set
             {
@@ -260,7 +260,7 @@ namespace AxSelnoBex
                 {
                     throw new AxHost.InvalidActiveXStateException("videoDuration", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
-                return ((int)(ocx.videoDuration));
+                return ocx.videoDuration;
             }
         }
 
@@ -275,7 +275,7 @@ namespace AxSelnoBex
                 {
                     throw new AxHost.InvalidActiveXStateException("videoBitrate", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
-                return ((int)(ocx.videoBitrate));
+                return ocx.videoBitrate;
             }
         }
 
@@ -290,7 +290,7 @@ namespace AxSelnoBex
                 {
                     throw new AxHost.InvalidActiveXStateException("videoFramesCount", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
-                return ((int)(ocx.videoFramesCount));
+                return ocx.videoFramesCount;
             }
         }
 
@@ -305,7 +305,7 @@ namespace AxSelnoBex
                     throw new AxHost.InvalidActiveXStateException("videoCurrentTime", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 // Each read asks the control again, so the value moves while playback runs.
-                return ((int)(ocx.videoCurrentTime));
+                return ocx.videoCurrentTime;
             }
         }
 
@@ -320,7 +320,7 @@ namespace AxSelnoBex
                     throw new AxHost.InvalidActiveXStateException("videoCurrentFrame", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 // Each read asks the control again, so the value moves while playback runs.
-                return ((int)(ocx.videoCurrentFrame));
+                return ocx.videoCurrentFrame;
             }
         }
 
@@ -395,7 +395,7 @@ namespace AxSelnoBex
                 {
                     throw new AxHost.InvalidActiveXStateException("audioDuration", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
-                return ((int)(ocx.audioDuration));
+                return ocx.audioDuration;
             }
         }
 
@@ -410,7 +410,7 @@ namespace AxSelnoBex
                     throw new AxHost.InvalidActiveXStateException("audioCurrentTime", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 // Each read asks the control again, so the value moves while playback runs.
-                return ((int)(ocx.audioCurrentTime));
+                return ocx.audioCurrentTime;
             }
         }
 
