@@ -579,9 +579,7 @@ namespace AxSelnoBex
             {
                 throw new AxHost.InvalidActiveXStateException("IsAudioVBR", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            var p0 = ocx.IsAudioVBR();
-            var returnValue = p0;
-            return returnValue;
+            return ocx.IsAudioVBR();
         }
 
         /// <include file='doc\AxVideoPlayer.uex' path='docs/doc[@for="AxVideoPlayer.Refresh"]/*' />
