@@ -51,11 +51,11 @@ namespace IxviNex
         /// <summary>
         /// Forwards the three event arguments to the handler unchanged and in the same order.
         /// </summary>
-        public void QCPCreated(string a, Int32 b, Int32 c)
+        public void QCPCreated(string filename, Int32 duration, Int32 size)
         {
             if (m_QCPCreatedDelegate != null) 
             { 
-                m_QCPCreatedDelegate(a,b,c);
+                m_QCPCreatedDelegate(filename,duration,size);
             } 
             return;
         }
@@ -64,20 +64,20 @@ namespace IxviNex
         /// The Int16 and string are passed through as received; this class neither checks nor maps
         /// the code.
         /// </summary>
-        public void QCPError(Int16 a, string b)
+        public void QCPError(Int16 errorcode, string errorstring)
         {
             if (m_QCPErrorDelegate != null) 
             { 
-                m_QCPErrorDelegate(a,b);
+                m_QCPErrorDelegate(errorcode,errorstring);
             } 
             return;
         }
 
-        public void MailError(Int16 a, string b)
+        public void MailError(Int16 code, string description)
         {
             if (m_MailErrorDelegate != null) 
             { 
-                m_MailErrorDelegate(a,b);
+                m_MailErrorDelegate(code,description);
             } 
             return;
         }
