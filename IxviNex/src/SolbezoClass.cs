@@ -136,14 +136,14 @@ namespace IxviNex
         /// Per the parameter order, these settings come before the Poczta and Poczt calls, which
         /// take only sender, recipient, subject, message and, for Poczt, an attachment.
         /// </summary>
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0x10)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(16)]
         public virtual extern void ParametryPoczty([MarshalAs(UnmanagedType.BStr)] string gdzie, [MarshalAs(UnmanagedType.BStr)] string kto, [MarshalAs(UnmanagedType.BStr)] string haslo, bool trzeba);
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0x11)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(17)]
         public virtual extern void Poczta([MarshalAs(UnmanagedType.BStr)] string od_name, [MarshalAs(UnmanagedType.BStr)] string od_address, [MarshalAs(UnmanagedType.BStr)] string do_name, [MarshalAs(UnmanagedType.BStr)] string do_address, [MarshalAs(UnmanagedType.BStr)] string subject, [MarshalAs(UnmanagedType.BStr)] string message);
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0x12)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(18)]
         [return: MarshalAs(UnmanagedType.BStr)]
         public virtual extern string enc([MarshalAs(UnmanagedType.BStr)] string param);
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0x13)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(19)]
         [return: MarshalAs(UnmanagedType.BStr)]
         public virtual extern string dec([MarshalAs(UnmanagedType.BStr)] string param);
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(20)]
@@ -151,20 +151,20 @@ namespace IxviNex
         /// <summary>
         /// freq, bits and channels are Int16, so values above 32767 cannot be passed.
         /// </summary>
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0x15)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(21)]
         public virtual extern void CvWav([MarshalAs(UnmanagedType.BStr)] string wavin, [MarshalAs(UnmanagedType.BStr)] string wavout, short freq, short bits, short channels);
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0x16)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(22)]
         public virtual extern float GetWaveLength([MarshalAs(UnmanagedType.BStr)] string filename);
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0x17)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(23)]
         [return: MarshalAs(UnmanagedType.BStr)]
         public virtual extern string HttpSendFile([MarshalAs(UnmanagedType.BStr)] string sendtourl, [MarshalAs(UnmanagedType.BStr)] string filename);
         /// <summary>
         /// Returns an int, whereas GetURLContent returns the content as a string; this overload is
         /// given a localresource argument as well.
         /// </summary>
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0x18)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(24)]
         public virtual extern int GetURLContentB([MarshalAs(UnmanagedType.BStr)] string urladdress, [MarshalAs(UnmanagedType.BStr)] string localresource);
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0x19)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(25)]
         public virtual extern void Poczt([MarshalAs(UnmanagedType.BStr)] string od_name, [MarshalAs(UnmanagedType.BStr)] string od_address, [MarshalAs(UnmanagedType.BStr)] string do_name, [MarshalAs(UnmanagedType.BStr)] string do_address, [MarshalAs(UnmanagedType.BStr)] string subject, [MarshalAs(UnmanagedType.BStr)] string message, [MarshalAs(UnmanagedType.BStr)] string attach);
         /// <summary>
         /// DispId -552 is the standard DISPID_ABOUTBOX, the id containers use to show a control's
