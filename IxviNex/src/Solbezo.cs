@@ -7,7 +7,7 @@ namespace IxviNex
     {
     }
 
-    [ComEventInterface(typeof(_DSolbezoEvents), typeof(_DSolbezoEvents_EventProvider)), TypeLibType(16), ComVisible(false)]
+    [ComEventInterface(typeof(_DSolbezoEvents), typeof(_DSolbezoEvents_EventProvider)), TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
     public interface _DSolbezoEvents_Event
     {
         event _DSolbezoEvents_PlayCompletedEventHandler PlayCompleted;
