@@ -133,7 +133,7 @@ namespace IxviNex
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(15)]
         public virtual extern void StopServer();
         /// <summary>
-        /// Per the parameter order, these settings come before the Poczta and Poczt calls, which
+        /// The mail settings are given here, not to the Poczta and Poczt calls, which
         /// take only sender, recipient, subject, message and, for Poczt, an attachment.
         /// </summary>
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(16)]
@@ -159,7 +159,7 @@ namespace IxviNex
         [return: MarshalAs(UnmanagedType.BStr)]
         public virtual extern string HttpSendFile([MarshalAs(UnmanagedType.BStr)] string sendtourl, [MarshalAs(UnmanagedType.BStr)] string filename);
         /// <summary>
-        /// Returns an int, whereas GetURLContent returns the content as a string; this overload is
+        /// Returns an int, whereas GetURLContent returns the content as a string; this method is
         /// given a localresource argument as well.
         /// </summary>
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(24)]
