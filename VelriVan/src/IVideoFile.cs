@@ -20,13 +20,13 @@ namespace VelriVan
         /// The short is passed by reference so the handler can write a value back to the component;
         /// with no delegate attached it is returned unchanged.
         /// </summary>
-        public void ParsingVideoFile(int a, ref short b)
+        public void ParsingVideoFile(int Percent, ref short Cancel)
         {
             if (m_ParsingVideoFileDelegate != null)
             {
                 // Invoked on a copy-free field read, so a handler detached on another thread
                 // between the null test and this call can still run once.
-                m_ParsingVideoFileDelegate.Invoke(a, ref b);
+                m_ParsingVideoFileDelegate.Invoke(Percent, ref Cancel);
                 return;
             }
 
