@@ -113,7 +113,7 @@ namespace VelriVan
         /// BitsPerSample defaults to 16 when a late-bound caller omits it.
         /// </summary>
         [DispId(50)]
-        void SetAVIAudioFormatPCM(int Frequency, int Channels, [In, Optional, DefaultParameterValue(16)] int @BitsPerSample);
+        void SetAVIAudioFormatPCM(int Frequency, int Channels, [In, Optional, DefaultParameterValue(16)] int BitsPerSample);
         [DispId(51)]
         void SetAVIAudioFormatADPCM(int Frequency, int Channels);
         [DispId(52)]
@@ -179,7 +179,7 @@ namespace VelriVan
         int GetRMProfileCount();
         [DispId(93)]
         [return: MarshalAs(UnmanagedType.BStr)]
-        string GetRMProfileName([In, Optional, DefaultParameterValue(0)] int @nProfile);
+        string GetRMProfileName([In, Optional, DefaultParameterValue(0)] int nProfile);
 
         [DispId(100)]
         bool IsAVIFileAvailable();
