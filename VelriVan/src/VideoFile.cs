@@ -10,7 +10,7 @@ namespace VelriVan
     {
     }
 
-    [ComEventInterface(typeof(_IVideoFileEvents), typeof(_IVideoFileEvents_EventProvider)), TypeLibType(16), ComVisible(false)]
+    [ComEventInterface(typeof(_IVideoFileEvents), typeof(_IVideoFileEvents_EventProvider)), TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
     public interface _IVideoFileEvents_Event
     {
         event _IVideoFileEvents_ParsingVideoFileEventHandler ParsingVideoFile;
