@@ -24,8 +24,6 @@ namespace VelriVan
         {
             if (m_ParsingVideoFileDelegate != null)
             {
-                // Invoked on a copy-free field read, so a handler detached on another thread
-                // between the null test and this call can still run once.
                 m_ParsingVideoFileDelegate.Invoke(Percent, ref Cancel);
                 return;
             }
@@ -61,7 +59,7 @@ namespace VelriVan
         System.Array ReadVideo();
         /// <summary>
         /// Fills a caller buffer through a reference to its first byte, so the buffer must already
-        /// hold a whole frame in the format set by SetVideoArrayFormat.
+        /// have room for a whole frame in the format set by SetVideoArrayFormat.
         /// </summary>
         [DispId(7)]
         bool ReadVideoFast([In] ref byte pVideo);

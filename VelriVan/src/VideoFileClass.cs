@@ -24,7 +24,7 @@ namespace VelriVan {
         public virtual extern int OpenFile([global::System.Runtime.InteropServices.InAttribute()] [global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.BStr)] string fileName);
         
         /// <summary>
-        /// fileType is a plain int chosen by the native component. No enum on the managed side
+        /// fileType is a plain int whose meaning the native component sets. No enum on the managed side
         /// restricts it.
         /// </summary>
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
