@@ -28,27 +28,27 @@ namespace EvsaTor
         /// Each handler checks for a null delegate first, so an event with no subscriber is dropped
         /// instead of throwing back into the COM caller.
         /// </summary>
-        public void OnKeyDown(int a, int b)
+        public void OnKeyDown(int keyCode, int shift)
         {
             if (this.m_OnKeyDownDelegate != null)
             {
-                this.m_OnKeyDownDelegate(a, b);
+                this.m_OnKeyDownDelegate(keyCode, shift);
             }
         }
 
-        public void OnKeyUp(int a, int b)
+        public void OnKeyUp(int keyCode, int shift)
         {
             if (this.m_OnKeyUpDelegate != null)
             {
-                this.m_OnKeyUpDelegate(a, b);
+                this.m_OnKeyUpDelegate(keyCode, shift);
             }
         }
 
-        public void OnKeyPress(int a)
+        public void OnKeyPress(int keyCode)
         {
             if (this.m_OnKeyPressDelegate != null)
             {
-                this.m_OnKeyPressDelegate(a);
+                this.m_OnKeyPressDelegate(keyCode);
             }
         }
 
@@ -56,19 +56,19 @@ namespace EvsaTor
         /// The arguments arrive in the interface's order: Button, X, Y, Shift. They are passed
         /// through unchanged, so swapping them here would swap them for every subscriber.
         /// </summary>
-        public void OnMouseDown(int a, int b, int c, int d)
+        public void OnMouseDown(int button, int x, int y, int shift)
         {
             if (this.m_OnMouseDownDelegate != null)
             {
-                this.m_OnMouseDownDelegate(a, b, c, d);
+                this.m_OnMouseDownDelegate(button, x, y, shift);
             }
         }
 
-        public void OnMouseUp(int a, int b, int c, int d)
+        public void OnMouseUp(int button, int x, int y, int shift)
         {
             if (this.m_OnMouseUpDelegate != null)
             {
-                this.m_OnMouseUpDelegate(a, b, c, d);
+                this.m_OnMouseUpDelegate(button, x, y, shift);
             }
         }
 
@@ -76,19 +76,19 @@ namespace EvsaTor
         /// Mouse move carries no button argument, so its order is X, Y, Shift, one shorter than the
         /// other mouse events.
         /// </summary>
-        public void OnMouseMove(int a, int b, int c)
+        public void OnMouseMove(int x, int y, int shift)
         {
             if (this.m_OnMouseMoveDelegate != null)
             {
-                this.m_OnMouseMoveDelegate(a, b, c);
+                this.m_OnMouseMoveDelegate(x, y, shift);
             }
         }
 
-        public void OnDblClick(int a, int b, int c, int d)
+        public void OnDblClick(int button, int x, int y, int shift)
         {
             if (this.m_OnDblClickDelegate != null)
             {
-                this.m_OnDblClickDelegate(a, b, c, d);
+                this.m_OnDblClickDelegate(button, x, y, shift);
             }
         }
 
