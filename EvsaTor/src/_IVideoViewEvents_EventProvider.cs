@@ -28,12 +28,10 @@ namespace EvsaTor {
     /// point once someone listens.
     /// </summary>
     private void Init() {
-      ComTypes.IConnectionPoint pCp = null;
       // Interface ID of the _IVideoViewEvents source interface, passed to FindConnectionPoint to
       // select that interface's connection point.
       Guid IID__IVideoViewEvents = new Guid(new byte[] { 0xe4, 0xae, 0x9e, 0x54, 0xb9, 0x35, 0xc0, 0x4d, 0x97, 0x1f, 0x00, 0xd6, 0x9b, 0x99, 0x14, 0xf0 });
-      m_ConnectionPointContainer.FindConnectionPoint(ref IID__IVideoViewEvents, out pCp);
-      m_ConnectionPoint = (ComTypes.IConnectionPoint)pCp;
+      m_ConnectionPointContainer.FindConnectionPoint(ref IID__IVideoViewEvents, out m_ConnectionPoint);
 
       // Created together with the connection point, so the two are set and cleared as a pair.
       m_aEventSinkHelpers = new System.Collections.ArrayList();
