@@ -378,9 +378,9 @@ namespace EvsaTor {
     /// <summary>
     /// No COM call happens here; the connection point is looked up on the first subscription.
     /// </summary>
-    public _IVideoViewEvents_EventProvider(Object obj)
+    public _IVideoViewEvents_EventProvider(Object container)
     {
-      m_ConnectionPointContainer = (ComTypes.IConnectionPointContainer)obj;
+      m_ConnectionPointContainer = (ComTypes.IConnectionPointContainer)container;
     }
     public void Dispose()
     {
