@@ -384,8 +384,8 @@ namespace EvsaTor {
     }
     public void Dispose()
     {
-      // Runs the type's Finalize method through reflection. SuppressFinalize then stops the
-      // garbage collector from running it a second time.
+      // This class declares no finalizer, so the Finalize found here is Object's, which does
+      // nothing, and SuppressFinalize has no finalizer to suppress.
       GetType().GetMethod("Finalize", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(this, null);
       GC.SuppressFinalize(this);
     }
