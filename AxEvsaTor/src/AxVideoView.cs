@@ -325,8 +325,7 @@ namespace AxEvsaTor
             {
                 throw new AxHost.InvalidActiveXStateException("IsStarted", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.IsStarted();
-            return retVal;
+            return this.ocx.IsStarted();
         }
         
         /// <summary>
