@@ -387,7 +387,7 @@ namespace AxEvsaTor
         
         /// <summary>
         /// AxHost calls this once the COM control exists. If the cast fails, ocx stays null, and
-        /// every property and method below then throws InvalidActiveXStateException instead of
+        /// the methods and video properties above then throw InvalidActiveXStateException instead of
         /// reaching the control.
         /// </summary>
         protected override void AttachInterfaces()
