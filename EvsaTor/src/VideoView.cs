@@ -7,7 +7,7 @@ namespace EvsaTor
     {
     }
 
-    [ComEventInterface(typeof(_IVideoViewEvents), typeof(_IVideoViewEvents_EventProvider)), TypeLibType(16), ComVisible(false)]
+    [ComEventInterface(typeof(_IVideoViewEvents), typeof(_IVideoViewEvents_EventProvider)), TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
     public interface _IVideoViewEvents_Event
     {
         event _IVideoViewEvents_OnKeyDownEventHandler OnKeyDown;
