@@ -33,24 +33,24 @@ namespace JalviZa
         /// The block arrives as a ref to its first byte plus an int, not as an array, so the
         /// handler gets the reference exactly as the component passed it and no copy is made here.
         /// </summary>
-        public void OnAudioBlock(ref byte a, int b)
+        public void OnAudioBlock(ref byte pData, int Size)
         {
             if ((this.m_OnAudioBlockDelegate != null))
             {
                 // The handler runs on the thread the component raises the event on, and any
                 // exception it throws goes back out through this interop call.
-                this.m_OnAudioBlockDelegate(ref a, b);
+                this.m_OnAudioBlockDelegate(ref pData, Size);
                 // Every method follows the same shape: invoke the handler if one is set, then
                 // return; with no handler the method is a no-op.
                 return;
             }
         }
 
-        public void OnVideoBlock(ref byte a, int b)
+        public void OnVideoBlock(ref byte pData, int Size)
         {
             if ((this.m_OnVideoBlockDelegate != null))
             {
-                this.m_OnVideoBlockDelegate(ref a, b);
+                this.m_OnVideoBlockDelegate(ref pData, Size);
                 return;
             }
         }
@@ -64,11 +64,11 @@ namespace JalviZa
             }
         }
 
-        public void OnEncodeBlock(double a)
+        public void OnEncodeBlock(double fps)
         {
             if ((this.m_OnEncodeBlockDelegate != null))
             {
-                this.m_OnEncodeBlockDelegate(a);
+                this.m_OnEncodeBlockDelegate(fps);
                 return;
             }
         }
@@ -116,38 +116,38 @@ namespace JalviZa
         /// The int and string are passed to the handler unchanged; a null string is forwarded as
         /// null.
         /// </summary>
-        public void DeviceStatusEvent(int a, string b)
+        public void DeviceStatusEvent(int statusCode, string statusDescription)
         {
             if ((this.m_DeviceStatusEventDelegate != null))
             {
-                this.m_DeviceStatusEventDelegate(a, b);
+                this.m_DeviceStatusEventDelegate(statusCode, statusDescription);
                 return;
             }
         }
 
-        public void FpsEvent(double a)
+        public void FpsEvent(double fps)
         {
             if ((this.m_FpsEventDelegate != null))
             {
-                this.m_FpsEventDelegate(a);
+                this.m_FpsEventDelegate(fps);
                 return;
             }
         }
 
-        public void KeyDown(int a, int b)
+        public void KeyDown(int KeyCode, int Shift)
         {
             if ((this.m_KeyDownDelegate != null))
             {
-                this.m_KeyDownDelegate(a, b);
+                this.m_KeyDownDelegate(KeyCode, Shift);
                 return;
             }
         }
 
-        public void KeyUp(int a, int b)
+        public void KeyUp(int KeyCode, int Shift)
         {
             if ((this.m_KeyUpDelegate != null))
             {
-                this.m_KeyUpDelegate(a, b);
+                this.m_KeyUpDelegate(KeyCode, Shift);
                 return;
             }
         }
@@ -156,20 +156,20 @@ namespace JalviZa
         /// All four ints are passed to the handler in the order received; MouseUp and MouseMove
         /// forward theirs the same way.
         /// </summary>
-        public void MouseDown(int a, int b, int c, int d)
+        public void MouseDown(int button, int Shift, int x, int y)
         {
             if ((this.m_MouseDownDelegate != null))
             {
-                this.m_MouseDownDelegate(a, b, c, d);
+                this.m_MouseDownDelegate(button, Shift, x, y);
                 return;
             }
         }
 
-        public void MouseUp(int a, int b, int c, int d)
+        public void MouseUp(int button, int Shift, int x, int y)
         {
             if ((this.m_MouseUpDelegate != null))
             {
-                this.m_MouseUpDelegate(a, b, c, d);
+                this.m_MouseUpDelegate(button, Shift, x, y);
                 return;
             }
         }
@@ -187,11 +187,11 @@ namespace JalviZa
             }
         }
 
-        public void MouseMove(int a, int b, int c, int d)
+        public void MouseMove(int button, int Shift, int x, int y)
         {
             if ((this.m_MouseMoveDelegate != null))
             {
-                this.m_MouseMoveDelegate(a, b, c, d);
+                this.m_MouseMoveDelegate(button, Shift, x, y);
                 return;
             }
         }
