@@ -32,7 +32,7 @@ namespace JalviZa
             // If the container does not expose this event interface, this call fails and no
             // handler is attached.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref guid, out point);
-            this.m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)point;
+            this.m_ConnectionPoint = point;
             // Created only after the connection point is found, so a failed lookup leaves both
             // fields null and the next add retries.
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
@@ -331,7 +331,7 @@ namespace JalviZa
             // Fails if the container does not offer this event interface. The fields then stay
             // null and no handler is attached.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref guid, out point);
-            this.m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)point;
+            this.m_ConnectionPoint = point;
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
 

@@ -4,7 +4,7 @@ namespace JalviZa {
     /// capture component. Every member is an InternalCall stub, so calls go straight to the COM
     /// object and argument layout must match the type library exactly.
     /// </summary>
-    [System.Runtime.InteropServices.ComImport, System.Runtime.InteropServices.ComConversionLoss, System.Runtime.InteropServices.Guid("1e9b3144-77b9-490d-b005-e1fc80c48e4f"), System.Runtime.InteropServices.TypeLibType((short)(4288))]
+    [System.Runtime.InteropServices.ComImport, System.Runtime.InteropServices.ComConversionLoss, System.Runtime.InteropServices.Guid("1e9b3144-77b9-490d-b005-e1fc80c48e4f"), System.Runtime.InteropServices.TypeLibType(4288)]
     public interface IMediaEventConnector {
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall), System.Runtime.InteropServices.DispId(1)]
         void RaiseEvent([System.Runtime.InteropServices.In] ref byte pData, [System.Runtime.InteropServices.In] int Size, [System.Runtime.InteropServices.In] int nType);
@@ -30,7 +30,7 @@ namespace JalviZa {
     /// DefaultMember names Register, so a default-member call on this interface through late
     /// binding dispatches to Register.
     /// </summary>
-    [System.Runtime.InteropServices.ComImport, System.Reflection.DefaultMember("Register"), System.Runtime.InteropServices.Guid("4F3B2976-C789-41D9-91B7-3AA601E0B072"), System.Runtime.InteropServices.TypeLibType((short)(4288))]
+    [System.Runtime.InteropServices.ComImport, System.Reflection.DefaultMember("Register"), System.Runtime.InteropServices.Guid("4F3B2976-C789-41D9-91B7-3AA601E0B072"), System.Runtime.InteropServices.TypeLibType(4288)]
     public interface IVideoDxCapture {
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall), System.Runtime.InteropServices.DispId(0)]
         void Register([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] string Name, [System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] string Password);
@@ -56,7 +56,7 @@ namespace JalviZa {
         void GetVideoArray(out System.Array videoArray);
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall), System.Runtime.InteropServices.DispId(15)]
         void GetAudioArray(out System.Array audioArray);
-        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall), System.Runtime.InteropServices.DispId(16), System.Runtime.InteropServices.TypeLibFunc((short)(64))]
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall), System.Runtime.InteropServices.DispId(16), System.Runtime.InteropServices.TypeLibFunc(System.Runtime.InteropServices.TypeLibFuncFlags.FHidden)]
         void _OnTimer();
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall), System.Runtime.InteropServices.DispId(17)]
         void SetAdditionalParam([System.Runtime.InteropServices.In, System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] string ParamName, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct)] object ParamValue);
@@ -182,7 +182,7 @@ namespace JalviZa {
     /// COM coclass wrapper for the event connector. ClassInterface 0 means no class interface is
     /// generated, so callers reach members only through the implemented interfaces.
     /// </summary>
-    [System.Runtime.InteropServices.ClassInterface((short)0), System.Runtime.InteropServices.Guid("913226A2-A42B-468A-AD3F-89604756D123"), System.Runtime.InteropServices.TypeLibType((short)2), System.Runtime.InteropServices.ComSourceInterfaces("JalviZa._IMediaEventConnectorEvents\0\0")]
+    [System.Runtime.InteropServices.ClassInterface(System.Runtime.InteropServices.ClassInterfaceType.None), System.Runtime.InteropServices.Guid("913226A2-A42B-468A-AD3F-89604756D123"), System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate), System.Runtime.InteropServices.ComSourceInterfaces("JalviZa._IMediaEventConnectorEvents\0\0")]
     [System.Runtime.InteropServices.ComImport]
     public class MediaEventConnectorClass : IMediaEventConnector, MediaEventConnector, _IMediaEventConnectorEvents_Event {
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall), System.Runtime.InteropServices.DispId(1)]
