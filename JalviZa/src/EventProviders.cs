@@ -130,8 +130,8 @@ namespace JalviZa
         }
 
         /// <summary>
-        /// Runs the finalizer's teardown now, then suppresses the finalizer so the runtime does not
-        /// run it a second time.
+        /// Runs Finalize now: every sink is unadvised and the connection point released. Finalize
+        /// is a plain private method here, not a finalizer, so nothing else runs it.
         /// </summary>
         public void Dispose()
         {
@@ -497,8 +497,8 @@ namespace JalviZa
         }
 
         /// <summary>
-        /// The explicit teardown runs first, and the finalizer is then suppressed so it does not
-        /// repeat.
+        /// Same teardown as the media connector provider's Dispose, through the private Finalize
+        /// method, which the runtime never calls on its own.
         /// </summary>
         public void Dispose()
         {

@@ -23,9 +23,8 @@ namespace JalviZa
         public _IMediaEventConnectorEvents_OnEncodeBlockEventHandler m_OnEncodeBlockDelegate;
 
         /// <summary>
-        /// Starts at zero; the helper code shown never sets it again. It is a public field, so
-        /// whatever code wires the sink to the component's connection point can store its
-        /// connection cookie here.
+        /// Starts at zero; the event provider stores here the cookie that Advise returned, and
+        /// passes it back to Unadvise when the handler is removed.
         /// </summary>
         public int m_dwCookie;
 
