@@ -58,7 +58,7 @@ namespace MibeLix
             this.m_ChangeMarkerDelegate = null;
         }
 
-        public void BlockOperation(short a)
+        public void BlockOperation(short percent)
         {
             // An event with no handler attached is ignored rather than raising a
             // NullReferenceException back into the control.
@@ -66,15 +66,15 @@ namespace MibeLix
             {
                 // The handler runs synchronously on the thread the control raised the event on.
                 // Any exception it throws propagates back to the caller.
-                this.m_BlockOperationDelegate(a);
+                this.m_BlockOperationDelegate(percent);
             }
         }
 
-        public void ChangeMarker(int a)
+        public void ChangeMarker(int num)
         {
             if (this.m_ChangeMarkerDelegate != null)
             {
-                this.m_ChangeMarkerDelegate(a);
+                this.m_ChangeMarkerDelegate(num);
             }
         }
 
@@ -118,19 +118,19 @@ namespace MibeLix
             }
         }
 
-        public void GainChange(int a)
+        public void GainChange(int newVolume)
         {
             if (this.m_GainChangeDelegate != null)
             {
-                this.m_GainChangeDelegate(a);
+                this.m_GainChangeDelegate(newVolume);
             }
         }
 
-        public void MarkerClick(int a)
+        public void MarkerClick(int num)
         {
             if (this.m_MarkerClickDelegate != null)
             {
-                this.m_MarkerClickDelegate(a);
+                this.m_MarkerClickDelegate(num);
             }
         }
 
@@ -138,11 +138,11 @@ namespace MibeLix
         /// Both values go to the handler unchanged, in the same order, with no scaling or range
         /// check.
         /// </summary>
-        public void Meter(int a, int b)
+        public void Meter(int levelLeft, int levelRight)
         {
             if (this.m_MeterDelegate != null)
             {
-                this.m_MeterDelegate(a, b);
+                this.m_MeterDelegate(levelLeft, levelRight);
             }
         }
 
@@ -150,11 +150,11 @@ namespace MibeLix
         /// The two int and two short arguments pass through unchanged and in order. MouseMove and
         /// MouseUp forward their arguments the same way.
         /// </summary>
-        public void MouseDown(int a, int b, short c, short d)
+        public void MouseDown(int button, int shift, short x, short y)
         {
             if (this.m_MouseDownDelegate != null)
             {
-                this.m_MouseDownDelegate(a, b, c, d);
+                this.m_MouseDownDelegate(button, shift, x, y);
             }
         }
 
@@ -162,27 +162,27 @@ namespace MibeLix
         /// Mouse moves can arrive often, so any work done by this handler is repeated on every
         /// move.
         /// </summary>
-        public void MouseMove(int a, int b, short c, short d)
+        public void MouseMove(int button, int shift, short x, short y)
         {
             if (this.m_MouseMoveDelegate != null)
             {
-                this.m_MouseMoveDelegate(a, b, c, d);
+                this.m_MouseMoveDelegate(button, shift, x, y);
             }
         }
 
-        public void MouseUp(int a, int b, short c, short d)
+        public void MouseUp(int button, int shift, short x, short y)
         {
             if (this.m_MouseUpDelegate != null)
             {
-                this.m_MouseUpDelegate(a, b, c, d);
+                this.m_MouseUpDelegate(button, shift, x, y);
             }
         }
 
-        public void NewMarker(int a)
+        public void NewMarker(int num)
         {
             if (this.m_NewMarkerDelegate != null)
             {
-                this.m_NewMarkerDelegate(a);
+                this.m_NewMarkerDelegate(num);
             }
         }
 
