@@ -871,7 +871,7 @@ namespace AxMibeLix
 		}
 
 		/// <summary>
-		/// Starts a new, empty recording with the given sample rate and channel count.
+		/// Starts a new, empty sound with the given sample rate and channel count.
 		/// </summary>
 		public virtual void New(MibeLix.FrequencyConstants frequency, MibeLix.ChannelsConstants nChannels)		
 		{
@@ -992,8 +992,7 @@ namespace AxMibeLix
 			{
 				throw new AxHost.InvalidActiveXStateException("GetAudioArray", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			System.Array tmp = ocx.GetAudioArray(nSamples);
-			return tmp;
+			return ocx.GetAudioArray(nSamples);
 		}
 
 		/// <summary>
