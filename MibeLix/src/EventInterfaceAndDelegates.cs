@@ -3,16 +3,16 @@
 namespace MibeLix
 {
     /// <summary>
-    /// COM source (event) interface of the audio editor control. TypeLibType 4096 marks it
-    /// dispatchable, and InterfaceType 2 makes it a pure dispinterface, so the control invokes
+    /// COM source (event) interface of the audio editor control. FDispatchable marks it
+    /// dispatchable, and InterfaceIsIDispatch makes it a pure dispinterface, so the control invokes
     /// these members by DISPID through IDispatch::Invoke rather than by vtable slot; member order
     /// here does not matter, but each DispId must match the control's type library or the event
     /// never reaches its handler.
     /// </summary>
     [global::System.Runtime.InteropServices.ComImportAttribute()]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((global::System.Runtime.InteropServices.TypeLibTypeFlags)(4096)))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable)]
     [global::System.Runtime.InteropServices.GuidAttribute("C1E1DC07-A618-4F48-825C-6D6F0383C063")]
-    [global::System.Runtime.InteropServices.InterfaceTypeAttribute(((short)(2)))]
+    [global::System.Runtime.InteropServices.InterfaceTypeAttribute(global::System.Runtime.InteropServices.ComInterfaceType.InterfaceIsIDispatch)]
     public interface _IAudioEditor2Events
     {
         

@@ -3,13 +3,13 @@ namespace MibeLix
     /// <summary>
     /// The runtime creates the COM object registered under this Guid whenever this class is
     /// instantiated with new. Instantiation fails if the component is not registered on the
-    /// machine. TypeLibType 2 marks the coclass as creatable, and ClassInterface 0 means no extra
+    /// machine. FCanCreate marks the coclass as creatable, and ClassInterfaceType.None means no extra
     /// class interface is generated. All members are reached through the listed interfaces.
     /// </summary>
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     [global::System.Runtime.InteropServices.GuidAttribute("2C146E0F-29FE-4BA6-ABB0-E92C23BB2A24")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute((short)2)]
-    [global::System.Runtime.InteropServices.ClassInterfaceAttribute((short)0)]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
+    [global::System.Runtime.InteropServices.ClassInterfaceAttribute(global::System.Runtime.InteropServices.ClassInterfaceType.None)]
     [global::System.Runtime.InteropServices.ComSourceInterfacesAttribute(typeof(MibeLix._IAudioEditor2Events))]
     public partial class AudioEditor2Class : MibeLix.IAudioEditor2, MibeLix.AudioEditor2, MibeLix._IAudioEditor2Events_Event
     {
@@ -205,9 +205,9 @@ namespace MibeLix
     /// AdvancedValue accessor pair.
     /// </summary>
     [global::System.Runtime.InteropServices.ComImportAttribute()]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute((short)2)]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [global::System.Runtime.InteropServices.GuidAttribute("45385FA4-4714-452E-BDA1-E791496C7420")]
-    [global::System.Runtime.InteropServices.ClassInterfaceAttribute((short)0)]
+    [global::System.Runtime.InteropServices.ClassInterfaceAttribute(global::System.Runtime.InteropServices.ClassInterfaceType.None)]
     public class AudioEditor2DeviceLineClass : MibeLix.IAudioEditor2DeviceLine, MibeLix.AudioEditor2DeviceLine
     {
         /// <summary>
@@ -235,9 +235,9 @@ namespace MibeLix
     /// with its own defaults, and these differ between methods.
     /// </summary>
     [global::System.Runtime.InteropServices.ComImportAttribute()]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute((short)2)]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [global::System.Runtime.InteropServices.GuidAttribute("CA7B11B2-937E-43AA-B5E8-2D7F084FD39E")]
-    [global::System.Runtime.InteropServices.ClassInterfaceAttribute((short)0)]
+    [global::System.Runtime.InteropServices.ClassInterfaceAttribute(global::System.Runtime.InteropServices.ClassInterfaceType.None)]
     public class AudioEditor2FileFormatClass : MibeLix.IAudioEditor2FileFormat, MibeLix.AudioEditor2FileFormat
     {
         /// <summary>
@@ -381,8 +381,8 @@ namespace MibeLix
     }
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     [global::System.Runtime.InteropServices.GuidAttribute("FA3D34A2-C60D-461B-8463-C9AF9A158966")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute((short)2)]
-    [global::System.Runtime.InteropServices.ClassInterfaceAttribute((short)0)]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
+    [global::System.Runtime.InteropServices.ClassInterfaceAttribute(global::System.Runtime.InteropServices.ClassInterfaceType.None)]
     public partial class AudioEditor2FileInfoClass : MibeLix.IAudioEditor2FileInfo, MibeLix.AudioEditor2FileInfo
     {
         /// <summary>
@@ -396,8 +396,8 @@ namespace MibeLix
     }
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     [global::System.Runtime.InteropServices.GuidAttribute("1E2C4B09-9669-4B23-9BD3-913A71EE0399")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute((short)2)]
-    [global::System.Runtime.InteropServices.ClassInterfaceAttribute((short)0)]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
+    [global::System.Runtime.InteropServices.ClassInterfaceAttribute(global::System.Runtime.InteropServices.ClassInterfaceType.None)]
     public class AudioEditor2LameEncClass : MibeLix.IAudioEditor2LameEnc, MibeLix.AudioEditor2LameEnc
     {
         /// <summary>
@@ -424,8 +424,8 @@ namespace MibeLix
     }
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     [global::System.Runtime.InteropServices.GuidAttribute("43337B50-9827-4050-A6DE-A6849CB57BF5")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute((short)2)]
-    [global::System.Runtime.InteropServices.ClassInterfaceAttribute((short)0)]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
+    [global::System.Runtime.InteropServices.ClassInterfaceAttribute(global::System.Runtime.InteropServices.ClassInterfaceType.None)]
     public class AudioEditor2MarkersClass : MibeLix.IAudioEditor2Markers, MibeLix.AudioEditor2Markers
     {
         /// <summary>
@@ -446,9 +446,9 @@ namespace MibeLix
         public virtual extern void Delete();
     }
     [global::System.Runtime.InteropServices.ComImportAttribute()]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute((short)2)]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [global::System.Runtime.InteropServices.GuidAttribute("B800E60F-B1CD-4C13-8645-5B0AD304C9EF")]
-    [global::System.Runtime.InteropServices.ClassInterfaceAttribute((short)0)]
+    [global::System.Runtime.InteropServices.ClassInterfaceAttribute(global::System.Runtime.InteropServices.ClassInterfaceType.None)]
     public partial class AudioEditor2PositionClass : MibeLix.IAudioEditor2Position, MibeLix.AudioEditor2Position
     {
         /// <summary>
@@ -475,9 +475,9 @@ namespace MibeLix
         public virtual extern void GoToMarker([global::System.Runtime.InteropServices.InAttribute()] int Num);
     }
     [global::System.Runtime.InteropServices.ComImportAttribute()]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute((short)2)]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [global::System.Runtime.InteropServices.GuidAttribute("44F2EAE9-0EAB-4C11-BB78-976F0FDC666C")]
-    [global::System.Runtime.InteropServices.ClassInterfaceAttribute((short)0)]
+    [global::System.Runtime.InteropServices.ClassInterfaceAttribute(global::System.Runtime.InteropServices.ClassInterfaceType.None)]
     public partial class AudioEditor2ScaleClass : MibeLix.IAudioEditor2Scale, MibeLix.AudioEditor2Scale
     {
         /// <summary>
