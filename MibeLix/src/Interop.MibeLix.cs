@@ -158,7 +158,7 @@ namespace MibeLix
 
         /// <summary>
         /// The argument order is gain, path, gain. The file name sits between the two floats, so
-        /// swapping the positional arguments will not compile rather than silently mixing the wrong
+        /// moving it will not compile, but swapping the two gains compiles and silently mixes the wrong
         /// values.
         /// </summary>
         [global::System.Runtime.InteropServices.DispIdAttribute(45)]
