@@ -49,12 +49,12 @@ namespace MibeLix
         [DispId(14)]
         void SetFormatOggVorbis([In] FrequencyConstants Frequency = FrequencyConstants.FQ_44_KHZ, [In] ChannelsConstants nChannels = ChannelsConstants.STEREO, [In] BitrateConstants NominalBitrate = BitrateConstants.BR_128_KBPS, [In] BitrateConstants MinBitrate = BitrateConstants.BR_NONE, [In] BitrateConstants MaxBitrate = BitrateConstants.BR_NONE, [In] short Quality = -1);
         [DispId(15)]
-        void SetFormatWMA([In] int Profile = 0x1c);
-        [DispId(0x10)]
+        void SetFormatWMA([In] int Profile = 28);
+        [DispId(16)]
         void SetFormatG721([In] FrequencyConstants Frequency = FrequencyConstants.FQ_8_KHZ);
-        [DispId(0x11)]
+        [DispId(17)]
         void SetFormatG723([In] FrequencyConstants Frequency = FrequencyConstants.FQ_8_KHZ, [In] BitsPerSampleConstants BitsPerSample = BitsPerSampleConstants.BPS_3_BIT);
-        [DispId(0x12)]
+        [DispId(18)]
         void SetFormatG726([In] FrequencyConstants Frequency = FrequencyConstants.FQ_8_KHZ, [In] BitsPerSampleConstants BitsPerSample = BitsPerSampleConstants.BPS_4_BIT);
         /// <summary>
         /// Takes the same three values SetFormatMP2 and SetFormatMP3 accept, so a combination can
@@ -66,7 +66,7 @@ namespace MibeLix
         /// Takes the same frequency, channel and bitrate arguments as SetFormatOggVorbis, so a
         /// combination can be checked with this call before it is set.
         /// </summary>
-        [DispId(0x1f)]
+        [DispId(31)]
         bool IsFormatOggVorbisAvailable([In] FrequencyConstants Frequency, [In] ChannelsConstants nChannels, [In] BitrateConstants NominalBitrate, [In] BitrateConstants MinBitrate = BitrateConstants.BR_NONE, [In] BitrateConstants MaxBitrate = BitrateConstants.BR_NONE);
     }
 
@@ -166,59 +166,59 @@ namespace MibeLix
         void Fade([In] float AmpLeft, [In] float AmpRight);
         [DispId(15)]
         void Normalize([In] float Normalization, [In] bool DCBiasAdjust);
-        [DispId(0x10)]
+        [DispId(16)]
         void Vibrato([In] float SweepDepth, [In] float SweepFrequency, [In] float SweepPhase);
         /// <summary>
         /// Array arguments are passed by reference as SAFEARRAYs.
         /// </summary>
-        [DispId(0x11)]
+        [DispId(17)]
         void Envelope([In] ref Array EnvelopeArray);
-        [DispId(0x12)]
+        [DispId(18)]
         void Compressor([In] float dbThreshold, [In] float CompressionRate, [In] float RMSTime);
-        [DispId(0x13)]
+        [DispId(19)]
         void Expander([In] float dbThreshold, [In] float ExpansionRate, [In] float RMSTime);
         [DispId(30)]
         void Delay([In] float DelayTime, [In] float MixDepth, [In] float FeedBackGain);
-        [DispId(0x1f)]
+        [DispId(31)]
         void Flanger([In] float DelayRate, [In] float MixDepth, [In] float FeedBackGain, [In] float SweepDepth, [In] float SweepRate, [In] float SweepPhase);
-        [DispId(0x20)]
+        [DispId(32)]
         void Chorus([In] float DelayRate, [In] float MixDepth, [In] float FeedBackGain, [In] float SweepDepth, [In] float SweepRate, [In] float SweepPhase);
-        [DispId(0x21)]
+        [DispId(33)]
         void Phaser([In] float DelayTime, [In] float MixDepth, [In] float FeedBackGain);
-        [DispId(0x22)]
+        [DispId(34)]
         void Reverb([In] float DelayTime, [In] float MixDepth, [In] float FeedBackGain, [In] float ReverbrationGain, [In] float ReverbrationFrequency, [In] int nTapDelay);
         [DispId(50)]
         void LowPassFilter([In] float Frequency, [In] float Steepness);
-        [DispId(0x33)]
+        [DispId(51)]
         void HighPassFilter([In] float Frequency, [In] float Steepness);
-        [DispId(0x34)]
+        [DispId(52)]
         void BandPassFilter([In] float Frequency, [In] float Steepness);
-        [DispId(0x35)]
+        [DispId(53)]
         void NotchFilter([In] float Frequency, [In] float Steepness);
-        [DispId(0x36)]
+        [DispId(54)]
         void PeakEQFilter([In] float dbGain, [In] float Frequency, [In] float Steepness);
-        [DispId(0x37)]
+        [DispId(55)]
         void LowShelfFilter([In] float dbGain, [In] float Frequency, [In] float Steepness);
-        [DispId(0x38)]
+        [DispId(56)]
         void HighShelfFilter([In] float dbGain, [In] float Frequency, [In] float Steepness);
         /// <summary>
         /// The gain array and the frequency array are separate arguments, so the two should
         /// describe the same bands.
         /// </summary>
-        [DispId(0x39)]
+        [DispId(57)]
         void Equalizer([In] ref Array dbGainArray, [In] ref Array FreqArray);
-        [DispId(0x3a)]
+        [DispId(58)]
         void FFTFilter([In] ref Array FFTArray);
         /// <summary>
         /// Note the argument order differs from Equalizer: frequencies come first here, gains
         /// second.
         /// </summary>
-        [DispId(0x3b)]
+        [DispId(59)]
         void FIRFilter([In] ref Array FreqArray, [In] ref Array dbGainArray, [In] ref Array WeightArray, [In] int Quality);
     }
 
     /// <summary>
-    /// Values are not sequential in declaration order; vbCustom is 0x63 (99). Match by name, not
+    /// Values are not sequential in declaration order; vbCustom is 99. Match by name, not
     /// position.
     /// </summary>
     public enum MousePointerConstants
@@ -227,7 +227,7 @@ namespace MibeLix
         vbArrowHourglass = 13,
         vbArrowQuestion = 14,
         vbCrosshair = 2,
-        vbCustom = 0x63,
+        vbCustom = 99,
         vbDefault = 0,
         vbHourglass = 11,
         vbIconPointer = 4,
