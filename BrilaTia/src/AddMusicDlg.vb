@@ -89,7 +89,7 @@ Public Class AddMusicDlg
         Me.UseWaitCursor = False
     End Sub
 
-    Private Sub btnoomOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnZoomOut.Click
+    Private Sub btnZoomOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnZoomOut.Click
         Me.UseWaitCursor = True
         AudioEditor22.ZoomOut()
         Me.UseWaitCursor = False
@@ -100,7 +100,7 @@ Public Class AddMusicDlg
         AddMusicDlg_Resize(Me, e)
     End Sub
 
-    Private Sub AudioEditor21_BlockOperation(ByVal sender As Object, ByVal e As AxMibeLix._IAudioEditor2Events_BlockOperationEvent) Handles AudioEditor22.BlockOperation
+    Private Sub AudioEditor22_BlockOperation(ByVal sender As Object, ByVal e As AxMibeLix._IAudioEditor2Events_BlockOperationEvent) Handles AudioEditor22.BlockOperation
         ' Pumps messages during long editor operations so the dialog keeps repainting. This also
         ' lets other handlers run mid-operation.
         Application.DoEvents()

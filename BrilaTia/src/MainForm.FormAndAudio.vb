@@ -393,7 +393,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAudioCD.Click
+    Private Sub btnAudioCD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAudioCD.Click
         setTitle("retrieving CD and track information...")
         Me.UseWaitCursor = True
 
@@ -404,7 +404,7 @@ Partial Public Class MainForm
         setTitle("")
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAudioFile.Click
+    Private Sub btnAudioFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAudioFile.Click
         With OpenFileDlg
             .Title = "Open file (My Phone Media Studio)"
             .Filter = "MP3 files|*.mp3|CD audio tracks|*.cda|Wave files (.wav)|*.wav|All known music types|*.mp3;*.wav;*.wma;*.au;*.cda"
@@ -423,7 +423,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAudioRecord.Click
+    Private Sub btnAudioRecord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAudioRecord.Click
         SwitchPanels(PanelRecord)
     End Sub
 
@@ -691,7 +691,7 @@ Partial Public Class MainForm
         AudioEditor21.Undo()
     End Sub
 
-    Private Sub cmbView_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbViewType.SelectedIndexChanged
+    Private Sub cmbViewType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbViewType.SelectedIndexChanged
         Dim selected As String = cmbViewType.Text
 
         If selected.Equals("Advanced") Then
@@ -735,7 +735,7 @@ Partial Public Class MainForm
 
     Private Sub Canvas1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Canvas1.Paint
         If isSongOpen Then
-            drawSlider2(Nothing)
+            drawSlider(Nothing)
         End If
 
     End Sub

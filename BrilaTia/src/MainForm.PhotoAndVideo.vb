@@ -32,7 +32,7 @@ Inherits System.Windows.Forms.Form
         SwitchPanels(PanelGetAudio)
     End Sub
 
-    Private Sub LinkLabel1_LinkClicked_1(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
+    Private Sub LinkLabel1_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         SwitchPanels(PanelFront)
     End Sub
 

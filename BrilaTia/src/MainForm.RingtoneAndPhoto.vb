@@ -513,7 +513,7 @@ Partial Public Class MainForm
     Public Sub Thumbnail_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
         SplitPhotoPanel.Panel1.Invalidate()
     End Sub
-    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles linkMakeRingtone.LinkClicked
+    Private Sub linkMakeRingtone_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles linkMakeRingtone.LinkClicked
         ' The flags are set before the BorderStyle checks, so only the other wizards' panels lose
         ' their border.
         isRingtoneWizard = True : isPhotoWizard = False : isVideoWizard = False

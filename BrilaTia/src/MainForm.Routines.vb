@@ -864,7 +864,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Public Sub drawSlider2(Optional ByVal destGfx As Graphics = Nothing)
+    Public Sub drawSlider(Optional ByVal destGfx As Graphics = Nothing)
         Dim g As Graphics
         ' Draws to the caller's Graphics, else to sliderGfx, else to a new Graphics for Canvas1.
         If destGfx Is Nothing Then

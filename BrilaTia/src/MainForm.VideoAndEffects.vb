@@ -101,12 +101,12 @@ Partial Public Class MainForm
     End Sub
 
     ' The fast move buttons seek in their Click handlers alone, once a click; these two are not joined to MouseDown.
-    Private Sub Button3_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnFastFwd_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         VideoPlayer1.Seek(VideoPlayer1.videoCurrentTime + 1000)
         VideoPlayer1.Refresh()
     End Sub
 
-    Private Sub Button4_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnFastRwn_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         VideoPlayer1.Seek(VideoPlayer1.videoCurrentTime - 1000)
         VideoPlayer1.Refresh()
     End Sub
@@ -425,7 +425,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub BrowseFoldersToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseFoldersToolStripMenuItem.Click
-        Button4_Click(sender, e)
+        btnAudioFile_Click(sender, e)
     End Sub
 
     Private Sub RecordWithMicrophoneToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RecordWithMicrophoneToolStripMenuItem1.Click

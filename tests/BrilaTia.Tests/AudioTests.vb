@@ -69,7 +69,7 @@ Public Class AudioTests
         Dim f As MainForm = NewMainForm()
         Dim song As String = MakeMp3("Summer Nights Live Acoustic Version.mp3", 40, "Summer Nights", "The Band")
         Answer(Pick(f, song))
-        Run(f, "Button4_Click", f.btnAudioFile, EventArgs.Empty)
+        Run(f, "btnAudioFile_Click", f.btnAudioFile, EventArgs.Empty)
         Assert.Equal("Summer Nights Live", f.txtRingtoneName.Text)
         Assert.Equal("Summer Nights|The Band", f.ID3.Title & "|" & f.ID3.Artist)
         With f.AudioEditor21.Position
@@ -112,7 +112,7 @@ Public Class AudioTests
     Public Sub TheSliderIsOnScreen()
         Dim f As MainForm = NewMainForm()
         Answer(Pick(f, MakeWav("onscreen.wav", 45)))
-        Run(f, "Button4_Click", f.btnAudioFile, EventArgs.Empty)
+        Run(f, "btnAudioFile_Click", f.btnAudioFile, EventArgs.Empty)
         For i As Integer = 1 To 20 : Application.DoEvents() : Threading.Thread.Sleep(10) : Next
         ' The scale's orange line (crossed by the play cursor), read back from the screen where Canvas1 is.
         Dim scaleX As Integer = GetField(f, "scaleX")
@@ -196,7 +196,7 @@ Public Class AudioTests
                                     End Sub
         Answer(ok, Pick(f, text), ok)
         Run(f, "btnGoRec_Click", f.btnGoRec, EventArgs.Empty)
-        Run(f, "Button4_Click", f.btnAudioFile, EventArgs.Empty)
+        Run(f, "btnAudioFile_Click", f.btnAudioFile, EventArgs.Empty)
         Assert.Equal(2, shown.Count)
         Assert.All(shown, Sub(m) Assert.StartsWith("Failed to open the song.", m))
         Assert.False(GetField(f, "isSongOpen"))

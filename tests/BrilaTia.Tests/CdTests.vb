@@ -27,7 +27,7 @@ Public Class CdTests
     Public Sub ListsPlaysAndRipsATrackIntoTheEditor()
         NewDisc("01 Intro", 2, "02 Summer Song", 3)
         Dim f As MainForm = NewMainForm()
-        Run(f, "Button3_Click", f.btnAudioCD, EventArgs.Empty)
+        Run(f, "btnAudioCD_Click", f.btnAudioCD, EventArgs.Empty)
         Assert.Equal("D: CD-ROM drive", f.CDList.Text)
         Dim rows As New List(Of String)
         For Each it As ListViewItem In f.TrackList.Items
@@ -56,7 +56,7 @@ Public Class CdTests
     Public Sub TheLastTrackPlaysAndGoWithNoTrackDoesNothing()
         NewDisc("01 Intro", 2, "02 Summer Song", 3)
         Dim f As MainForm = NewMainForm()
-        Run(f, "Button3_Click", f.btnAudioCD, EventArgs.Empty)
+        Run(f, "btnAudioCD_Click", f.btnAudioCD, EventArgs.Empty)
         Run(f, "btnCDGo_Click", f.btnCDGo, EventArgs.Empty)
         Assert.Same(f.PanelCDTrack, GetField(f, "ActivePanel"))
         MainForm.mciSendString("stop cd1", Nothing, 0, 0)
@@ -88,7 +88,7 @@ Public Class CdTests
     Public Sub TrackTitlesFromTheTenthOnAreCutAfterTheLongerPrefix()
         NewDisc(Linq.Enumerable.Range(1, 11).SelectMany(Function(i) New Object() {"T" & i.ToString("00"), 0}).ToArray())
         Dim f As MainForm = NewMainForm()
-        Run(f, "Button3_Click", f.btnAudioCD, EventArgs.Empty)
+        Run(f, "btnAudioCD_Click", f.btnAudioCD, EventArgs.Empty)
         Assert.Equal("T09|T10|T11", f.TrackList.Items(8).SubItems(1).Text & "|" & f.TrackList.Items(9).SubItems(1).Text & "|" & f.TrackList.Items(10).SubItems(1).Text)
     End Sub
 End Class
