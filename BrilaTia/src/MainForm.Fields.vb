@@ -119,7 +119,7 @@ Partial Public Class MainForm
     Private Arial8Bold As New Font("Arial", 8, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte))
     Private Tahoma8 As New Font("Tahoma", 8, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
 
-    Private PhoneComboID As Integer = 0
+    Private PhoneComboID As Integer = MENUITEM_NONE
 
     ''' <summary>
     ''' InitializeComponent must run first, since the designer creates every control in it.

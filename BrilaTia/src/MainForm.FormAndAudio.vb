@@ -321,12 +321,12 @@ Partial Public Class MainForm
     Private Sub MainForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         saveRegistrySettings(True)
         Dim file As String
-        Dim [cDate] As Date = Now.AddDays(-3)
+        Dim cutoff As Date = Now.AddDays(-3)
 
         For Each file In Directory.GetFiles(App_Path & "scrapbook")
             Dim fi As New IO.FileInfo(file)
 
-            If fi.CreationTime < [cDate] And fi.Exists Then
+            If fi.CreationTime < cutoff And fi.Exists Then
                 fi.Delete()
             End If
 
@@ -482,7 +482,7 @@ Partial Public Class MainForm
     Private Function handleProcInput(ByVal S As String) As Boolean
 
         If Not S Is Nothing Then
-            tmpStr = S.ToString
+            tmpStr = S
             If tmpStr.StartsWith("SECTORS TOTAL=") Then
                 iTotalSectors = Val(tmpStr.Substring(14))
             Else

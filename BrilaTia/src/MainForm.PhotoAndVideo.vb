@@ -167,10 +167,8 @@ Inherits System.Windows.Forms.Form
         ' This drops the last four characters, a dot and a three-letter extension. For example,
         ' "beach.jpg" becomes "beach". Names shorter than four characters throw.
         Dim sPicBaseName As String = s_PicName.Substring(0, s_PicName.Length - 4)
-        Dim sPicName As String = sPicBaseName & ".png"
 
         Dim sFilePath As String = App_Path() & "scrapbook/" & sPicBaseName & ".png"
-        Dim oFileInfo As New FileInfo(sFilePath)
 
 
         ' The sign-in and number checks run before anything is saved, so a failed check writes no
@@ -183,10 +181,10 @@ Inherits System.Windows.Forms.Form
         If HttpPost(s_LockerServer, sFilePath, "image/png", "1") Then
             setTitle("sending text message...")
             Try
-                Dim message As System.Net.HttpWebRequest = WebRequest.Create("http://" & s_LockerServer & "/mediastudio/sendtophone_pic.php?user=" & HttpUtility.UrlEncode(s_username) & "&phone=" & HttpUtility.UrlEncode(Me.cmbPhotoNum.Text) & "&file=" & HttpUtility.UrlEncode(sPicBaseName) & ".jpg")
-                message.Method = "GET"
+                Dim request As System.Net.HttpWebRequest = WebRequest.Create("http://" & s_LockerServer & "/mediastudio/sendtophone_pic.php?user=" & HttpUtility.UrlEncode(s_username) & "&phone=" & HttpUtility.UrlEncode(Me.cmbPhotoNum.Text) & "&file=" & HttpUtility.UrlEncode(sPicBaseName) & ".jpg")
+                request.Method = "GET"
 
-                Dim resp As HttpWebResponse = CType(message.GetResponse(), HttpWebResponse)
+                Dim resp As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
                 Dim objReader As New StreamReader(resp.GetResponseStream)
 
                 Dim serverResponse As String = objReader.ReadToEnd
@@ -222,7 +220,7 @@ Inherits System.Windows.Forms.Form
                                                                     s_picFilepath & """"
         ' This opens the system's default handler for mailto links. The upload after it runs only
         ' once the handler has been started, and its result is not checked.
-        Dim io_Proc As Process = OpenURL(s_mailurl)
+        OpenURL(s_mailurl)
 
         HttpPost(s_LockerServer, s_picFilepath, "image/png", "1")
     End Sub
@@ -473,8 +471,8 @@ Inherits System.Windows.Forms.Form
     Private Function prep_WMV_clip() As String
         Dim s_clipName As String = clipName & ".wmv"
         Dim s_clipPath As String = ""
-        Dim startFrame As Integer
-        Dim finishFrame As Integer
+        Dim startTime As Integer
+        Dim finishTime As Integer
         Dim isAudioOver As Boolean = False
         Dim isVideoOver As Boolean = False
         Dim isEndOfFile As Boolean = False
@@ -522,9 +520,9 @@ Inherits System.Windows.Forms.Form
 
         ' These hold the same time values as videoClipStart and videoClipEnd, and they are
         ' compared against the stream times below.
-        startFrame = videoClipStart
+        startTime = videoClipStart
         oVideo0.Seek(videoClipStart)
-        finishFrame = videoClipEnd
+        finishTime = videoClipEnd
 
         Try
             oVideo1.CreateFile(s_clipPath, VelriVan.FileTypes.ftVideo)
@@ -536,11 +534,11 @@ Inherits System.Windows.Forms.Form
             ' interleaved. It ends only when both streams are over or when btnVideoCancel sets
             ' flagCancelled. The DoEvents at the bottom is what lets that click be handled.
             While Not isEndOfFile And Not flagCancelled
-                If oVideo0.videoCurrentTime > finishFrame Then isVideoOver = True
-                If oVideo0.audioCurrentTime > finishFrame Then isAudioOver = True
+                If oVideo0.videoCurrentTime > finishTime Then isVideoOver = True
+                If oVideo0.audioCurrentTime > finishTime Then isAudioOver = True
 
                 ' Video is read while its time is not ahead of audio, or once audio is finished. A
-                ' stream counts as over when its time passes finishFrame, when a read returns
+                ' stream counts as over when its time passes finishTime, when a read returns
                 ' Nothing, or when it returns an empty array.
                 If (oVideo0.videoCurrentTime <= oVideo0.audioCurrentTime Or isAudioOver) And isVideoOver = False Then
                     Dim im() As Byte
@@ -573,11 +571,11 @@ Inherits System.Windows.Forms.Form
                 End If
 
                 ' Progress is the share of the trimmed range already read. For example, with
-                ' startFrame 2000, finishFrame 12000 and a current time of 7000, it reports 50.
-                ' finishFrame must differ from startFrame, or the quotient is not finite and the
+                ' startTime 2000, finishTime 12000 and a current time of 7000, it reports 50.
+                ' finishTime must differ from startTime, or the quotient is not finite and the
                 ' Integer conversion throws into the Catch below. The Min caps the bar at 100,
-                ' because reading continues until a time passes finishFrame.
-                currentProgress = 100 * (oVideo0.videoCurrentTime - startFrame) / (finishFrame - startFrame)
+                ' because reading continues until a time passes finishTime.
+                currentProgress = 100 * (oVideo0.videoCurrentTime - startTime) / (finishTime - startTime)
                 Me.VideoProgressBar.Value = Math.Min(100, currentProgress)
                 setTitle("send video to phone, processing: " & currentProgress & "%")
 

@@ -159,18 +159,18 @@ Partial Public Class MainForm
 
     Private Sub AudioEditor21_MouseUpEvent(ByVal sender As System.Object, ByVal e As AxMibeLix._IAudioEditor2Events_MouseUpEvent) Handles AudioEditor21.MouseUpEvent
         isDragging = False
-        Dim x1 As Integer, x2 As Integer
+        Dim startMs As Integer, endMs As Integer
         With AudioEditor21
-            ' x1 and x2 are Integer, so the millisecond values are rounded to whole milliseconds.
-            x1 = .Position.SamplesToSec(.Position.StartSelect)
-            x2 = .Position.SamplesToSec(.Position.EndSelect)
-            cmbRingtoneLength.Text = Math.Round((x2 - x1) / 1000, 1).ToString(System.Globalization.CultureInfo.InvariantCulture) & " seconds"
+            ' startMs and endMs are Integer, so the millisecond values are rounded to whole milliseconds.
+            startMs = .Position.SamplesToSec(.Position.StartSelect)
+            endMs = .Position.SamplesToSec(.Position.EndSelect)
+            cmbRingtoneLength.Text = Math.Round((endMs - startMs) / 1000, 1).ToString(System.Globalization.CultureInfo.InvariantCulture) & " seconds"
             ' Val reads the leading number of "2.5 seconds", written with a point whatever the
             ' locale. With the rounding above, 2534 ms becomes a length of 2.5.
             ringtoneLength = Val(cmbRingtoneLength.Text)
             selectorWidth = ringtoneLength * pixelsPerSecond
-            ringtoneSelectionStart = x1 / 1000
-            ringtoneSelectionEnd = x2 / 1000
+            ringtoneSelectionStart = startMs / 1000
+            ringtoneSelectionEnd = endMs / 1000
             currentPlayPosition = AudioEditor21.Position.SamplesToSec(AudioEditor21.Position.CurrentPosition) / 1000
             selectionPosition = scaleX + ringtoneSelectionStart * pixelsPerSecond
             Canvas1.Refresh()
@@ -189,12 +189,12 @@ Partial Public Class MainForm
         If cmbRingtoneLength.Text.Equals("other") Then
             ' ask user for explicit value
             Dim sVal As String = InputBox("Please enter custom length in seconds" & vbCrLf & "Use values between 1.0 and 30.0", "Custom ringtone length", "2.0")
-            Dim i As Double = 0.0
+            Dim seconds As Double = 0.0
             If IsNumeric(sVal) Then
                 ' user value is valid number
-                i = CDbl(sVal)
+                seconds = CDbl(sVal)
                 ' The accepted range is 1 to 40 inclusive; anything else falls back to a preset.
-                If i >= 1 And i <= 40 Then
+                If seconds >= 1 And seconds <= 40 Then
                     ' value picked good, modify "other" to new value
                     cmbRingtoneLength.Items.RemoveAt(cmbRingtoneLength.Items.Count - 1)
                     cmbRingtoneLength.Items.Add(sVal & " seconds")
@@ -226,12 +226,12 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub cmbRingtoneLength_TextUpdate(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbRingtoneLength.TextUpdate
-        Dim i As Double = Val(cmbRingtoneLength.Text)
+        Dim seconds As Double = Val(cmbRingtoneLength.Text)
         ' Val returns 0 for non-numeric text, so such input leaves the selection unchanged.
-        If i > 0 Then
-            ringtoneLength = i
+        If seconds > 0 Then
+            ringtoneLength = seconds
             selectorWidth = ringtoneLength * pixelsPerSecond
-            ringtoneSelectionEnd = ringtoneSelectionStart + i
+            ringtoneSelectionEnd = ringtoneSelectionStart + seconds
             AudioEditor21.Position.StartSelect = AudioEditor21.Position.SecToSamples(ringtoneSelectionStart * 1000)
             AudioEditor21.Position.EndSelect = AudioEditor21.Position.SecToSamples(ringtoneSelectionEnd * 1000)
             AudioEditor21.Position.Selected = True
@@ -295,33 +295,33 @@ Partial Public Class MainForm
             If HttpPost(s_LockerServer, tmpFilePath, "application/ogg", "1") Then
                 ' ringtone extracted properly & uploaded
                 setTitle("creating ringtone ...")
-                Dim xx, ahrefc As String
+                Dim hp_args, request As String
                 ' HP carries a comma-separated key=value list. 10485760 is 10 × 1024 × 1024 bytes.
-                xx = "newfileupload=yes,d4=" & cmbSendTo.Text & ",max_file_size=10485760,userfile=" & txtRingtoneName.Text & ",up_username=" & s_username & ",agent=ringtoneserver-upload-to-locker"
-                If chkAttach.Checked Then xx = xx & ",A=yes"
-                ahrefc = "/?"
+                hp_args = "newfileupload=yes,d4=" & cmbSendTo.Text & ",max_file_size=10485760,userfile=" & txtRingtoneName.Text & ",up_username=" & s_username & ",agent=ringtoneserver-upload-to-locker"
+                If chkAttach.Checked Then hp_args = hp_args & ",A=yes"
+                request = "/?"
                 ' s_username must be non-empty, or Substring(0, 1) throws. The locker path is "_"
                 ' + first letter + "/" + username + "/_temp/" + title + ".ogg". For user "sam" and
                 ' title "My Song" that gives S=_sam/sam/_temp/My+Song.ogg, because UrlEncode turns
                 ' a space into "+".
-                ahrefc = ahrefc & "S=_" & s_username.Substring(0, 1) & "/" & System.Web.HttpUtility.UrlEncode(s_username) & "/_temp/" & System.Web.HttpUtility.UrlEncode(txtRingtoneName.Text) & ".ogg" & "&VID=mpfmedia&FM=" & HttpUtility.UrlEncode(cmbRingtoneType.Text) & "&TO=" & HttpUtility.UrlEncode(cmbSendTo.Text) & "&HP=" & HttpUtility.UrlEncode(xx)
-                If chkAttach.Checked Then ahrefc = ahrefc & "&A=yes"
+                request = request & "S=_" & s_username.Substring(0, 1) & "/" & System.Web.HttpUtility.UrlEncode(s_username) & "/_temp/" & System.Web.HttpUtility.UrlEncode(txtRingtoneName.Text) & ".ogg" & "&VID=mpfmedia&FM=" & HttpUtility.UrlEncode(cmbRingtoneType.Text) & "&TO=" & HttpUtility.UrlEncode(cmbSendTo.Text) & "&HP=" & HttpUtility.UrlEncode(hp_args)
+                If chkAttach.Checked Then request = request & "&A=yes"
                 ' Each ID3 field is appended only when it is non-empty.
-                If Not ID3.Genre = "" Then ahrefc = ahrefc & "&ID3G=" & HttpUtility.UrlEncode(ID3.Genre)
-                If Not ID3.Artist = "" Then ahrefc = ahrefc & "&ID3A=" & HttpUtility.UrlEncode(ID3.Artist)
-                If Not ID3.Album = "" Then ahrefc = ahrefc & "&ID3B=" & HttpUtility.UrlEncode(ID3.Album)
-                If Not ID3.Title = "" Then ahrefc = ahrefc & "&ID3T=" & HttpUtility.UrlEncode(ID3.Title)
-                If Not ID3.Year = "" Then ahrefc = ahrefc & "&ID3Y=" & HttpUtility.UrlEncode(ID3.Year)
+                If Not ID3.Genre = "" Then request = request & "&ID3G=" & HttpUtility.UrlEncode(ID3.Genre)
+                If Not ID3.Artist = "" Then request = request & "&ID3A=" & HttpUtility.UrlEncode(ID3.Artist)
+                If Not ID3.Album = "" Then request = request & "&ID3B=" & HttpUtility.UrlEncode(ID3.Album)
+                If Not ID3.Title = "" Then request = request & "&ID3T=" & HttpUtility.UrlEncode(ID3.Title)
+                If Not ID3.Year = "" Then request = request & "&ID3Y=" & HttpUtility.UrlEncode(ID3.Year)
 
-                ahrefc = GetURL_raw("conversion-server.example", 5050, ahrefc)
+                request = GetURL_raw("conversion-server.example", 5050, request)
                 ' An empty response is treated as the conversion server being unreachable.
-                If Not ahrefc.Equals("") Then
-                    ahrefc = ahrefc.Substring(ahrefc.LastIndexOf("ID%3D") + 5, (ahrefc.Length - ahrefc.LastIndexOf("ID%3D")) - 5)
-                    logToFile("SEND RINGTONE, request ID: " & ahrefc & ", TYPE: " & cmbRingtoneType.Text & ", TITLE: " & txtRingtoneName.Text & ", TO: " & cmbSendTo.Text & ", RANGE: " & ringtoneSelectionStart & "-" & ringtoneSelectionEnd)
-                    MsgBox("Ringtone ID number: " & ahrefc & vbCrLf & "Your ringtone will be placed in your online locker.", MsgBoxStyle.Information)
+                If Not request.Equals("") Then
+                    request = request.Substring(request.LastIndexOf("ID%3D") + 5, (request.Length - request.LastIndexOf("ID%3D")) - 5)
+                    logToFile("SEND RINGTONE, request ID: " & request & ", TYPE: " & cmbRingtoneType.Text & ", TITLE: " & txtRingtoneName.Text & ", TO: " & cmbSendTo.Text & ", RANGE: " & ringtoneSelectionStart & "-" & ringtoneSelectionEnd)
+                    MsgBox("Ringtone ID number: " & request & vbCrLf & "Your ringtone will be placed in your online locker.", MsgBoxStyle.Information)
                 Else
                     ' error with ACS server
-                    logToFile("ERROR SEND RINGTONE (conversion server not be reached), request ID: " & ahrefc & ", TYPE: " & cmbRingtoneType.Text & ", TITLE: " & txtRingtoneName.Text & ", TO: " & cmbSendTo.Text & ", RANGE: " & ringtoneSelectionStart & "-" & ringtoneSelectionEnd)
+                    logToFile("ERROR SEND RINGTONE (conversion server not be reached), request ID: " & request & ", TYPE: " & cmbRingtoneType.Text & ", TITLE: " & txtRingtoneName.Text & ", TO: " & cmbSendTo.Text & ", RANGE: " & ringtoneSelectionStart & "-" & ringtoneSelectionEnd)
                     MsgBox("Error while sending ringtone. Conversion server (ACS) could not be reached." & vbCrLf & "Please notify tech support and try again later.", MsgBoxStyle.Information)
                 End If
             End If
@@ -424,18 +424,18 @@ Partial Public Class MainForm
             ' coordinates.
             .AutoScrollPosition = New Point(0, 0)
             ' Each thumbnail row takes 64 + 16 + 2 = 82 px, so a 400 px high panel fits 4 rows.
-            Dim p1h, p1w, p2w As Integer : p1h = Math.Floor(SplitPhotoPanel.Panel1.Height / (64 + 16 + 2 * 1)) ' number of thumbnails vertically
+            Dim rows, columns, neededColumns As Integer : rows = Math.Floor(SplitPhotoPanel.Panel1.Height / (64 + 16 + 2 * 1)) ' number of thumbnails vertically
             ' At least one row is kept so the division below never divides by zero when the panel
             ' is shorter than 82 px.
-            If p1h < 1 Then p1h = 1
+            If rows < 1 Then rows = 1
 
             ' Each thumbnail column takes 85 + 4 + 4 = 93 px, so a 300 px wide panel fits 3
             ' columns.
-            p1w = Math.Floor(SplitPhotoPanel.Panel1.Width / (85 + 4 + 2 * 2))        ' number of thumbnails horizontally
-            ' This is the number of columns needed to hold every control in p1h rows. For example,
-            ' 10 thumbnails in 4 rows need 3 columns, and p1w is raised to that.
-            p2w = Math.Ceiling(SplitPhotoPanel.Panel1.Controls.Count / p1h)
-            If p2w > p1w Then p1w = p2w
+            columns = Math.Floor(SplitPhotoPanel.Panel1.Width / (85 + 4 + 2 * 2))        ' number of thumbnails horizontally
+            ' This is the number of columns needed to hold every control in that many rows. For example,
+            ' 10 thumbnails in 4 rows need 3 columns, and columns is raised to that.
+            neededColumns = Math.Ceiling(SplitPhotoPanel.Panel1.Controls.Count / rows)
+            If neededColumns > columns Then columns = neededColumns
 
             Dim xpos As Integer = 8, ypos As Integer = 8
             Dim ctr As Integer = 0
@@ -447,7 +447,7 @@ Partial Public Class MainForm
 
                 xpos = p.Width + p.Left + 8
                 ctr = ctr + 1
-                If ctr >= p1w Then
+                If ctr >= columns Then
                     xpos = 8 : ypos = p.Height + p.Top + 8 : ctr = 0
                 End If
             Next
@@ -461,8 +461,8 @@ Partial Public Class MainForm
     Public Sub recalcZoomSize()
         If Pic.Image Is Nothing Then Exit Sub
         ' VB's "/" divides as floating point, so a 600x800 image gives 1.333 rather than 1.
-        Dim pic_ratio As Double = CDbl(Pic.Image.Height / Pic.Image.Width)
-        Dim screen_ratio As Double = CDbl(Pic.Height / Pic.Image.Height)
+        Dim pic_ratio As Double = Pic.Image.Height / Pic.Image.Width
+        Dim screen_ratio As Double = Pic.Height / Pic.Image.Height
         If Pic.SizeMode = PictureBoxSizeMode.Zoom Then
             zoomHeight = Pic.Height
             ' The width is derived from the height: with Pic.Height 400 and a ratio of 1.333 it is

@@ -132,9 +132,7 @@ Partial Public Class MainForm
                 sdrSocket.ReceiveBufferSize = 1024 ' sets the buffer size
                 Dim lngResult As Integer = sdrSocket.Receive(byRecv, 1024, System.Net.Sockets.SocketFlags.None) ' receives the data
 
-                Dim sReceived As String = System.Text.ASCIIEncoding.ASCII.GetString(byRecv, 0, lngResult) ' decodes the bytes received to ASCII
-
-                GetURL_raw = sReceived
+                GetURL_raw = System.Text.ASCIIEncoding.ASCII.GetString(byRecv, 0, lngResult) ' decodes the bytes received to ASCII
                 sdrSocket.Disconnect(False)
             End If
         Catch ex As Exception
@@ -224,11 +222,10 @@ Partial Public Class MainForm
                     .Visible = True
                 End With
 
-                Dim byRecv(1024) As Byte ' Create an empty array
+                Dim byChunk(1024) As Byte ' Create an empty array
 
                 ' send HTTP header and form data
-                Dim theHeaderAndForm As String = HTTP_Header & sReq
-                Dim byHeaderForm As Byte() = StringToByteArray(theHeaderAndForm)
+                Dim byHeaderForm As Byte() = StringToByteArray(HTTP_Header & sReq)
                 sdrSocket.Send(byHeaderForm) ' Transmit the header and request a page from the server
 
 
@@ -250,7 +247,7 @@ Partial Public Class MainForm
                     ' DoEvents lets the cancel control be clicked during the upload, and the check
                     ' at the top of the next pass picks it up.
                     DoEvents()
-                    nbytes = fstr.Read(byRecv, 0, 1024)
+                    nbytes = fstr.Read(byChunk, 0, 1024)
 
                     If nbytes = -1 Then
                         Exit While
@@ -267,7 +264,7 @@ Partial Public Class MainForm
                         Progress1.Value = ProgressNumber
                         setTitle("uploading: " & Math.Ceiling(ProgressNumber * 100 / nTotal) & "% done.")
 
-                        Dim bytec = sdrSocket.Send(byRecv, nbytes, System.Net.Sockets.SocketFlags.None)
+                        sdrSocket.Send(byChunk, nbytes, System.Net.Sockets.SocketFlags.None)
                     End If
                 End While
 
@@ -356,7 +353,6 @@ Partial Public Class MainForm
 
 
         Dim path As String
-        Dim left As Integer
 
         SwitchPanels(PhotoPanel)
 
@@ -371,7 +367,6 @@ Partial Public Class MainForm
         DoEvents()
 
         link1PicOpen.Visible = True
-        left = 8
 
         clearThumbnails()
 
@@ -469,9 +464,7 @@ Partial Public Class MainForm
         ' This asks the default cdaudio device, not CDAlias, whether a disc is present. The answer
         ' comes back as the text "true".
         mciSendString("status cdaudio media present", Cdstatus, Cdstatus.Capacity, 0)
-        Dim mystring As String
-        mystring = Cdstatus.ToString
-        If mystring.Equals("true") Then
+        If Cdstatus.ToString.Equals("true") Then
             mciSendString("status " & CDAlias & " number of tracks wait", Cdstatus, Cdstatus.Capacity, 0)
         Else
 
@@ -691,10 +684,10 @@ Partial Public Class MainForm
     ''' Panel4 with a 9 px gap. With Panel4 at Top 10, height 40 and ringtones expanded, Panel5.Top
     ''' is 10 + 40 + 175 + 9 = 234.
     ''' </summary>
-    Public Sub ExpandMenu(Optional ByVal MENUITEM_ As Integer = 0)
+    Public Sub ExpandMenu(Optional ByVal menuItem As Integer = 0)
         Dim newTop As Integer
         Dim Submenu_Padding As Integer = 9
-        Select Case MENUITEM_
+        Select Case menuItem
             Case MENUITEM_RINGTONES
                 Panel1.Height = 175
                 Panel2.Height = 100
@@ -932,8 +925,8 @@ Partial Public Class MainForm
 
     Public Sub setRingtoneName(ByVal songName As String)
         Dim I As Integer = 0
-        Dim BUILD As String = ""
-        Dim b As String = ""
+        Dim shortName As String = ""
+        Dim word As String = ""
         ' Keeps only the file name and drops its last four characters, the length of a dot and a
         ' three-letter extension. Names of four characters or fewer are kept whole.
         songName = songName.Substring(songName.LastIndexOfAny("\/".ToCharArray()) + 1).Trim
@@ -949,19 +942,19 @@ Partial Public Class MainForm
             End If
             onechar = songName.Chars(I)
             If onechar = " " Then
-                BUILD = BUILD & b
-                b = ""
+                shortName = shortName & word
+                word = ""
             End If
-            b = b & songName.Chars(I)
+            word = word & songName.Chars(I)
             I = I + 1
         End While
 
         ' The last partial word is kept only when the whole name fit, or when no space was found,
         ' in which case the first 26 characters are used.
-        If I = songName.Length Or BUILD.Equals("") Then
-            BUILD = BUILD & b
+        If I = songName.Length Or shortName.Equals("") Then
+            shortName = shortName & word
         End If
-        txtRingtoneName.Text = BUILD.Trim
+        txtRingtoneName.Text = shortName.Trim
     End Sub
 #End Region
 

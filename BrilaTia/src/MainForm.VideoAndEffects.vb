@@ -35,34 +35,32 @@ Partial Public Class MainForm
 
             Dim rX As Single = videoScaleX
             Dim rY As Single = yMid
-            Dim rWidth As Single = scaleWidth
             Dim rHeight As Single = rY
             g.FillRectangle(Brushes.Yellow, New RectangleF(rX, rY - 2, videoScaleWidth, 3))
 
-            Dim fullFramesizeInPixels As Double
-            Dim smpteFormat As Double
+            Dim secondsPerStep As Double
+            Dim tickStep As Double
             Dim videoDurationInSecs As Double = VideoPlayer1.videoDuration / 1000
 
             pixelsPerSecond = (videoScaleWidth / videoDurationInSecs)
-            fullFramesizeInPixels = 30 / pixelsPerSecond
-            If (fullFramesizeInPixels > 1) Then
-                smpteFormat = (Math.Floor(fullFramesizeInPixels) * 30) / fullFramesizeInPixels
+            secondsPerStep = 30 / pixelsPerSecond
+            If (secondsPerStep > 1) Then
+                tickStep = (Math.Floor(secondsPerStep) * 30) / secondsPerStep
 
-                If (smpteFormat < 22) Then
-                    fullFramesizeInPixels = 40 / pixelsPerSecond
-                    smpteFormat = (Math.Floor(fullFramesizeInPixels) * 40) / fullFramesizeInPixels
+                If (tickStep < 22) Then
+                    secondsPerStep = 40 / pixelsPerSecond
+                    tickStep = (Math.Floor(secondsPerStep) * 40) / secondsPerStep
                 End If
             Else
-                smpteFormat = videoScaleWidth / (VideoPlayer1.videoDuration / 1000)
+                tickStep = videoScaleWidth / (VideoPlayer1.videoDuration / 1000)
             End If
 
-            Dim currFrame As Double
-            Dim startMillis As Double
-            Dim endMillis As Double
-            For currFrame = 0 To videoScaleWidth Step smpteFormat
-                startMillis = currFrame * (VideoPlayer1.videoDuration / 1000 / (videoScaleWidth))
-                g.DrawString(ToMinutesB(startMillis, False), Arial7, Brushes.DarkBlue, videoScaleX + currFrame - 11, rHeight)
-                g.DrawLine(Pens.Red, CInt(videoScaleX + currFrame), rHeight - 3, CInt(videoScaleX + currFrame), rHeight)
+            Dim tickX As Double
+            Dim tickSeconds As Double
+            For tickX = 0 To videoScaleWidth Step tickStep
+                tickSeconds = tickX * (VideoPlayer1.videoDuration / 1000 / (videoScaleWidth))
+                g.DrawString(ToMinutesB(tickSeconds, False), Arial7, Brushes.DarkBlue, videoScaleX + tickX - 11, rHeight)
+                g.DrawLine(Pens.Red, CInt(videoScaleX + tickX), rHeight - 3, CInt(videoScaleX + tickX), rHeight)
             Next
 
             clip_start_x = CType(videoScaleX + (videoClipStart / 1000) / (videoDurationInSecs / videoScaleWidth), Integer)
@@ -649,14 +647,10 @@ Partial Public Class MainForm
         Dim files As Object
         Dim fileName As String
         Dim path As String
-        Dim temp As Integer
-        Dim imgPlaceIndex As Integer
-        Dim x As IDataObject = e.Data
 
-        files = x.GetData(DataFormats.FileDrop)
+        files = e.Data.GetData(DataFormats.FileDrop)
         fileName = files(0).ToString()
 
-        temp = 8
         'clear the thumbnails
         clearThumbnails()
 

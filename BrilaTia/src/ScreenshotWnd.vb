@@ -133,11 +133,11 @@ Public Class ScreenshotWnd
             ' The form moves with the mouse, so the cursor keeps the same client point it was
             ' grabbed at. Grabbed at (50,40), mouse now at (55,42): the form moves 5 right and 2
             ' down.
-            Dim new_mouse_x As Integer = e.X - old_mouse_x
-            Dim new_mouse_y As Integer = e.Y - old_mouse_y
+            Dim dx As Integer = e.X - old_mouse_x
+            Dim dy As Integer = e.Y - old_mouse_y
 
-            Me.Left += new_mouse_x
-            Me.Top += new_mouse_y
+            Me.Left += dx
+            Me.Top += dy
         End If
 
     End Sub
