@@ -441,7 +441,7 @@ Partial Public Class MainForm
 
     Private Sub btnCDGo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCDGo.Click
         Dim si As New System.Diagnostics.ProcessStartInfo
-        Dim res As String
+        Dim outputLine As String
 
         If TrackList.SelectedItems.Count = 0 Then Exit Sub
         proc = New Process
@@ -465,11 +465,11 @@ Partial Public Class MainForm
             .Start()
         End With
 
-        res = proc.StandardOutput.ReadLine()
-        handleProcInput(res)
-        Do Until res = Nothing
-            res = proc.StandardOutput.ReadLine()
-            If handleProcInput(res) = False Then
+        outputLine = proc.StandardOutput.ReadLine()
+        handleProcInput(outputLine)
+        Do Until outputLine = Nothing
+            outputLine = proc.StandardOutput.ReadLine()
+            If handleProcInput(outputLine) = False Then
                 Exit Do
             End If
 
@@ -479,10 +479,10 @@ Partial Public Class MainForm
         setTitle("")
     End Sub
 
-    Private Function handleProcInput(ByVal S As String) As Boolean
+    Private Function handleProcInput(ByVal outputLine As String) As Boolean
 
-        If Not S Is Nothing Then
-            tmpStr = S
+        If Not outputLine Is Nothing Then
+            tmpStr = outputLine
             If tmpStr.StartsWith("SECTORS TOTAL=") Then
                 iTotalSectors = Val(tmpStr.Substring(14))
             Else

@@ -774,7 +774,7 @@ Partial Public Class MainForm
         DoEvents()
     End Sub
 
-    Public Function ToMinutesB(ByVal seconds As Double, ByVal isSlider As Boolean) As String
+    Public Function ToMinutes(ByVal seconds As Double, ByVal isSlider As Boolean) As String
         Dim min As Double
         Dim sec As Double
         Dim result As String = "00"
@@ -832,13 +832,13 @@ Partial Public Class MainForm
             ringtoneSelectionStart = (x - scaleX) * (songLength / scaleWidth)
         End If
 
-        g.DrawString(ToMinutesB(ringtoneSelectionStart, True), ArialNarrow8, Brushes.DarkBlue, CSng(x - 11), CSng(slider_h + 5))
+        g.DrawString(ToMinutes(ringtoneSelectionStart, True), ArialNarrow8, Brushes.DarkBlue, CSng(x - 11), CSng(slider_h + 5))
 
         If isDragging Then
             ringtoneSelectionEnd = (x - scaleX + width) * (songLength / scaleWidth)
         End If
 
-        textToPrint = ToMinutesB(ringtoneSelectionEnd, True)
+        textToPrint = ToMinutes(ringtoneSelectionEnd, True)
 
         textSize = g.MeasureString(textToPrint, ArialNarrow8)
 
@@ -910,8 +910,8 @@ Partial Public Class MainForm
 
         For I = 0 To scaleWidth Step delta
             songLengthPosition = I * (songLength / scaleWidth)
-            g.DrawString(ToMinutesB(songLengthPosition, False), ArialNarrow8, Brushes.DarkBlue, CSng(scaleX + I - 11), LineHeight)
-            g.DrawLine(Pens.Red, CInt(scaleX + I), CSng(LineHeight - 4), CInt(scaleX + I), LineHeight + 2)
+            g.DrawString(ToMinutes(songLengthPosition, False), ArialNarrow8, Brushes.DarkBlue, CSng(scaleX + I - 11), LineHeight)
+            g.DrawLine(Pens.Red, CInt(scaleX + I), LineHeight - 4, CInt(scaleX + I), LineHeight + 2)
 
         Next
 

@@ -59,7 +59,7 @@ Partial Public Class MainForm
             Dim tickSeconds As Double
             For tickX = 0 To videoScaleWidth Step tickStep
                 tickSeconds = tickX * (VideoPlayer1.videoDuration / 1000 / (videoScaleWidth))
-                g.DrawString(ToMinutesB(tickSeconds, False), Arial7, Brushes.DarkBlue, videoScaleX + tickX - 11, rHeight)
+                g.DrawString(ToMinutes(tickSeconds, False), Arial7, Brushes.DarkBlue, videoScaleX + tickX - 11, rHeight)
                 g.DrawLine(Pens.Red, CInt(videoScaleX + tickX), rHeight - 3, CInt(videoScaleX + tickX), rHeight)
             Next
 
@@ -87,7 +87,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub VideoPlayer1_OnTimer_1(ByVal sender As System.Object, ByVal e As AxSelnoBex._IVideoPlayerEvents_OnTimerEvent) Handles VideoPlayer1.OnTimer
+    Private Sub VideoPlayer1_OnTimer(ByVal sender As System.Object, ByVal e As AxSelnoBex._IVideoPlayerEvents_OnTimerEvent) Handles VideoPlayer1.OnTimer
         If VideoPlayer1.hasVideo Then
             If isPlaySegment AndAlso VideoPlayer1.videoCurrentTime >= videoClipEnd Then
                 VideoPlayer1.Pause()
@@ -350,7 +350,7 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Dim status As Integer
 
         Try
