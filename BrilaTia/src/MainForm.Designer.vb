@@ -16,14 +16,14 @@ Partial Class MainForm
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.LogoutExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
-        Me.SearchMyComputerToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.FromCDTrackToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.BrowseFoldersToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.RecordWithMicrophoneToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripSeparator
         Me.SearchForMusicToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.RingtonesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.FromCDTrackToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.RecordWithMicrophoneToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.SendPictureToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.BrowsePicturesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.CaptureScreenshotToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem5 = New System.Windows.Forms.ToolStripSeparator
         Me.SearchMyComputerToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
         Me.MobileVideoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -31,7 +31,7 @@ Partial Class MainForm
         Me.WebcamCaptureToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem6 = New System.Windows.Forms.ToolStripSeparator
         Me.SearchMyComputerToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MyLockerToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolsAndExtrasToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.MyOnlineLockerToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.SolbeZocomToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem9 = New System.Windows.Forms.ToolStripSeparator
@@ -272,7 +272,7 @@ Partial Class MainForm
         Me.PanelGetAudio.SuspendLayout()
         Me.SuspendLayout()
         'MenuStrip1
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem, Me.ToolStripMenuItem1, Me.RingtonesToolStripMenuItem, Me.MobileVideoToolStripMenuItem, Me.MyLockerToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem, Me.ToolStripMenuItem1, Me.SendPictureToolStripMenuItem, Me.MobileVideoToolStripMenuItem, Me.ToolsAndExtrasToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Padding = New System.Windows.Forms.Padding(7, 2, 0, 2)
@@ -306,15 +306,15 @@ Partial Class MainForm
         Me.LogoutExitToolStripMenuItem.Size = New System.Drawing.Size(138, 22)
         Me.LogoutExitToolStripMenuItem.Text = "&Logout && Exit"
         'ToolStripMenuItem1
-        Me.ToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SearchMyComputerToolStripMenuItem, Me.BrowseFoldersToolStripMenuItem, Me.RecordWithMicrophoneToolStripMenuItem1, Me.ToolStripMenuItem4, Me.SearchForMusicToolStripMenuItem})
+        Me.ToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FromCDTrackToolStripMenuItem, Me.BrowseFoldersToolStripMenuItem, Me.RecordWithMicrophoneToolStripMenuItem1, Me.ToolStripMenuItem4, Me.SearchForMusicToolStripMenuItem})
         Me.ToolStripMenuItem1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
         Me.ToolStripMenuItem1.Size = New System.Drawing.Size(96, 20)
         Me.ToolStripMenuItem1.Text = "&Make a ringtone"
-        'SearchMyComputerToolStripMenuItem
-        Me.SearchMyComputerToolStripMenuItem.Name = "SearchMyComputerToolStripMenuItem"
-        Me.SearchMyComputerToolStripMenuItem.Size = New System.Drawing.Size(201, 22)
-        Me.SearchMyComputerToolStripMenuItem.Text = "From &CD track"
+        'FromCDTrackToolStripMenuItem
+        Me.FromCDTrackToolStripMenuItem.Name = "FromCDTrackToolStripMenuItem"
+        Me.FromCDTrackToolStripMenuItem.Size = New System.Drawing.Size(201, 22)
+        Me.FromCDTrackToolStripMenuItem.Text = "From &CD track"
         'BrowseFoldersToolStripMenuItem
         Me.BrowseFoldersToolStripMenuItem.Name = "BrowseFoldersToolStripMenuItem"
         Me.BrowseFoldersToolStripMenuItem.Size = New System.Drawing.Size(201, 22)
@@ -332,20 +332,20 @@ Partial Class MainForm
         Me.SearchForMusicToolStripMenuItem.Size = New System.Drawing.Size(201, 22)
         Me.SearchForMusicToolStripMenuItem.Text = "Search for music ..."
         Me.SearchForMusicToolStripMenuItem.Visible = False
-        'RingtonesToolStripMenuItem
-        Me.RingtonesToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FromCDTrackToolStripMenuItem, Me.RecordWithMicrophoneToolStripMenuItem, Me.ToolStripMenuItem5, Me.SearchMyComputerToolStripMenuItem1})
-        Me.RingtonesToolStripMenuItem.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.RingtonesToolStripMenuItem.Name = "RingtonesToolStripMenuItem"
-        Me.RingtonesToolStripMenuItem.Size = New System.Drawing.Size(143, 20)
-        Me.RingtonesToolStripMenuItem.Text = "&Send a picture to a phone"
-        'FromCDTrackToolStripMenuItem
-        Me.FromCDTrackToolStripMenuItem.Name = "FromCDTrackToolStripMenuItem"
-        Me.FromCDTrackToolStripMenuItem.Size = New System.Drawing.Size(187, 22)
-        Me.FromCDTrackToolStripMenuItem.Text = "&Browse files ..."
-        'RecordWithMicrophoneToolStripMenuItem
-        Me.RecordWithMicrophoneToolStripMenuItem.Name = "RecordWithMicrophoneToolStripMenuItem"
-        Me.RecordWithMicrophoneToolStripMenuItem.Size = New System.Drawing.Size(187, 22)
-        Me.RecordWithMicrophoneToolStripMenuItem.Text = "&Capture screenshot"
+        'SendPictureToolStripMenuItem
+        Me.SendPictureToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BrowsePicturesToolStripMenuItem, Me.CaptureScreenshotToolStripMenuItem, Me.ToolStripMenuItem5, Me.SearchMyComputerToolStripMenuItem1})
+        Me.SendPictureToolStripMenuItem.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SendPictureToolStripMenuItem.Name = "SendPictureToolStripMenuItem"
+        Me.SendPictureToolStripMenuItem.Size = New System.Drawing.Size(143, 20)
+        Me.SendPictureToolStripMenuItem.Text = "&Send a picture to a phone"
+        'BrowsePicturesToolStripMenuItem
+        Me.BrowsePicturesToolStripMenuItem.Name = "BrowsePicturesToolStripMenuItem"
+        Me.BrowsePicturesToolStripMenuItem.Size = New System.Drawing.Size(187, 22)
+        Me.BrowsePicturesToolStripMenuItem.Text = "&Browse files ..."
+        'CaptureScreenshotToolStripMenuItem
+        Me.CaptureScreenshotToolStripMenuItem.Name = "CaptureScreenshotToolStripMenuItem"
+        Me.CaptureScreenshotToolStripMenuItem.Size = New System.Drawing.Size(187, 22)
+        Me.CaptureScreenshotToolStripMenuItem.Text = "&Capture screenshot"
         'ToolStripMenuItem5
         Me.ToolStripMenuItem5.Name = "ToolStripMenuItem5"
         Me.ToolStripMenuItem5.Size = New System.Drawing.Size(184, 6)
@@ -378,12 +378,12 @@ Partial Class MainForm
         Me.SearchMyComputerToolStripMenuItem2.Size = New System.Drawing.Size(187, 22)
         Me.SearchMyComputerToolStripMenuItem2.Text = "Search my computer ..."
         Me.SearchMyComputerToolStripMenuItem2.Visible = False
-        'MyLockerToolStripMenuItem
-        Me.MyLockerToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MyOnlineLockerToolStripMenuItem, Me.SolbeZocomToolStripMenuItem, Me.ToolStripMenuItem9, Me.CheckForUpdatesToolStripMenuItem, Me.LookUpRequestIDToolStripMenuItem, Me.ToolStripMenuItem2, Me.AboutMediaStudioToolStripMenuItem})
-        Me.MyLockerToolStripMenuItem.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.MyLockerToolStripMenuItem.Name = "MyLockerToolStripMenuItem"
-        Me.MyLockerToolStripMenuItem.Size = New System.Drawing.Size(99, 20)
-        Me.MyLockerToolStripMenuItem.Text = "&Tools and extras"
+        'ToolsAndExtrasToolStripMenuItem
+        Me.ToolsAndExtrasToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MyOnlineLockerToolStripMenuItem, Me.SolbeZocomToolStripMenuItem, Me.ToolStripMenuItem9, Me.CheckForUpdatesToolStripMenuItem, Me.LookUpRequestIDToolStripMenuItem, Me.ToolStripMenuItem2, Me.AboutMediaStudioToolStripMenuItem})
+        Me.ToolsAndExtrasToolStripMenuItem.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ToolsAndExtrasToolStripMenuItem.Name = "ToolsAndExtrasToolStripMenuItem"
+        Me.ToolsAndExtrasToolStripMenuItem.Size = New System.Drawing.Size(99, 20)
+        Me.ToolsAndExtrasToolStripMenuItem.Text = "&Tools and extras"
         'MyOnlineLockerToolStripMenuItem
         Me.MyOnlineLockerToolStripMenuItem.Name = "MyOnlineLockerToolStripMenuItem"
         Me.MyOnlineLockerToolStripMenuItem.Size = New System.Drawing.Size(245, 22)

@@ -3,13 +3,13 @@ Partial Class MainForm
 
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SearchMyComputerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FromCDTrackToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents BrowseFoldersToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents RecordWithMicrophoneToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents RingtonesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FromCDTrackToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents RecordWithMicrophoneToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MyLockerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SendPictureToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BrowsePicturesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CaptureScreenshotToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolsAndExtrasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MyOnlineLockerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SolbeZocomToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator

@@ -412,7 +412,7 @@ Partial Public Class MainForm
         Application.DoEvents()
     End Sub
 
-    Private Sub SearchMyComputerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchMyComputerToolStripMenuItem.Click
+    Private Sub FromCDTrackToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FromCDTrackToolStripMenuItem.Click
         Dim msgRet As MsgBoxResult
         msgRet = MsgBox("Please insert an audio CD into you CD drive and press OK when ready", MsgBoxStyle.Information Or MsgBoxStyle.OkCancel)
         If (msgRet <> MsgBoxResult.Ok) Then
@@ -430,11 +430,11 @@ Partial Public Class MainForm
         SwitchPanels(PanelRecord)
     End Sub
 
-    Private Sub FromCDTrackToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FromCDTrackToolStripMenuItem.Click
+    Private Sub BrowsePicturesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowsePicturesToolStripMenuItem.Click
         btnPicBrowse_Click(sender, e)
     End Sub
 
-    Private Sub RecordWithMicrophoneToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RecordWithMicrophoneToolStripMenuItem.Click
+    Private Sub CaptureScreenshotToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CaptureScreenshotToolStripMenuItem.Click
         btnPicScreenshot_Click(sender, e)
     End Sub
 
