@@ -142,8 +142,7 @@ Partial Public Class MainForm
     End Function
 
     Public Shared Function StringToByteArray(ByVal str As String) As Byte()
-        Dim enc As System.Text.ASCIIEncoding = New System.Text.ASCIIEncoding()
-        Return enc.GetBytes(str)
+        Return New System.Text.ASCIIEncoding().GetBytes(str)
     End Function
     Public Sub setTitle(Optional ByVal msg As String = "")
         If msg.Equals("") Then
