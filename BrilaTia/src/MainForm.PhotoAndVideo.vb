@@ -477,55 +477,55 @@ Inherits System.Windows.Forms.Form
         Dim isVideoOver As Boolean = False
         Dim isEndOfFile As Boolean = False
 
-        Dim oVideo0 As VelriVan.VideoFile = CreateObject("VelriVan.VideoFile")
-        Dim oVideo1 As VelriVan.VideoFile = CreateObject("VelriVan.VideoFile")
+        Dim sourceVideo As VelriVan.VideoFile = CreateObject("VelriVan.VideoFile")
+        Dim clipVideo As VelriVan.VideoFile = CreateObject("VelriVan.VideoFile")
 
-        oVideo0.Register("Sample Licensee", "YOUR_LICENSE_KEY")
-        oVideo1.Register("Sample Licensee", "YOUR_LICENSE_KEY")
+        sourceVideo.Register("Sample Licensee", "YOUR_LICENSE_KEY")
+        clipVideo.Register("Sample Licensee", "YOUR_LICENSE_KEY")
 
-        oVideo0.OpenFile(s_VideoFilepath)
+        sourceVideo.OpenFile(s_VideoFilepath)
 
-        videoClipLength = oVideo0.videoDuration
-        oVideo1.hasAudio = oVideo0.hasAudio
-        oVideo1.hasVideo = oVideo0.hasVideo
+        videoClipLength = sourceVideo.videoDuration
+        clipVideo.hasAudio = sourceVideo.hasAudio
+        clipVideo.hasVideo = sourceVideo.hasVideo
 
         Dim i_profile As Integer = 1
 
         ' Exit For leaves i_profile at the first profile whose name contains "256 Kbps". If a full
         ' pass finds no match, i_profile ends at GetWMVProfileCount + 1, one past the last
         ' profile, and the first profile is used.
-        For i_profile = 1 To oVideo1.GetWMVProfileCount
-            oVideo1.SetWMVProfileNum(i_profile)
+        For i_profile = 1 To clipVideo.GetWMVProfileCount
+            clipVideo.SetWMVProfileNum(i_profile)
             Dim s_name As String
 
-            s_name = oVideo1.GetWMVProfileName
+            s_name = clipVideo.GetWMVProfileName
 
             If s_name.Contains("256 Kbps") Then Exit For
         Next
-        If i_profile > oVideo1.GetWMVProfileCount Then i_profile = 1
-        oVideo1.SetWMVProfileNum(i_profile)
+        If i_profile > clipVideo.GetWMVProfileCount Then i_profile = 1
+        clipVideo.SetWMVProfileNum(i_profile)
 
         ' A zero frequency means the source has no usable audio. The output is then made without
         ' audio, and audio counts as finished from the start, so the loop reads only video.
-        If oVideo0.audioFrequency > 0 Then
-            oVideo1.SetAudioArrayFormat(oVideo0.audioFrequency, oVideo0.audioChannels)
+        If sourceVideo.audioFrequency > 0 Then
+            clipVideo.SetAudioArrayFormat(sourceVideo.audioFrequency, sourceVideo.audioChannels)
         Else
-            oVideo1.hasAudio = False
+            clipVideo.hasAudio = False
             isAudioOver = True
         End If
 
-        oVideo1.SetVideoArrayFormat(oVideo0.videoWidth, oVideo0.videoHeight, oVideo0.videoFrameRate)
+        clipVideo.SetVideoArrayFormat(sourceVideo.videoWidth, sourceVideo.videoHeight, sourceVideo.videoFrameRate)
 
         s_clipPath = App_Path() & "scrapbook\" & s_clipName
 
         ' These hold the same time values as videoClipStart and videoClipEnd, and they are
         ' compared against the stream times below.
         startTime = videoClipStart
-        oVideo0.Seek(videoClipStart)
+        sourceVideo.Seek(videoClipStart)
         finishTime = videoClipEnd
 
         Try
-            oVideo1.CreateFile(s_clipPath, VelriVan.FileTypes.ftVideo)
+            clipVideo.CreateFile(s_clipPath, VelriVan.FileTypes.ftVideo)
 
             Me.VideoProgressBar.Visible = True
             Dim currentProgress As Integer
@@ -534,17 +534,17 @@ Inherits System.Windows.Forms.Form
             ' interleaved. It ends only when both streams are over or when btnVideoCancel sets
             ' flagCancelled. The DoEvents at the bottom is what lets that click be handled.
             While Not isEndOfFile And Not flagCancelled
-                If oVideo0.videoCurrentTime > finishTime Then isVideoOver = True
-                If oVideo0.audioCurrentTime > finishTime Then isAudioOver = True
+                If sourceVideo.videoCurrentTime > finishTime Then isVideoOver = True
+                If sourceVideo.audioCurrentTime > finishTime Then isAudioOver = True
 
                 ' Video is read while its time is not ahead of audio, or once audio is finished. A
                 ' stream counts as over when its time passes finishTime, when a read returns
                 ' Nothing, or when it returns an empty array.
-                If (oVideo0.videoCurrentTime <= oVideo0.audioCurrentTime Or isAudioOver) And isVideoOver = False Then
+                If (sourceVideo.videoCurrentTime <= sourceVideo.audioCurrentTime Or isAudioOver) And isVideoOver = False Then
                     Dim im() As Byte
 
                     im = Nothing
-                    im = oVideo0.ReadVideo
+                    im = sourceVideo.ReadVideo
                     If im Is Nothing Then
                         isVideoOver = True
                     End If
@@ -552,14 +552,14 @@ Inherits System.Windows.Forms.Form
                         If im.GetLength(0) < 1 Then isVideoOver = True : Beep()
                     End If
 
-                    If Not isVideoOver Then oVideo1.WriteVideo(im)
+                    If Not isVideoOver Then clipVideo.WriteVideo(im)
                 End If
 
-                If (oVideo0.videoCurrentTime > oVideo0.audioCurrentTime Or isVideoOver) And isAudioOver = False Then
+                If (sourceVideo.videoCurrentTime > sourceVideo.audioCurrentTime Or isVideoOver) And isAudioOver = False Then
                     Dim au() As Byte
 
                     au = Nothing
-                    au = oVideo0.ReadAudio(2308)
+                    au = sourceVideo.ReadAudio(2308)
                     If au Is Nothing Then
                         isAudioOver = True
                     End If
@@ -567,7 +567,7 @@ Inherits System.Windows.Forms.Form
                     If Not isAudioOver Then
                         If au.GetLength(0) < 1 Then isAudioOver = True
                     End If
-                    If Not isAudioOver Then oVideo1.WriteAudio(au)
+                    If Not isAudioOver Then clipVideo.WriteAudio(au)
                 End If
 
                 ' Progress is the share of the trimmed range already read. For example, with
@@ -575,7 +575,7 @@ Inherits System.Windows.Forms.Form
                 ' finishTime must differ from startTime, or the quotient is not finite and the
                 ' Integer conversion throws into the Catch below. The Min caps the bar at 100,
                 ' because reading continues until a time passes finishTime.
-                currentProgress = 100 * (oVideo0.videoCurrentTime - startTime) / (finishTime - startTime)
+                currentProgress = 100 * (sourceVideo.videoCurrentTime - startTime) / (finishTime - startTime)
                 Me.VideoProgressBar.Value = Math.Min(100, currentProgress)
                 setTitle("send video to phone, processing: " & currentProgress & "%")
 
@@ -590,17 +590,17 @@ Inherits System.Windows.Forms.Form
 
             ' The converted file's duration replaces the source duration set above.
             ' Button2_Click_1 sends this value as ET.
-            videoClipLength = oVideo1.videoDuration
+            videoClipLength = clipVideo.videoDuration
 
-            oVideo1.CloseFile()
-            oVideo0.CloseFile()
+            clipVideo.CloseFile()
+            sourceVideo.CloseFile()
             Return s_clipName
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
             ' No clip was made, so the send is cancelled as if by btnVideoCancel.
             flagCancelled = True
-            oVideo1.CloseFile()
-            oVideo0.CloseFile()
+            clipVideo.CloseFile()
+            sourceVideo.CloseFile()
 
         End Try
     End Function
