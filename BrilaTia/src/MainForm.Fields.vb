@@ -44,8 +44,8 @@ Partial Public Class MainForm
     ''' </summary>
     Private MENUITEM_NONE As Integer = 0
     Private MENUITEM_RINGTONES As Integer = 1
-    Private MENUITEM_PICTURES As Integer = 2 '' Not used anymore, to be temporarily replaced with Video files
-    Private MENUITEM_VIDEO As Integer = 3 '' Not used anymore, to be temporarily replaced with Video files
+    Private MENUITEM_PICTURES As Integer = 2
+    Private MENUITEM_VIDEO As Integer = 3
 
     ' JPEG/MP3 tag info for drag and drop
     Public ID3 As New ID3Tag()
