@@ -1,156 +1,351 @@
-#pragma warning disable CS1591
-
 namespace IxviNex
 {
+    using System;
     using System.Runtime.InteropServices;
-
+    using System.Runtime.InteropServices.ComTypes;
+    
+    
     /// <summary>
-    /// The GUID must match the control's registered dispatch interface, or the cast from the COM
-    /// object fails at run time.
-    /// </summary>
-    [ComImport()]
-    [Guid("34B0C594-4D73-412B-B58B-256EE0E623DD")]
-    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
-    [TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
-    public interface _DSolbezo
+    ///Provides the implementation of the connection point interface.
+    ///</summary>
+    internal sealed partial class _DSolbezoEvents_EventProvider : _DSolbezoEvents_Event, IDisposable
     {
-        /// <summary>
-        /// These DispIds are the dispatch contract with the control; calls bind by number, so
-        /// changing or reusing one silently calls a different method.
-        /// </summary>
-        [DispId(3)]
-        void StartRecording();
-        
-        [DispId(4)]
-        void StopRecording();
-        
-        [DispId(5)]
-        void Play();
-        
-        [DispId(6)]
-        void Write();
-        
-        [DispId(7)]
-        short GetWaveInNumDev();
+        ///<summary>
+        ///Holds the connection point container.
+        ///</summary>
+        private IConnectionPointContainer m_ConnectionPointContainer;
+        ///<summary>
+        ///Event sink helpers maintain a list of event sinks with their cookies.
+        ///</summary>
+        private System.Collections.ArrayList m_aEventSinkHelpers;
+        ///<summary>
+        ///The connection point.
+        ///</summary>
+        private IConnectionPoint m_ConnectionPoint = null;
         
         /// <summary>
-        /// The returned BSTR is marshalled into a managed string and the native copy is freed by
-        /// the marshaller.
-        /// </summary>
-        [DispId(8)]
-        [return: MarshalAs(UnmanagedType.BStr)]
-        string GetWaveInDevName(short device_id);
-        
-        [DispId(9)]
-        void StopPlay();
-        
-        [DispId(10)]
-        [return: MarshalAs(UnmanagedType.BStr)]
-        string GetURLContent([MarshalAs(UnmanagedType.BStr)] string urladdress);
-        
-        [DispId(11)]
-        [return: MarshalAs(UnmanagedType.BStr)]
-        string LocalIP();
-        
-        [DispId(12)]
-        [return: MarshalAs(UnmanagedType.BStr)]
-        string srvUser([MarshalAs(UnmanagedType.BStr)] string user);
-        
-        [DispId(13)]
-        [return: MarshalAs(UnmanagedType.BStr)]
-        string srvPwd([MarshalAs(UnmanagedType.BStr)] string pwd);
-        
-        [DispId(14)]
-        void StartServer(int port);
-        
-        [DispId(15)]
-        void StopServer();
-        
-        [DispId(16)]
-        void ParametryPoczty([MarshalAs(UnmanagedType.BStr)] string gdzie, [MarshalAs(UnmanagedType.BStr)] string kto, [MarshalAs(UnmanagedType.BStr)] string haslo, bool trzeba);
-        
-        [DispId(17)]
-        void Poczta([MarshalAs(UnmanagedType.BStr)] string od_name, [MarshalAs(UnmanagedType.BStr)] string od_address, [MarshalAs(UnmanagedType.BStr)] string do_name, [MarshalAs(UnmanagedType.BStr)] string do_address, [MarshalAs(UnmanagedType.BStr)] string subject, [MarshalAs(UnmanagedType.BStr)] string message);
-        
-        [DispId(18)]
-        [return: MarshalAs(UnmanagedType.BStr)]
-        string enc([MarshalAs(UnmanagedType.BStr)] string param);
-        
-        [DispId(19)]
-        [return: MarshalAs(UnmanagedType.BStr)]
-        string dec([MarshalAs(UnmanagedType.BStr)] string param);
-        
-        [DispId(20)]
-        void MsgBoxWavInfo([MarshalAs(UnmanagedType.BStr)] string filename);
-        
-        [DispId(21)]
-        void CvWav([MarshalAs(UnmanagedType.BStr)] string wavin, [MarshalAs(UnmanagedType.BStr)] string wavout, short freq, short bits, short channels);
-        
-        [DispId(22)]
-        float GetWaveLength([MarshalAs(UnmanagedType.BStr)] string filename);
-        
-        [DispId(23)]
-        [return: MarshalAs(UnmanagedType.BStr)]
-        string HttpSendFile([MarshalAs(UnmanagedType.BStr)] string sendtourl, [MarshalAs(UnmanagedType.BStr)] string filename);
+        ///Searches for the implemented connection point and initializes the
+        ///event sink helper list.
+        ///</summary>
+        private void Init()
+        {
+            IConnectionPoint connectionpoint = null;
+            // IID of the event interface this provider connects to.
+            Guid riid = new Guid(new byte[] {
+                    32,
+                    140,
+                    42,
+                    149,
+                    65,
+                    50,
+                    169,
+                    66,
+                    137,
+                    89,
+                    195,
+                    94,
+                    27,
+                    15,
+                    232,
+                    197});
+            // The connection point is looked up by the IID held in riid.
+            m_ConnectionPointContainer.FindConnectionPoint(ref riid, out connectionpoint);
+            m_ConnectionPoint = connectionpoint;
+            // The list is set here together with the connection point and nulled together with it,
+            // so the add methods can rely on it whenever the connection point is set.
+            m_aEventSinkHelpers = new System.Collections.ArrayList();
+        }
         
         /// <summary>
-        /// Returns an int status rather than content; the content goes to localresource.
-        /// </summary>
-        [DispId(24)]
-        int GetURLContentB([MarshalAs(UnmanagedType.BStr)] string urladdress, [MarshalAs(UnmanagedType.BStr)] string localresource);
-        
-        [DispId(25)]
-        void Poczt([MarshalAs(UnmanagedType.BStr)] string od_name, [MarshalAs(UnmanagedType.BStr)] string od_address, [MarshalAs(UnmanagedType.BStr)] string do_name, [MarshalAs(UnmanagedType.BStr)] string do_address, [MarshalAs(UnmanagedType.BStr)] string subject, [MarshalAs(UnmanagedType.BStr)] string message, [MarshalAs(UnmanagedType.BStr)] string attach);
+        ///Adds a delegate to the event.
+        ///</summary>
+        public void add_PlayCompleted(_DSolbezoEvents_PlayCompletedEventHandler rhs)
+        {
+            // One lock on this instance serializes adding and removing for all four events,
+            // because they share the connection point and the sink list.
+            System.Threading.Monitor.Enter(this);
+            try
+            {
+                // Null both before the first handler is added and after the last one was removed.
+                if (m_ConnectionPoint == null)
+                {
+                    Init();
+                }
+                _DSolbezoEvents_SinkHelper event_sink_helper = new _DSolbezoEvents_SinkHelper();
+                int cookie = 0;
+                // Each handler gets its own sink and its own Advise call; the returned cookie is
+                // the only way to Unadvise that sink later, so it is kept on the helper.
+                m_ConnectionPoint.Advise(event_sink_helper, out cookie);
+                event_sink_helper.m_dwCookie = cookie;
+                event_sink_helper.m_PlayCompletedDelegate = rhs;
+                // The helper is listed only after Advise returns, so a failed Advise leaves the
+                // list unchanged.
+                m_aEventSinkHelpers.Add(event_sink_helper);
+            }
+            finally
+            {
+                System.Threading.Monitor.Exit(this);
+            }
+        }
         
         /// <summary>
-        /// DispId -552 is the standard OLE Automation id for AboutBox, so hosts find it by that
-        /// number rather than by name; do not renumber it.
-        /// </summary>
-        [DispId(-552)]
-        void AboutBox();
+        ///Removes a delegate from the event.
+        ///</summary>
+        public void remove_PlayCompleted(_DSolbezoEvents_PlayCompletedEventHandler rhs)
+        {
+            System.Threading.Monitor.Enter(this);
+            try
+            {
+                // Null when no handler is registered, in which case removing does nothing.
+                if (m_aEventSinkHelpers != null)
+                {
+                    int count = m_aEventSinkHelpers.Count;
+                    for (int index = 0; (index < count); index = (index + 1))
+                    {
+                        _DSolbezoEvents_SinkHelper event_sink_helper = ((_DSolbezoEvents_SinkHelper)(m_aEventSinkHelpers[index]));
+                        // Sinks for the other three events share this list with a null field here,
+                        // so the null check skips them; delegate equality matches the same method
+                        // on the same target, and only the first match is removed, so a handler
+                        // added twice needs two removals.
+                        if ((event_sink_helper.m_PlayCompletedDelegate != null) 
+                                    && event_sink_helper.m_PlayCompletedDelegate.Equals(rhs))
+                        {
+                            m_aEventSinkHelpers.RemoveAt(index);
+                            m_ConnectionPoint.Unadvise(event_sink_helper.m_dwCookie);
+                            // A count of 1 means this sink was the last one for any of the four
+                            // events, since all share one list; the connection point is then
+                            // released and the list dropped so the next add calls Init again.
+                            if ((count == 1))
+                            {
+                                Marshal.ReleaseComObject(m_ConnectionPoint);
+                                m_ConnectionPoint = null;
+                                m_aEventSinkHelpers = null;
+                            }
+                            // RemoveAt shifts later entries down and count is not refreshed, so
+                            // the scan must stop after one removal.
+                            break;
+                        }
+                    }
+                }
+            }
+            finally
+            {
+                System.Threading.Monitor.Exit(this);
+            }
+        }
+        
+        /// <summary>
+        ///Adds a delegate to the event.
+        ///</summary>
+        public void add_QCPCreated(_DSolbezoEvents_QCPCreatedEventHandler rhs)
+        {
+            System.Threading.Monitor.Enter(this);
+            try
+            {
+                if (m_ConnectionPoint == null)
+                {
+                    Init();
+                }
+                _DSolbezoEvents_SinkHelper event_sink_helper = new _DSolbezoEvents_SinkHelper();
+                int cookie = 0;
+                // As for PlayCompleted, the cookie from Advise is kept so this sink can be
+                // unadvised later.
+                m_ConnectionPoint.Advise(event_sink_helper, out cookie);
+                event_sink_helper.m_dwCookie = cookie;
+                event_sink_helper.m_QCPCreatedDelegate = rhs;
+                m_aEventSinkHelpers.Add(event_sink_helper);
+            }
+            finally
+            {
+                System.Threading.Monitor.Exit(this);
+            }
+        }
+        
+        /// <summary>
+        ///Removes a delegate from the event.
+        ///</summary>
+        public void remove_QCPCreated(_DSolbezoEvents_QCPCreatedEventHandler rhs)
+        {
+            System.Threading.Monitor.Enter(this);
+            try
+            {
+                if (m_aEventSinkHelpers != null)
+                {
+                    int count = m_aEventSinkHelpers.Count;
+                    for (int index = 0; (index < count); index = (index + 1))
+                    {
+                        _DSolbezoEvents_SinkHelper event_sink_helper = ((_DSolbezoEvents_SinkHelper)(m_aEventSinkHelpers[index]));
+                        if ((event_sink_helper.m_QCPCreatedDelegate != null) 
+                                    && event_sink_helper.m_QCPCreatedDelegate.Equals(rhs))
+                        {
+                            m_aEventSinkHelpers.RemoveAt(index);
+                            m_ConnectionPoint.Unadvise(event_sink_helper.m_dwCookie);
+                            // Releasing here covers sinks of every event type, not only
+                            // QCPCreated.
+                            if ((count == 1))
+                            {
+                                Marshal.ReleaseComObject(m_ConnectionPoint);
+                                m_ConnectionPoint = null;
+                                m_aEventSinkHelpers = null;
+                            }
+                            break;
+                        }
+                    }
+                }
+            }
+            finally
+            {
+                System.Threading.Monitor.Exit(this);
+            }
+        }
+        
+        /// <summary>
+        ///Adds a delegate to the event.
+        ///</summary>
+        public void add_QCPError(_DSolbezoEvents_QCPErrorEventHandler rhs)
+        {
+            System.Threading.Monitor.Enter(this);
+            try
+            {
+                if (m_ConnectionPoint == null)
+                {
+                    Init();
+                }
+                _DSolbezoEvents_SinkHelper event_sink_helper = new _DSolbezoEvents_SinkHelper();
+                int cookie = 0;
+                // As for PlayCompleted, the cookie from Advise is kept so this sink can be
+                // unadvised later.
+                m_ConnectionPoint.Advise(event_sink_helper, out cookie);
+                event_sink_helper.m_dwCookie = cookie;
+                event_sink_helper.m_QCPErrorDelegate = rhs;
+                m_aEventSinkHelpers.Add(event_sink_helper);
+            }
+            finally
+            {
+                System.Threading.Monitor.Exit(this);
+            }
+        }
+        
+        /// <summary>
+        ///Removes a delegate from the event.
+        ///</summary>
+        public void remove_QCPError(_DSolbezoEvents_QCPErrorEventHandler rhs)
+        {
+            System.Threading.Monitor.Enter(this);
+            try
+            {
+                if (m_aEventSinkHelpers != null)
+                {
+                    int count = m_aEventSinkHelpers.Count;
+                    for (int index = 0; (index < count); index = (index + 1))
+                    {
+                        _DSolbezoEvents_SinkHelper event_sink_helper = ((_DSolbezoEvents_SinkHelper)(m_aEventSinkHelpers[index]));
+                        if ((event_sink_helper.m_QCPErrorDelegate != null) 
+                                    && event_sink_helper.m_QCPErrorDelegate.Equals(rhs))
+                        {
+                            m_aEventSinkHelpers.RemoveAt(index);
+                            m_ConnectionPoint.Unadvise(event_sink_helper.m_dwCookie);
+                            // Releasing here covers sinks of every event type, not only QCPError.
+                            if ((count == 1))
+                            {
+                                Marshal.ReleaseComObject(m_ConnectionPoint);
+                                m_ConnectionPoint = null;
+                                m_aEventSinkHelpers = null;
+                            }
+                            break;
+                        }
+                    }
+                }
+            }
+            finally
+            {
+                System.Threading.Monitor.Exit(this);
+            }
+        }
+        
+        /// <summary>
+        ///Adds a delegate to the event.
+        ///</summary>
+        public void add_MailError(_DSolbezoEvents_MailErrorEventHandler rhs)
+        {
+            System.Threading.Monitor.Enter(this);
+            try
+            {
+                if (m_ConnectionPoint == null)
+                {
+                    Init();
+                }
+                _DSolbezoEvents_SinkHelper event_sink_helper = new _DSolbezoEvents_SinkHelper();
+                int cookie = 0;
+                // As for PlayCompleted, the cookie from Advise is kept so this sink can be
+                // unadvised later.
+                m_ConnectionPoint.Advise(event_sink_helper, out cookie);
+                event_sink_helper.m_dwCookie = cookie;
+                event_sink_helper.m_MailErrorDelegate = rhs;
+                m_aEventSinkHelpers.Add(event_sink_helper);
+            }
+            finally
+            {
+                System.Threading.Monitor.Exit(this);
+            }
+        }
+        
+        /// <summary>
+        ///Removes a delegate from the event.
+        ///</summary>
+        public void remove_MailError(_DSolbezoEvents_MailErrorEventHandler rhs)
+        {
+            System.Threading.Monitor.Enter(this);
+            try
+            {
+                if (m_aEventSinkHelpers != null)
+                {
+                    int count = m_aEventSinkHelpers.Count;
+                    for (int index = 0; (index < count); index = (index + 1))
+                    {
+                        _DSolbezoEvents_SinkHelper event_sink_helper = ((_DSolbezoEvents_SinkHelper)(m_aEventSinkHelpers[index]));
+                        if ((event_sink_helper.m_MailErrorDelegate != null) 
+                                    && event_sink_helper.m_MailErrorDelegate.Equals(rhs))
+                        {
+                            m_aEventSinkHelpers.RemoveAt(index);
+                            m_ConnectionPoint.Unadvise(event_sink_helper.m_dwCookie);
+                            // Releasing here covers sinks of every event type, not only MailError.
+                            if ((count == 1))
+                            {
+                                Marshal.ReleaseComObject(m_ConnectionPoint);
+                                m_ConnectionPoint = null;
+                                m_aEventSinkHelpers = null;
+                            }
+                            break;
+                        }
+                    }
+                }
+            }
+            finally
+            {
+                System.Threading.Monitor.Exit(this);
+            }
+        }
+        
+        /// <summary>
+        ///Initializes _DSolbezoEvents_EventProvider.
+        ///</summary>
+        public _DSolbezoEvents_EventProvider(object container)
+        {
+            // The cast throws if the object does not implement IConnectionPointContainer; no
+            // connection point is looked up until the first handler is added.
+            m_ConnectionPointContainer = (IConnectionPointContainer)container;
+        }
+        
+        /// <summary>
+        ///Clear up action to be performed when the class is destroyed.
+        ///</summary>
+        public void Dispose()
+        {
+            // Finalization is suppressed after the explicit call so the garbage collector does not
+            // run the same cleanup again.
+            this.Cleanup();
+            GC.SuppressFinalize(this);
+        }
     }
-    
-    /// <summary>
-    /// Source interface for events; its GUID must match the control's outgoing interface for
-    /// connection points to attach handlers.
-    /// </summary>
-    [ComImport()]
-    [Guid("952A8C20-3241-42A9-8959-C35E1B0FE8C5")]
-    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
-    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
-    public interface _DSolbezoEvents
-    {
-        /// <summary>
-        /// Event DispIds here number separately from the method DispIds above, so the same number
-        /// in both is intended.
-        /// </summary>
-        [DispId(1)]
-        void PlayCompleted();
-        
-        [DispId(2)]
-        void QCPCreated([MarshalAs(UnmanagedType.BStr)] string filename, int duration, int size);
-        
-        [DispId(3)]
-        void QCPError(short errorcode, [MarshalAs(UnmanagedType.BStr)] string errorstring);
-        
-        [DispId(4)]
-        void MailError(short code, [MarshalAs(UnmanagedType.BStr)] string description);
-    }
-    
-    /// <summary>
-    /// The delegates are hidden from COM and exist only for managed subscribers; their parameter
-    /// lists must match the event signatures exactly.
-    /// </summary>
-    [ComVisible(false)]
-    public delegate void _DSolbezoEvents_MailErrorEventHandler(short code, [MarshalAs(UnmanagedType.BStr)] string description);
-    
-    [ComVisible(false)]
-    public delegate void _DSolbezoEvents_PlayCompletedEventHandler();
-    
-    [ComVisible(false)]
-    public delegate void _DSolbezoEvents_QCPCreatedEventHandler([MarshalAs(UnmanagedType.BStr)] string filename, int duration, int size);
-    
-    [ComVisible(false)]
-    public delegate void _DSolbezoEvents_QCPErrorEventHandler(short errorcode, [MarshalAs(UnmanagedType.BStr)] string errorstring);
 }
-#pragma warning restore CS1591
